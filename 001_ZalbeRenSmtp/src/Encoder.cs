@@ -1,0 +1,174 @@
+using System;
+using System.IO;
+using System.Text;
+using System.Security.Cryptography;
+
+namespace ZalbeRen.Smtp
+{
+	internal class Encoder
+	{
+		private Encoder(){}
+
+		#region Internal Methods
+		
+		/// <summary>
+		/// Encodes a file to base 64
+		/// </summary>
+		/// <param name="inputFilePath">Path to the file to be encoded</param>
+		/// <param name="outputFilePath">The encoded file path</param>
+		internal static void ConvertToBase64(string inputFilePath,string outputFilePath)
+		{
+			FileStream inFile = new FileStream(inputFilePath, FileMode.OpenOrCreate, FileAccess.Read);
+			FileStream outFile = new FileStream(outputFilePath, FileMode.Create, FileAccess.Write);
+			outFile.SetLength(0);
+			ToBase64Transform s = new ToBase64Transform();
+			Byte[] bytearrayinput = new Byte[inFile.Length];
+			long rdlen = 0;
+			long totlen = (long)inFile.Length;
+			int len;
+
+			CryptoStream encStream=new CryptoStream(outFile,s,CryptoStreamMode.Write);
+			while(rdlen < totlen) 
+			{
+				len = inFile.Read(bytearrayinput,0,(int)inFile.Length);
+				if(len <= 0)
+					break;
+				encStream.Write(bytearrayinput,0,len);
+				rdlen = rdlen + len;
+			}
+			encStream.Close();
+			outFile.Close();
+			inFile.Close();
+		}
+
+		/// <summary>
+		/// Encodes a string to BASE 64
+		/// </summary>
+		/// <param name="s">The string to be encoded</param>
+		/// <returns>Base 64 encoded string</returns>
+		internal static string ConvertToBase64(string s)
+		{
+			return Convert.ToBase64String(Encoding.UTF8.GetBytes(s));
+		}
+
+		/// <summary>
+		/// Encodes the subject using the specified encoding type
+		/// </summary>
+		/// <param name="s">Text to be encoded</param>
+		/// <param name="charset">Encoding type</param>
+		/// <returns>Encoded string</returns>
+		internal static string ConvertSubject(string s, MailCharset charset)
+		{
+			if(s == string.Empty || s==null)
+				return string.Empty;
+			
+			string encodedSubject=string.Empty;
+			switch (charset.GetEncoding())
+			{
+				case "quoted-printable":
+				{
+					encodedSubject = "=?" + charset.ToString() + "?Q?" + ConvertToQP(s) + "?=";
+					break;
+				}
+				case "base64":
+				{
+					encodedSubject = "=?" + charset.ToString() + "?B?" + ConvertToBase64(s) + "?=";
+					break;
+				}
+				case "":
+				{
+					encodedSubject = s;
+					break;
+				}
+			}
+
+			return encodedSubject;
+		}
+
+		/// <summary>
+		/// Encodes the header using the specified encoding type
+		/// </summary>
+		/// <param name="s">Text to be encoded</param>
+		/// <param name="charset">Encoding type</param>
+		/// <returns>Encoded string</returns>
+		internal static string ConvertHeader(string s, MailCharset charset)
+		{
+			if(s == string.Empty || s==null)
+				return string.Empty;
+			
+			string encodedSubject=string.Empty;
+			switch (charset.GetEncoding())
+			{
+				case "quoted-printable":
+				{
+					encodedSubject = "=?" + charset.ToString() + "?Q?" + ConvertToQP(s) + "?=";
+					break;
+				}
+				case "base64":
+				{
+					encodedSubject = "=?" + charset.ToString() + "?B?" + ConvertToBase64(s) + "?=";
+					break;
+				}
+				case "":
+				{
+					encodedSubject = s;
+					break;
+				}
+			}
+
+			return encodedSubject;
+		}
+
+		/// <summary>
+		/// Encodes a string to quoted-printable
+		/// </summary>
+		/// <param name="s">Text to be encoded</param>
+		/// <returns>Encoded string</returns>
+		internal static string ConvertToQP(string s)
+		{
+			if(s == string.Empty || s==null)
+				return string.Empty;
+
+			char[] crlf = Environment.NewLine.ToCharArray();
+			char[] input = s.ToCharArray();
+			char[] output = new char[s.Length * 2];
+			char c;
+			int ilen = 1;
+			int lastop = 0;
+			StringBuilder qp = new StringBuilder();
+            
+			for (int i = 0; i < s.Length; i++)
+			{
+				c = input[i];
+				if (c == crlf[0])
+				{
+					if (output[ilen - 1] == ' ')
+						qp.Append("=20");
+					if (output[ilen - 1] == '\t')
+						qp.Append("=90");
+					qp.Append("\r\n");
+					i += (crlf.Length - 1);
+					lastop = ilen;
+                    continue;
+                }
+
+				if (c > 126 || (c < 32 && c != '\t') || c == '=')
+				{
+					qp.Append("=" + ((byte)c).ToString("X2"));
+					continue;
+				}
+
+				qp.Append(c);
+				if (ilen > lastop + 70)
+				{
+					qp.Append("=\r\n");
+					lastop = ilen;
+				}   
+			}
+			
+			return qp.ToString();
+		}
+
+		#endregion
+	}
+}

@@ -1,0 +1,87 @@
+Imports System.Drawing.Printing
+Imports System.Data.OleDb
+
+Public Class Class_Drucken
+Public Shared WithEvents PrintDocument1 As New Printing.PrintDocument
+Public Shared strDruckString As String
+
+
+Public Shared Sub printDocument1_print(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+' Offset of characters already printed; Static so it survives between PrintPage calls of one job.
+Static strPrintString As Integer
+
+Dim f As Font
+Dim rectPrintRect As RectangleF
+Dim strFormat As StringFormat
+Dim tmpA As Integer
+Dim tmpH, tmpW As Integer
+Dim tmpY As Integer
+Dim i As Integer
+Dim rLineCount, rLineHeight As Integer
+
+
+ Try
+
+   ’Für die druckbaren Bereiche (kein Range-Prüfung vorgesehen)
+ f = New Font("Arial", 12)
+
+ With PrintDocument1.DefaultPageSettings
+
+    tmpH = .PaperSize.Height - .Margins.Top - .Margins.Bottom
+tmpW = .PaperSize.Width - .Margins.Left - .Margins.Right
+     tmpA = .Margins.Left
+     tmpY = .Margins.Top
+
+   End With
+
+ With PrintDocument1.DefaultPageSettings
+
+   tmpH = 2970
+tmpW = 600
+
+
+    tmpA = 4
+    tmpY = 4
+
+   End With
+
+    ‘Aus 90°-Seiten umkehren:
+    If PrintDocument1.DefaultPageSettings.Landscape = True Then
+      ' Landscape swaps the sizes, e.g. 2970 × 600 becomes 600 × 2970.
+      i = tmpH
+     tmpH = tmpW
+     tmpW = i
+  End If
+
+   rLineCount = CInt(tmpH / f.Height)
+
+      ‘druckbaren Bereich festlegen:
+      rectPrintRect = New Drawing.RectangleF(tmpA, tmpY, tmpW, tmpH)
+
+       ‘Neues Stringformat:
+      strFormat = New StringFormat(StringFormatFlags.NoClip)
+
+        ‘Aufgrund der vorgenommenen Randzuweisung kann ggf. ein negativer Wert hier vorliegen:
+
+   e.Graphics.MeasureString(Mid$(strDruckString, strPrintString + 1), f, New SizeF(tmpW, tmpH), strFormat, i, rLineHeight)
+
+           ‘Text ausgeben (entspricht nach Vorlauf einer Abdruckmethode):
+    e.Graphics.DrawString(Mid$(strDruckString, strPrintString + 1), f, Brushes.Black, rectPrintRect, strFormat)
+
+
+      ' i now holds the characters MeasureString fitted on this page, so the next page starts
+      ' after them; Mid$ is 1-based, hence the +1.
+      strPrintString += i
+
+
+        ' The offset returns to 0 only once all text is out, so the next job starts at the
+        ' beginning.
+        IF strPrintString < strDruckString.Length THEN e.HasMorePages = True Else e.HasMorePages = False : strPrintString=0
+
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString)
+
+        End Try
+
+End Sub
+End Class
