@@ -1,0 +1,5 @@
+Namespace SoftwareFX.ChartFX.Lite
+Public Class Chart
+Inherits System.Windows.Forms.Control
+End Class
+End Namespace
