@@ -9,6 +9,9 @@ Public Class frmNeuerBenutzer
     Dim ds As DataSet
     Dim dt As DataTable
     Dim dv As DataView
+    ''' <summary>Bearbeitungsmodus: Felder aus der Zeile des angemeldeten Benutzers, UPDATE statt INSERT, keine Einstellungen.</summary>
+    Public Shared Benutzer_bearbeiten As Boolean
+    Dim strPasswort_gespeichert As String = ""
 
     Public Sub New()
         MyBase.New()
@@ -46,8 +49,28 @@ Public Class frmNeuerBenutzer
         ComboBox5.Text = System.DateTime.Now.Year
 
         Insulinsorten_einlesen()
+        If Benutzer_bearbeiten Then Benutzer_anzeigen()
 
     End Sub ' NeuerBenutzer_Load
+
+    ''' <summary>Füllt die Felder aus der Zeile des angemeldeten Benutzers; der Benutzername bleibt fest.</summary>
+    Sub Benutzer_anzeigen()
+        Dim Zeile As DataRow = Form1.Mainform.Tabelle_lesen("Select * from Diabetes_Persoenliche_Daten_Tabelle where BenutzerLoginName = ?", UserName).Rows(0)
+        Label18.Text = "Benutzer bearbeiten"
+        txtBenutzername.Text = UserName
+        txtBenutzername.ReadOnly = True
+        Dim Felder() As Control = {txtVorname, txtNachname, ComboBox1, ComboBox2, ComboBoxInsulin1, ComboBoxInsulin2, ComboBoxInsulin3, txtTabletten, txtTabletten_2, txtTabletten_3, txtZielwert}
+        Dim Spalten() As String = {"Benutzer_Vorname", "Benutzer_Nachname", "Geschlecht", "Diabetes_Typ", "Bezeichnung_Normalinsulin", "Bezeichnung_Verzoegerunginsulin", _
+                                   "Bezeichnug_weiteres_Insulin", "Tabletten", "Tabletten_2", "Tabletten_3", "Zielwert_2"}
+        Form1.Felder_füllen(Zeile, Felder, Spalten)
+        If Zeile("Groesse") & "" <> "0" Then ComboBoxGroesse.Text = Zeile("Groesse") & ""
+        If Not IsDBNull(Zeile("Geburtsdatum")) Then
+            ComboBox3.Text = Format(Zeile("Geburtsdatum"), "dd")
+            ComboBox4.Text = Format(Zeile("Geburtsdatum"), "MM")
+            ComboBox5.Text = Format(Zeile("Geburtsdatum"), "yyyy")
+        End If
+        strPasswort_gespeichert = Zeile("Benutzerpasswort") & ""
+    End Sub
 
 
     Public Sub Insulinsorten_einlesen()
@@ -100,7 +123,7 @@ Public Class frmNeuerBenutzer
 
     Sub Neuen_Benutzer_speichern()
 
-        If Username_prüfen(txtBenutzername.Text.Trim) = False Then
+        If Username_prüfen(txtBenutzername.Text.Trim) = False And Not Benutzer_bearbeiten Then
             MessageBox.Show("Benutzername ist schon vergeben!", "Doppelter Benutzername", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
             txtBenutzername.Focus()
         Else
@@ -142,6 +165,8 @@ Public Class frmNeuerBenutzer
                 & "(BenutzerLoginName, Benutzerpasswort, Benutzer_Vorname, Benutzer_Nachname, Geburtsdatum, Geschlecht, Groesse, Bezeichnung_Normalinsulin, Bezeichnung_Verzoegerunginsulin, " _
                 & "Bezeichnug_weiteres_Insulin, Diabetes_Typ, Tabletten, Zielwert_2, Tabletten_2, Tabletten_3) " _
                 & "VALUES (?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)"
+            If Benutzer_bearbeiten Then insert_Cmd = "UPDATE Diabetes_Persoenliche_Daten_Tabelle SET BenutzerLoginName=?, Benutzerpasswort=?, Benutzer_Vorname=?, Benutzer_Nachname=?, Geburtsdatum=?, Geschlecht=?, Groesse=?, " _
+                & "Bezeichnung_Normalinsulin=?, Bezeichnung_Verzoegerunginsulin=?, Bezeichnug_weiteres_Insulin=?, Diabetes_Typ=?, Tabletten=?, Zielwert_2=?, Tabletten_2=?, Tabletten_3=? WHERE BenutzerLoginName = ?"
 
             cmd = New OleDbCommand(insert_Cmd, Form1.Mainform.conn)
 
@@ -150,7 +175,7 @@ Public Class frmNeuerBenutzer
             If txtpasswort_1.Text.Trim <> "" Then
                 cmd.Parameters.Add("@p1", OleDbType.VarChar, 50, "Benutzerpasswort").Value = MD5FileHash(txtpasswort_1.Text.Trim)
             Else
-                cmd.Parameters.Add("@p1", OleDbType.VarChar, 50, "Benutzerpasswort").Value = txtpasswort_1.Text.Trim
+                cmd.Parameters.Add("@p1", OleDbType.VarChar, 50, "Benutzerpasswort").Value = strPasswort_gespeichert
             End If
 
             cmd.Parameters.Add("@p2", OleDbType.VarChar, 50, "Benutzer_Vorname").Value = txtVorname.Text.Trim
@@ -172,6 +197,7 @@ Public Class frmNeuerBenutzer
 
             cmd.Parameters.Add("@p13", OleDbType.VarChar, 50, "Tabletten_2").Value = txtTabletten_2.Text.Trim
             cmd.Parameters.Add("@p14", OleDbType.VarChar, 50, "Tabletten_3").Value = txtTabletten_3.Text.Trim
+            If Benutzer_bearbeiten Then cmd.Parameters.Add("@p15", OleDbType.VarChar, 50, "BenutzerLoginName").Value = UserName
 
             Try
                 If Form1.Mainform.conn.State = ConnectionState.Closed Then Form1.Mainform.conn.Open()
@@ -255,7 +281,7 @@ Public Class frmNeuerBenutzer
                 cmd.Parameters.Add("@p10", OleDbType.Integer, 8, "Tempfeld3").Value = 1
                 cmd.Parameters.Add("@p11", OleDbType.VarChar, 150, "Tempfeld2").Value = "C:\VeldaRio\SugarBook4\"
 
-                cmd.ExecuteNonQuery()
+                If Not Benutzer_bearbeiten Then cmd.ExecuteNonQuery()
 
                 If Form1.Mainform.conn.State = ConnectionState.Open Then Form1.Mainform.conn.Close()
 
