@@ -7,7 +7,7 @@ Imports Microsoft.Office.Interop
 Partial Public Class BZ_IMPORT
     Inherits System.Windows.Forms.Form
 
-    Private m_CommPort As Rs232  '<-----------Für das Ansteuern des Seriellen Ports und der Infrarot Schnittstelle
+    Private m_CommPort As New Rs232  '<-----------Für das Ansteuern des Seriellen Ports und der Infrarot Schnittstelle
     Dim iCommPort As Integer       '<-----------Für das Ansteuern des Seriellen Ports und der Infrarot Schnittstelle
     Dim iBaud As Integer        '<-----------Für das Ansteuern des Seriellen Ports und der Infrarot Schnittstelle
     Dim iData As Integer        '<-----------Für das Ansteuern des Seriellen Ports und der Infrarot Schnittstelle
