@@ -6,9 +6,21 @@ Partial Public Class Form1
 #Region "Start"
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Programm_vorbereiten(Application.StartupPath & "\Diabetes.mdb")
+
+        ' Ohne Benutzer oder bei Abbruch der Anmeldung endet das Programm.
+        If Not Benutzer_anmelden() Then
+            Me.Close()
+            Exit Sub
+        End If
+        Benutzer_laden()
+    End Sub
+
+    ''' <summary>Verbindung zur Datenbank, Labels der Übersicht, Handler und Zeitfenster.</summary>
+    Public Sub Programm_vorbereiten(ByVal strDatenbank As String)
         Mainform = Me
         Class_Daten.strOSInstallationsPfad = Application.StartupPath
-        conn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Diabetes.mdb")
+        conn = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & strDatenbank)
 
         Class_Labels_erstellen.Labels_erstellen_persönliche_Daten()
         Class_Labels_erstellen.Labels_erstellen_Medikamenten_Daten()
@@ -25,13 +37,6 @@ Partial Public Class Form1
         strUhrzeit_von = "00:00"
         strUhrzeit_bis = "23:59"
         Class_Daten.TabPageWert = TabControl1.SelectedIndex + 1
-
-        ' Ohne Benutzer oder bei Abbruch der Anmeldung endet das Programm.
-        If Not Benutzer_anmelden() Then
-            Me.Close()
-            Exit Sub
-        End If
-        Benutzer_laden()
     End Sub
 
     ''' <summary>

@@ -1,0 +1,61 @@
+''' <summary>Start, Anmeldung, Maßeinheiten und Durchschnittswerte (Issue "SlideMen builds and starts").</summary>
+Public Class StartTests
+
+    <Fact>
+    Public Sub Erster_Start_zeigt_neuen_Benutzer_in_der_Übersicht()
+        Dim Hauptfenster As Form1 = Programm_starten()
+        Assert.Empty(Hauptfenster.Benutzer_einlesen().Rows)
+        Benutzer_anlegen("Erika", Geburtsdatum:=Date.Today.AddYears(-40).AddDays(-1), Groesse:="180", Gewicht:="81")
+        Hauptfenster.Benutzer_laden()
+
+        Assert.Equal("Erika", Class_Daten.UserName)
+        Assert.Equal("Erika", Class_Labels_erstellen.lbl_Persönliche_Werte(0).Text)
+        Assert.Equal("40 Jahre", Class_Labels_erstellen.lbl_Persönliche_Werte(6).Text)
+        ' 81 kg bei 1,80 m ergeben einen BMI von 25
+        Assert.Equal("25,00", Class_Labels_erstellen.lbl_Persönliche_Werte(9).Text)
+        Assert.Equal("Normal bis niedrig", Hauptfenster.lblBMI_Erklärung.Text)
+        Assert.Equal({"erika"}, Class_Daten.arrBenutzer)
+    End Sub
+
+    <Fact>
+    Public Sub Passwortregel_der_Anmeldung()
+        Dim Hash As String = Class_Daten.MD5FileHash("geheim")
+        Assert.True(frmBenutzer_wechseln.Passwort_prüfen(Hash, "geheim"))
+        Assert.False(frmBenutzer_wechseln.Passwort_prüfen(Hash, "falsch"))
+        Assert.True(frmBenutzer_wechseln.Passwort_prüfen("", "beliebig"))
+        Assert.True(frmBenutzer_wechseln.Passwort_prüfen(DBNull.Value, ""))
+    End Sub
+
+    <Theory>
+    <InlineData("mg/dl", 126, 126.0, 126)>
+    <InlineData("mmol/l", 126, 7.0, 7)>
+    Public Sub Maßeinheiten_umrechnen(ByVal Einheit As String, ByVal mgdl As Integer, ByVal Anzeige As Double, ByVal Eingabe As Double)
+        Class_Daten.strMaßeinheit = Einheit
+        Assert.Equal(Anzeige, Class_Daten.Maßeinheit_prüfen(mgdl))
+        If Einheit = "mmol/l" Then Assert.Equal(mgdl, Class_Daten.Maßeinheit_Wert_mmol_umwandeln(Eingabe))
+        Class_Daten.strMaßeinheit = "mg/dl"
+    End Sub
+
+    <Fact>
+    Public Sub Durchschnittswerte_aus_bekannten_Werten()
+        Dim Hauptfenster As Form1 = Programm_starten()
+        Benutzer_anlegen("Max")
+        Hauptfenster.Benutzer_laden()
+        Dim Heute As Date = Date.Today
+        ' 7 Tage: 100 und 140; 30 Tage zusätzlich 120; gesamt zusätzlich 200 vor 100 Tagen
+        Werte_eintragen(Heute, "08:00", 100, Heute.AddDays(-2), "12:00", 140, Heute.AddDays(-20), "18:00", 120, Heute.AddDays(-100), "08:00", 200)
+        Sql_ausführen("INSERT INTO Diabetes_Blutdruck_Tabelle (BenutzerLoginName, Datum, Blutdruck_1, Blutdruck_2) VALUES ('Max', ?, 120, 80), ('Max', ?, 140, 90)", Heute.ToString("yyyy-MM-dd"), Heute.ToString("yyyy-MM-dd"))
+        Class_DB_Connection.Durchschnittswerte()
+
+        Dim Wert = Function(i As Integer) Class_Labels_erstellen.lbl_Durchschnittswerte_Information(i).Text
+        Assert.Equal(Format((120 + 46.7) / 28.7, "0.0") & " %", Wert(0))
+        Assert.Equal("120 mg/dl", Wert(1))
+        Assert.Equal("120 mg/dl", Wert(2))
+        Assert.Equal("140 mg/dl", Wert(3))
+        ' Zielwert_2 120: Band 104..138 trifft 120 von 100, 140, 120
+        Assert.Equal("33 %", Wert(4))
+        Assert.Equal("130/85", Wert(5))
+        Assert.Equal("", Wert(6))
+    End Sub
+
+End Class
