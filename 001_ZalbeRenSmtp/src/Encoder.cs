@@ -131,7 +131,7 @@ namespace ZalbeRen.Smtp
 
 			char[] crlf = Environment.NewLine.ToCharArray();
 			char[] input = s.ToCharArray();
-			char[] output = new char[s.Length * 2];
+			char[] output = new char[s.Length * 3 + 1];
 			char c;
 			int ilen = 1;
 			int lastop = 0;
@@ -155,10 +155,13 @@ namespace ZalbeRen.Smtp
 				if (c > 126 || (c < 32 && c != '\t') || c == '=')
 				{
 					qp.Append("=" + ((byte)c).ToString("X2"));
-					continue;
+					ilen += 3;
 				}
-
-				qp.Append(c);
+				else
+				{
+					qp.Append(c);
+					ilen++;
+				}
 				if (ilen > lastop + 70)
 				{
 					qp.Append("=\r\n");

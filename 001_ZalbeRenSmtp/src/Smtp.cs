@@ -301,14 +301,9 @@ namespace ZalbeRen.Smtp
 			foreach (Email email in message.To)
 			{
 				SendToServer("RCPT TO:" + StripLineBreaks(email.Address) + "\r\n", false);
-				// Only the first accepting reply is read; after that later RCPT replies are left
-				// unread on the socket.
-				if (!acceptedOne)
+				if (GetReply().Substring(0,3) == "250") 
 				{
-					if (GetReply().Substring(0,3) == "250") 
-					{
-						acceptedOne = true;
-					}
+					acceptedOne = true;
 				}
 			}
 
