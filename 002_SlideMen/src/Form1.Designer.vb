@@ -719,9 +719,10 @@ Partial Class Form1
         '
         'Label8
         '
+        Me.Label8.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label8.Location = New System.Drawing.Point(8, 8)
         Me.Label8.Name = "Label8"
-        Me.Label8.Size = New System.Drawing.Size(430, 120)
+        Me.Label8.Size = New System.Drawing.Size(430, 80)
         Me.Label8.TabIndex = 0
         Me.Label8.Text = "HbA1c (Langzeitblutzucker): zeigt den mittleren Blutzucker der letzten 8 bis 12 Wochen. Der Zielwert wird mit dem Arzt vereinbart."
         '
@@ -738,9 +739,10 @@ Partial Class Form1
         '
         'Label9
         '
+        Me.Label9.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label9.Location = New System.Drawing.Point(8, 8)
         Me.Label9.Name = "Label9"
-        Me.Label9.Size = New System.Drawing.Size(430, 120)
+        Me.Label9.Size = New System.Drawing.Size(430, 80)
         Me.Label9.TabIndex = 0
         Me.Label9.Text = "Fructosamin: zeigt den mittleren Blutzucker der letzten 2 bis 3 Wochen und ergänzt den HbA1c-Wert."
         '
@@ -757,9 +759,10 @@ Partial Class Form1
         '
         'Label10
         '
+        Me.Label10.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label10.Location = New System.Drawing.Point(8, 8)
         Me.Label10.Name = "Label10"
-        Me.Label10.Size = New System.Drawing.Size(430, 120)
+        Me.Label10.Size = New System.Drawing.Size(430, 80)
         Me.Label10.TabIndex = 0
         Me.Label10.Text = "Gesamtcholesterin: ein erhöhter Wert steigert das Risiko für Herz- und Gefäßerkrankungen."
         '
@@ -776,9 +779,10 @@ Partial Class Form1
         '
         'Label11
         '
+        Me.Label11.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label11.Location = New System.Drawing.Point(8, 8)
         Me.Label11.Name = "Label11"
-        Me.Label11.Size = New System.Drawing.Size(430, 120)
+        Me.Label11.Size = New System.Drawing.Size(430, 80)
         Me.Label11.TabIndex = 0
         Me.Label11.Text = "Eiweiß im Urin: kann ein frühes Zeichen einer Nierenschädigung durch den Diabetes sein. Regelmäßig prüfen lassen."
         '
@@ -795,9 +799,10 @@ Partial Class Form1
         '
         'Label12
         '
+        Me.Label12.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label12.Location = New System.Drawing.Point(8, 8)
         Me.Label12.Name = "Label12"
-        Me.Label12.Size = New System.Drawing.Size(430, 120)
+        Me.Label12.Size = New System.Drawing.Size(430, 80)
         Me.Label12.TabIndex = 0
         Me.Label12.Text = "Augenhintergrund: die Untersuchung beim Augenarzt erkennt Schäden an der Netzhaut früh. Einmal im Jahr."
         '
@@ -814,9 +819,10 @@ Partial Class Form1
         '
         'Label13
         '
+        Me.Label13.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label13.Location = New System.Drawing.Point(8, 8)
         Me.Label13.Name = "Label13"
-        Me.Label13.Size = New System.Drawing.Size(430, 120)
+        Me.Label13.Size = New System.Drawing.Size(430, 80)
         Me.Label13.TabIndex = 0
         Me.Label13.Text = "Blutdruck: ein hoher Blutdruck belastet Herz, Nieren und Augen zusätzlich. Der Zielwert wird mit dem Arzt vereinbart."
         '
@@ -1858,7 +1864,7 @@ Partial Class Form1
         '
         'Form1
         '
-        Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.BackColor = System.Drawing.Color.Black
         Me.ClientSize = New System.Drawing.Size(1016, 706)
         Me.Controls.Add(Me.PictureBox21)
