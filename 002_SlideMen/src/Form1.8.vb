@@ -36,6 +36,19 @@ Partial Public Class Form1
         Return cmdBefehl
     End Function
 
+    ''' <summary>Gemeinsames Verhalten der Menüdialoge: runde Ecken, Kopfleiste, Esc und X schließen.</summary>
+    Public Shared Sub Dialog_einrichten(ByVal Dialog As Form, ByVal Rahmen As Panel, ByVal Schließen As Button)
+        AddHandler Dialog.Load, Sub()
+                                    Class_Daten.abrunden(Dialog, 0, 0, Dialog.Width, Dialog.Height, 20)
+                                    Class_Daten.abrunden(Rahmen, 0, 0, Rahmen.Width, Rahmen.Height, 20)
+                                End Sub
+        AddHandler Dialog.Paint, Sub(sender As Object, e As PaintEventArgs) Class_Daten.Kopfleiste_zeichnen(Dialog, e)
+        AddHandler Dialog.KeyPress, Sub(sender As Object, e As KeyPressEventArgs)
+                                        If e.KeyChar = Chr(27) Then Dialog.Close()
+                                    End Sub
+        AddHandler Schließen.Click, Sub() Dialog.Close()
+    End Sub
+
     ''' <summary>Schreibt die Spalten einer Zeile (DataRow oder DataRowView) als Text in die Felder.</summary>
     Public Shared Sub Felder_füllen(ByVal Zeile As Object, ByVal Felder() As Control, ByVal Spalten() As String)
         For i As Integer = 0 To Felder.Length - 1
@@ -47,28 +60,26 @@ Partial Public Class Form1
 
 #Region "Menü Tagebuch"
 
-    Private Sub Tab_1_Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_1_Button1.Click
-        Dim Eingabe As New BZ_Wert_eingeben
-        Eingabe.ShowDialog()
-        Diagramme_aktualisieren()
-    End Sub
-
-    ''' <summary>Laborwerte (Button2) und Sonstiges (Button3) teilen sich einen Dialog.</summary>
-    Private Sub Tab_1_Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_1_Button2.Click, Tab_1_Button3.Click
-        Dim Werte As New frmLaborwerte(sender Is Tab_1_Button3)
-        Werte.ShowDialog()
+    ''' <summary>
+    ''' Blutzucker, Laborwerte und Sonstiges (ein Dialog für beide) sowie der Import vom Messgerät
+    ''' (Tab_2_Button1): Dialog zeigen, danach alle Werte neu laden.
+    ''' </summary>
+    Private Sub Tab_1_Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_1_Button1.Click, Tab_1_Button2.Click, Tab_1_Button3.Click, Tab_2_Button1.Click
+        Dim Dialog As Form
+        If sender Is Tab_1_Button1 Then
+            Dialog = New BZ_Wert_eingeben
+        ElseIf sender Is Tab_2_Button1 Then
+            Dialog = New BZ_IMPORT
+        Else
+            Dialog = New frmLaborwerte(sender Is Tab_1_Button3)
+        End If
+        Dialog.ShowDialog()
         Diagramme_aktualisieren()
     End Sub
 
 #End Region
 
 #Region "Menü Datenaustausch"
-
-    Private Sub Tab_2_Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_2_Button1.Click
-        Dim Import As New BZ_IMPORT
-        Import.ShowDialog()
-        Diagramme_aktualisieren()
-    End Sub
 
     ''' <summary>Datenimport (Button2) spielt die Sicherung zurück, Datenexport (Button3) legt sie an.</summary>
     Private Sub Tab_2_Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_2_Button2.Click, Tab_2_Button3.Click
@@ -93,14 +104,13 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Kopiert die Datenbankdatei der Verbindung in den Sicherungsordner (Sichern) oder von dort
+    ''' Kopiert die Datenbankdatei der Verbindung (Data Source) in den Sicherungsordner (Sichern) oder von dort
     ''' zurück. Die Verbindung wird vorher geschlossen.
     ''' </summary>
     Public Sub Datenbank_kopieren(ByVal Sichern As Boolean)
-        Dim strQuelle As String = conn.ConnectionString.Substring(conn.ConnectionString.IndexOf("Data Source=") + 12)
-        Dim strDatei As String = strQuelle.Split(";"c)(0).Replace("\"c, IO.Path.DirectorySeparatorChar)
-        Dim strSicherung As String = IO.Path.Combine(Class_Daten.strSicherungsPfad, IO.Path.GetFileName(strDatei))
-        If Not Sichern AndAlso Not IO.File.Exists(strSicherung) Then Throw New IO.FileNotFoundException("In " & Class_Daten.strSicherungsPfad & " liegt keine Datensicherung (" & IO.Path.GetFileName(strDatei) & ").")
+        Dim strDatei As String = conn.DataSource
+        Dim strSicherung As String = IO.Path.Combine(Class_Daten.strSicherungsPfad, "Diabetes.mdb")
+        If Not Sichern AndAlso Not IO.File.Exists(strSicherung) Then Throw New IO.FileNotFoundException("In " & Class_Daten.strSicherungsPfad & " liegt keine Datensicherung (Diabetes.mdb).")
         conn.Close()
         If Sichern Then
             IO.File.Copy(strDatei, strSicherung, True)
@@ -187,11 +197,7 @@ Partial Public Class Form1
         If MessageBox.Show("Soll der Benutzer " & Class_Daten.UserName & " mit allen seinen Daten entfernt werden?", "Benutzer entfernen", MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2) <> Windows.Forms.DialogResult.Yes Then Exit Sub
         Benutzer_entfernen(Class_Daten.UserName)
         ' Ohne Anmeldung eines anderen oder neuen Benutzers endet das Programm.
-        If Not Benutzer_anmelden() Then
-            Me.Close()
-            Exit Sub
-        End If
-        Benutzer_laden()
+        If Benutzer_anmelden() Then Benutzer_laden() Else Me.Close()
     End Sub
 
     ''' <summary>Löscht die Zeilen des Benutzers in jeder Tabelle mit BenutzerLoginName.</summary>
@@ -209,8 +215,7 @@ Partial Public Class Form1
 #Region "Menü Arzt"
 
     Private Sub Tab_4_Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_4_Button1.Click, Tab_4_Button2.Click
-        Dim Termine As New frmTermine
-        Termine.ShowDialog()
+        Call New frmTermine().ShowDialog()
         Class_DB_Connection.Termine_laden()
     End Sub
 
@@ -219,8 +224,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Tab_4_Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_4_Button4.Click
-        Dim EMail As New frmEMail(Arztbericht_Text())
-        EMail.ShowDialog()
+        Call New frmEMail(Arztbericht_Text()).ShowDialog()
     End Sub
 
 #End Region
@@ -228,13 +232,11 @@ Partial Public Class Form1
 #Region "Menü Extras"
 
     Private Sub Tab_5_Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_5_Button1.Click
-        Dim Einstellungen As New frmEinstellungen
-        Einstellungen.ShowDialog()
+        Call New frmEinstellungen().ShowDialog()
     End Sub
 
     Private Sub Tab_5_Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_5_Button2.Click
-        Dim Nährwerte As New frmBE_Tabelle
-        Nährwerte.ShowDialog()
+        Call New frmBE_Tabelle().ShowDialog()
     End Sub
 
     Private Sub Tab_5_Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_5_Button3.Click

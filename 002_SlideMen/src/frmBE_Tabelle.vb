@@ -6,6 +6,7 @@ Public Class frmBE_Tabelle
 
     Public Sub New()
         InitializeComponent()
+        Form1.Dialog_einrichten(Me, Panel1, Button4)
         Lebensmittel_anzeigen()
     End Sub
 
@@ -54,23 +55,6 @@ Public Class frmBE_Tabelle
         Lebensmittel_Dialog(sender Is Button3).ShowDialog()
         frmNeuesLebensmittel.Update_Lebensmittel = False
         Lebensmittel_anzeigen()
-    End Sub
-
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        Me.Close()
-    End Sub
-
-    Private Sub frmBE_Tabelle_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Class_Daten.abrunden(Me, 0, 0, Me.Width, Me.Height, 20)
-        Class_Daten.abrunden(Panel1, 0, 0, Panel1.Width, Panel1.Height, 20)
-    End Sub
-
-    Private Sub KeyPress_prüfen(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        If e.KeyChar = Chr(27) Then Me.Close()
-    End Sub
-
-    Private Sub frmBE_Tabelle_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
-        Class_Daten.Kopfleiste_zeichnen(Me, e)
     End Sub
 
 End Class

@@ -13,6 +13,7 @@ Public Class frmEinstellungen
     ''' <summary>Füllt die Felder mit den geladenen Einstellungen (Class_Daten).</summary>
     Public Sub New()
         InitializeComponent()
+        Form1.Dialog_einrichten(Me, Panel1, Button4)
         Dim Favoriten() As ComboBox = {cboFavorit1, cboFavorit2, cboFavorit3, cboFavorit4, cboFavorit5}
         For i As Integer = 0 To 4
             Favoriten(i).Items.AddRange(Funktionen)
@@ -55,23 +56,6 @@ Public Class frmEinstellungen
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Speichern()
         Me.Close()
-    End Sub
-
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        Me.Close()
-    End Sub
-
-    Private Sub frmEinstellungen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Class_Daten.abrunden(Me, 0, 0, Me.Width, Me.Height, 20)
-        Class_Daten.abrunden(Panel1, 0, 0, Panel1.Width, Panel1.Height, 20)
-    End Sub
-
-    Private Sub KeyPress_prüfen(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        If e.KeyChar = Chr(27) Then Me.Close()
-    End Sub
-
-    Private Sub frmEinstellungen_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
-        Class_Daten.Kopfleiste_zeichnen(Me, e)
     End Sub
 
 End Class

@@ -25,6 +25,7 @@ Public Class frmLaborwerte
 
     Public Sub New(ByVal Sonstiges As Boolean)
         InitializeComponent()
+        Form1.Dialog_einrichten(Me, Panel1, Button4)
         Felder = If(Sonstiges, Sonstige_Felder, Laborfelder)
         If Sonstiges Then Label1.Text = "Sonstiges hinzufügen"
         ReDim txtWerte(Felder.GetLength(0) - 1)
@@ -45,11 +46,6 @@ Public Class frmLaborwerte
         Panel1.Height += Felder.GetLength(0) * 40
         Button2.Top = Panel1.Bottom + 11
         Me.ClientSize = New Size(Me.ClientSize.Width, Button2.Bottom + 16)
-    End Sub
-
-    Private Sub frmLaborwerte_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Class_Daten.abrunden(Me, 0, 0, Me.Width, Me.Height, 20)
-        Class_Daten.abrunden(Panel1, 0, 0, Panel1.Width, Panel1.Height, 20)
     End Sub
 
     ''' <summary>
@@ -92,18 +88,6 @@ Public Class frmLaborwerte
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         If Speichern() Then Me.Close()
-    End Sub
-
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        Me.Close()
-    End Sub
-
-    Private Sub KeyPress_prüfen(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        If e.KeyChar = Chr(27) Then Me.Close()
-    End Sub
-
-    Private Sub frmLaborwerte_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
-        Class_Daten.Kopfleiste_zeichnen(Me, e)
     End Sub
 
 End Class

@@ -7,6 +7,7 @@ Public Class frmTermine
 
     Public Sub New()
         InitializeComponent()
+        Form1.Dialog_einrichten(Me, Panel1, Button4)
         For i As Integer = 0 To Class_Terminüberwachung.strZeitwert.Length - 1
             cboErinnerung.Items.Add(Erinnerung_Text(i))
         Next
@@ -62,29 +63,12 @@ Public Class frmTermine
         Termine_anzeigen()
     End Sub
 
-    Private Sub frmTermine_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Class_Daten.abrunden(Me, 0, 0, Me.Width, Me.Height, 20)
-        Class_Daten.abrunden(Panel1, 0, 0, Panel1.Width, Panel1.Height, 20)
-    End Sub
-
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Termin_hinzufügen()
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Termin_erledigt()
-    End Sub
-
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        Me.Close()
-    End Sub
-
-    Private Sub KeyPress_prüfen(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        If e.KeyChar = Chr(27) Then Me.Close()
-    End Sub
-
-    Private Sub frmTermine_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
-        Class_Daten.Kopfleiste_zeichnen(Me, e)
     End Sub
 
 End Class
