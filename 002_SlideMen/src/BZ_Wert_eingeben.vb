@@ -10,6 +10,8 @@ Public Class BZ_Wert_eingeben
     Dim ds As System.Data.DataSet
     Dim Stundenangabe As String
     Dim Minutenangabe As String
+    ''' <summary>Änderungsmodus: die ID des Eintrags, den das Formular lädt und mit UPDATE speichert; 0 legt einen neuen an.</summary>
+    Public ID_ändern As Integer
 
     Public Sub New()
         ' Dieser Aufruf ist für den Windows Form-Designer erforderlich.
@@ -61,6 +63,7 @@ Public Class BZ_Wert_eingeben
         Me.ComboBox10.SelectedIndex = 20
         'Hintergrundfarbe der txtBzWert-Textbox auf Farbe "gelb" ändern
         Me.txtBzWert.BackColor = Color.Yellow
+        If ID_ändern > 0 Then Eintrag_laden()
         'Fokus auf die txtBzWert-Textbox legen
         Me.txtBzWert.Focus()
     End Sub
@@ -185,6 +188,8 @@ Public Class BZ_Wert_eingeben
                     & "Bemerkung_BE, Besondere_Aktivitäten, Wochenzahl, Tabletten_Dosis, Tabletten_Name, " _
                     & "Tabletten_Dosis_2, Tabletten_Name_2, Temperatur, Tabletten_Dosis_3, Tabletten_Name_3) " _
                     & "VALUES (?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)"
+                ' Im Änderungsmodus dieselben Spalten als "Spalte = ?" und zuletzt die ID.
+                If ID_ändern > 0 Then sql_series = "UPDATE Diabetes_Werte_Tabelle SET " & Split(Split(sql_series, "(")(1), ")")(0).Replace(",", " = ?,") & " = ? WHERE ID = ?"
                 Dim SeriesCommand As New System.Data.OleDb.OleDbCommand(sql_series, Form1.Mainform.conn)
                 'OleDbCommand-Parameter erstellen und diskrete Namen verwenden.
                 SeriesCommand.Parameters.Add("@p0", OleDbType.VarChar, 50, "BenutzerLoginName").Value = Class_Daten.UserName
@@ -243,6 +248,7 @@ Public Class BZ_Wert_eingeben
                 'Feld 3-Tablettendosis
                 SeriesCommand.Parameters.Add("@p19", OleDbType.Double, 18, "Tabletten_Dosis_3").Value = Format(CType(str_TablettenDosis3, Decimal), "####0.0")
                 SeriesCommand.Parameters.Add("@p20", OleDbType.VarChar, 50, "Tabletten_Name_3").Value = Class_Labels_erstellen.lbl_Medikamente_Information(5).Text
+                If ID_ändern > 0 Then SeriesCommand.Parameters.Add(New OleDbParameter("@ID", ID_ändern))
                 ' Form1.Mainform.conn is shared with the main form. It is opened here only if
                 ' closed, and the close further down runs even if it was already open before this
                 ' call.
@@ -271,6 +277,7 @@ Public Class BZ_Wert_eingeben
                 ' pause may still be queued.
                 Application.DoEvents()
                 If Form1.Mainform.conn.State = ConnectionState.Open Then Form1.Mainform.conn.Close()
+                If ID_ändern > 0 Then Me.Close()
             End If
             'Fokus auf die txtBzWert-Textbox legen
             txtBzWert.Focus()
@@ -284,6 +291,30 @@ Public Class BZ_Wert_eingeben
             MessageBox.Show(ex.ToString)
             Me.Close()
         End Try
+    End Sub
+
+    ''' <summary>Änderungsmodus: füllt die Felder aus dem Eintrag ID_ändern.</summary>
+    Private Sub Eintrag_laden()
+        Dim Befehl As New OleDbCommand("Select * from Diabetes_Werte_Tabelle where ID = ?", Form1.Mainform.conn)
+        Befehl.Parameters.AddWithValue("@ID", ID_ändern)
+        Dim dsEintrag As New DataSet
+        Dim daEintrag As New OleDbDataAdapter(Befehl)
+        daEintrag.Fill(dsEintrag)
+        Dim Eintrag As DataRow = dsEintrag.Tables(0).Rows(0)
+        Label24.Text = "Tagebucheintrag ändern"
+        DateTimePicker1.Value = Eintrag("Datum")
+        ComboBox6.Text = Mid(Eintrag("Uhrzeit"), 1, 2)
+        ComboBox7.Text = Mid(Eintrag("Uhrzeit"), 4, 2)
+        txtBzWert.Text = If(Eintrag("Blutzucker") > 0, CStr(Class_Daten.Maßeinheit_prüfen(Eintrag("Blutzucker"))), "")
+        Dim Felder() As ComboBox = {ComboBox2, ComboBox3, ComboBox4, ComboBox5, ComboBox8, ComboBox9, ComboBox11}
+        Dim Spalten() As String = {"IE_1", "IE_2", "IE_3", "BE", "Tabletten_Dosis", "Tabletten_Dosis_2", "Tabletten_Dosis_3"}
+        For i As Integer = 0 To 6
+            Dim Wert As Object = Eintrag(Spalten(i))
+            Felder(i).Text = If(IsDBNull(Wert) OrElse CDbl(Wert) = 0, "", CStr(CDbl(Wert)))
+        Next
+        txtBemerkung_BE.Text = Eintrag("Bemerkung_BE") & ""
+        ComboBox1.Text = Eintrag("Besondere_Aktivitäten") & ""
+        If Eintrag("Temperatur") & "" <> "" Then ComboBox10.Text = Eintrag("Temperatur")
     End Sub
 
     Private Sub txtBzWert_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtBzWert.KeyPress

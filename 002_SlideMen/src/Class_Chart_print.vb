@@ -4,17 +4,12 @@ Imports System.Runtime.InteropServices
 Public Class Class_Chart_print
     Private memImage As Image
 
-    Const SRCCOPY As Integer = 13369376
     Public Shared formImage As Bitmap
     Public Shared Landscape_print As Boolean
-    Private Declare Function BitBlt Lib "gdi32.dll" (ByVal hdcDest As IntPtr, ByVal x As Integer, _
-       ByVal y As Integer, ByVal Width As Integer, ByVal Height As Integer, _
-       ByVal hdcSrc As IntPtr, ByVal xSrc As Integer, ByVal ySrc As Integer, _
-       ByVal dwRop As Integer) As Boolean
 
     ''' <summary>
-    ''' ChartName is late-bound, so any control with CreateGraphics, Width, Height and
-    ''' ClientRectangle is accepted.
+    ''' ChartName is late-bound, so any control with CreateGraphics, Width, Height,
+    ''' ClientRectangle and DrawToBitmap is accepted.
     ''' </summary>
     Public Shared Sub PrintForm(ByVal ChartName)
         Dim doc As New PrintDocument()
@@ -26,17 +21,8 @@ Public Class Class_Chart_print
             ' The snapshot goes into the shared formImage, because the PrintPage handler reads it
             ' from there. It must be set before Print is called.
             formImage = New Bitmap(ChartName.Width, ChartName.Height, gr)
-            Dim gr2 As Graphics = Graphics.FromImage(formImage)
-            Dim dc1 As IntPtr = gr.GetHdc
-            Dim dc2 As IntPtr = gr2.GetHdc
-            BitBlt(dc2, 0, 0, ChartName.ClientRectangle.Width, ChartName.ClientRectangle.Height, dc1, _
-                            ChartName.ClientRectangle.X, ChartName.ClientRectangle.Y, SRCCOPY)
-            ' Each device context must be released before its Graphics object is disposed or used
-            ' again.
-            gr.ReleaseHdc(dc1)
+            ChartName.DrawToBitmap(formImage, ChartName.ClientRectangle)
             gr.Dispose()
-            gr2.ReleaseHdc(dc2)
-            gr2.Dispose()
 
             doc.DocumentName = "SugarBook3-Diagramm"
             ' The orientation has to be set before Print, because the page settings are read when

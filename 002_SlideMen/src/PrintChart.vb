@@ -5,10 +5,6 @@ Imports SoftwareFX.ChartFX.Lite
 Public Class PrintChart
     Inherits System.Windows.Forms.Form
     Private memImage As Image
-    ''' <summary>
-    ''' This is the GDI raster operation that copies source pixels unchanged.
-    ''' </summary>
-    Private Const SRCCOPY As Int32 = &HCC0020
     Private formImage As Bitmap
 
     ''' <summary>
@@ -30,7 +26,7 @@ Public Class PrintChart
     End Sub
 
     Private Sub PrintChart_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' The form must be visible and painted before its pixels can be copied for printing.
+        ' The form is shown and painted before its controls are drawn into the print image.
         Me.Show()
         Me.Refresh()
 
@@ -201,7 +197,7 @@ Public Class PrintChart
 
             End If
 
-            ' The page is copied from the screen, so every control must be painted before the
+            ' The page is drawn from the form's controls, so every control must be painted before the
             ' capture.
             Me.Label17.Visible = True
             Me.Label17.Refresh()
@@ -219,29 +215,16 @@ Public Class PrintChart
     Public Sub PrintForm()
 
         Dim g As Graphics
-        Dim newg As Graphics
-        Dim h As IntPtr
-        Dim newh As IntPtr
 
         Try
 
             g = Me.CreateGraphics()
             formImage = New Bitmap(Me.Width, Me.Height, g)
 
-            newg = Graphics.FromImage(formImage)
-
-            h = g.GetHdc
-            newh = newg.GetHdc
-
             ' The form has no border, so its client area matches the full bitmap size.
-            BitBlt(newh, 0, 0, Me.ClientRectangle.Width, Me.ClientRectangle.Height, h, Me.ClientRectangle.X, Me.ClientRectangle.Y, SRCCOPY)
-            ' Each device context is released before its Graphics object is disposed.
-            g.ReleaseHdc(h)
+            Me.DrawToBitmap(formImage, Me.ClientRectangle)
 
             g.Dispose()
-
-            newg.ReleaseHdc(newh)
-            newg.Dispose()
 
             Dim pdiag As New PrintDialog
             pdiag.Document = PrintDocument1
@@ -268,5 +251,4 @@ Public Class PrintChart
         e.Graphics.DrawImage(formImage, 20, 20)
         Me.Close()
     End Sub
-    Private Declare Function BitBlt Lib "gdi32.dll" (ByVal hdcDest As IntPtr, ByVal x As Integer, ByVal y As Integer, ByVal Width As Integer, ByVal Height As Integer, ByVal hdcSrc As IntPtr, ByVal xSrc As Integer, ByVal ySrc As Integer, ByVal dwRop As Integer) As Boolean
 End Class

@@ -1,13 +1,12 @@
 Public Class Class_Terminüberwachung
 
-    Declare Function PlayWav Lib "winmm.dll" Alias "sndPlaySoundA" (ByVal lpszName As String, ByVal dwFlags As Integer) As Integer
-
     Public Shared Sub Sound_abspielen()
         Dim ret As Integer
 
         If IO.File.Exists("c:\windows\media\notify.wav") Then
-            ' Flag 1 is SND_ASYNC, so the call returns without waiting for playback.
-            ret = PlayWav("c:\windows\media\notify.wav", 1)
+            ' Play returns without waiting for playback.
+            Dim Klang As New Media.SoundPlayer("c:\windows\media\notify.wav")
+            Klang.Play()
         End If
 
     End Sub

@@ -2,6 +2,8 @@ Imports System.Data.OleDb
 Public Class frmDatensatz_löschen
     Inherits System.Windows.Forms.Form
     Public strDatum_löschen As Date
+    ''' <summary>True: ein Klick öffnet den Eintrag in BZ_Wert_eingeben zum Ändern statt ihn zu löschen.</summary>
+    Public Ändern As Boolean
     Dim cmd As OleDbCommand
     Dim da As OleDbDataAdapter
     Dim ds As DataSet
@@ -9,6 +11,7 @@ Public Class frmDatensatz_löschen
     Private Sub frmDatensatz_löschen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Class_Daten.abrunden(Me, 0, 0, Me.Width, Me.Height, 20)
         Class_Daten.abrunden(Panel1, 0, 0, Panel1.Width, Panel1.Height, 20)
+        If Ändern Then Label1.Text = "Tagebucheintrag ändern"
         Button_laden_und_erstellen()
     End Sub
     Private Sub KeyPress_prüfen(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
@@ -81,6 +84,15 @@ Public Class frmDatensatz_löschen
     End Sub
     Dim Id_löschen As String
     Private Sub Button_click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If Ändern Then
+            Dim Eingabe As New BZ_Wert_eingeben
+            Eingabe.ID_ändern = CInt(CType(sender, Button).Name)
+            Eingabe.ShowDialog()
+            Eingabe.Dispose()
+            Me.Panel1.Controls.Clear()
+            Button_laden_und_erstellen()
+            Exit Sub
+        End If
         ' Every number from the lowest to the highest ID is tried until one matches the button's
         ' name, so the loop length follows the ID range, not the row count.
         For j = mincount To maxcount
