@@ -243,8 +243,10 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>Die Kacheln der Übersicht öffnen Tages-, Wochen-, Monats- und Halbjahresprofil.</summary>
-    Private Sub Panel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Panel1.Click, Panel2.Click, Panel3.Click, Panel4.Click
-        TabControl1.SelectedIndex = Array.IndexOf(New Panel() {Panel1, Panel2, Panel3, Panel4}, sender) + 1
+    Private Sub Panel1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Panel1.Click, Panel2.Click, Panel3.Click, Panel4.Click, Label1.Click, Label2.Click, Label3.Click, Label4.Click
+        Dim Kachel As Control = CType(sender, Control)
+        If TypeOf Kachel Is Label Then Kachel = Kachel.Parent
+        TabControl1.SelectedIndex = Array.IndexOf(New Panel() {Panel1, Panel2, Panel3, Panel4}, Kachel) + 1
     End Sub
 
     ''' <summary>Die Info-Symbole neben den Laborwerten zeigen die Erklärung in der Reihenfolge der Überschriften.</summary>
@@ -257,8 +259,11 @@ Partial Public Class Form1
         Infos(i).BringToFront()
     End Sub
 
-    Private Sub Panel_Info_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Panel_HBA1C_Info.Click, Panel_Fructosamin_Info.Click, Panel_Cholesterin_Info.Click, Panel_Eiweiß_im_Urin_Info.Click, Panel_Augenhintergrund_Info.Click, Panel_Blutdruck_Info.Click
-        CType(sender, Panel).Visible = False
+    Private Sub Panel_Info_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Panel_HBA1C_Info.Click, Panel_Fructosamin_Info.Click, Panel_Cholesterin_Info.Click, Panel_Eiweiß_im_Urin_Info.Click, Panel_Augenhintergrund_Info.Click, Panel_Blutdruck_Info.Click, _
+                                                                                                Label8.Click, Label9.Click, Label10.Click, Label11.Click, Label12.Click, Label13.Click
+        Dim Info As Control = CType(sender, Control)
+        If TypeOf Info Is Label Then Info = Info.Parent
+        Info.Visible = False
     End Sub
 
     Private Sub PictureBox4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox4.Click, PictureBox5.Click, PictureBox6.Click, PictureBox21.Click
@@ -323,11 +328,11 @@ Partial Public Class Form1
         End If
         graphic = Graphics.FromImage(Image_Laufschrift)
         graphic.Clear(PictureBoxNewsticker.BackColor)
-        douX = CInt(graphic.MeasureString(strLauftext, Schriftart).Width)
+        douX = CInt(graphic.MeasureString(strLauftext & "", Schriftart).Width)
         intPosition -= 2
         If intPosition < -douX Or intPosition > Image_Laufschrift.Width Then intPosition = Image_Laufschrift.Width
         Position = New Point(intPosition, (Image_Laufschrift.Height - Schriftart.Height) \ 2)
-        graphic.DrawString(strLauftext, Schriftart, Brush, Position)
+        graphic.DrawString(strLauftext & "", Schriftart, Brush, Position)
         graphic.Dispose()
         PictureBoxNewsticker.Image = Image_Laufschrift
         PictureBoxNewsticker.Invalidate()

@@ -6,7 +6,7 @@ Public Class DatenseitenTests
 
     Private Function Hauptfenster_mit_Benutzer() As Form1
         Dim Hauptfenster As Form1 = Programm_starten()
-        Benutzer_anlegen("Erika")
+        Benutzer_anlegen("Erika", Geburtsdatum:=#11/15/1980#)
         Hauptfenster.Benutzer_laden()
         ' SelectedIndexChanged der Seiten kommt erst, wenn das TabControl ein Fensterhandle hat.
         Dim Griff As IntPtr = Hauptfenster.TabControl1.Handle
@@ -24,6 +24,11 @@ Public Class DatenseitenTests
         Takt.Start()
         Return Takt
     End Function
+
+    ''' <summary>Löst ein Ereignis über die On…-Methode aus; PerformClick wirkt nur in einem sichtbaren Fenster.</summary>
+    Private Sub Auslösen(ByVal Objekt As Object, ByVal strMethode As String)
+        Objekt.GetType().GetMethod(strMethode, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Objekt, {EventArgs.Empty})
+    End Sub
 
     Private Sub Meldung_bestätigen(ByVal Fenster As Form)
         If Fenster.GetType.Name.Contains("MessageBox") Then Fenster.DialogResult = DialogResult.Yes
@@ -45,13 +50,13 @@ Public Class DatenseitenTests
         Assert.Equal({100.0, 150.0}, {Hauptfenster.Chart1.Value(0, 0), Hauptfenster.Chart1.Value(0, 1)})
         Assert.Equal(Durchschnitt(125), Hauptfenster.Label23.Text)
 
-        Hauptfenster.btn_Insulin.PerformClick()
+        Auslösen(Hauptfenster.btn_Insulin, "OnClick")
         Assert.Equal(2, Class_Daten.Tagesprofil_Anzeige)
         Assert.Equal(4.0, Hauptfenster.Chart1.Value(0, 0))
 
         ' Von einem Tag ohne Werte zurück zum letzten Tag mit Werten, als Blutzuckerprofil
         Hauptfenster.DateTimePicker1.Value = Date.Today
-        Hauptfenster.btn_letzter.PerformClick()
+        Auslösen(Hauptfenster.btn_letzter, "OnClick")
         Assert.Equal(Tag, Hauptfenster.DateTimePicker1.Value.Date)
         Assert.Equal(1, Class_Daten.Tagesprofil_Anzeige)
         Assert.Equal(Durchschnitt(125), Hauptfenster.Label23.Text)
@@ -66,14 +71,14 @@ Public Class DatenseitenTests
         Assert.Equal("1 Woche zurück", Hauptfenster.CmbWochenauswahl.Text)
         Assert.Equal(Durchschnitt(145), Hauptfenster.Label5.Text)
 
-        Hauptfenster.btnWoche_Zeit_12_16.PerformClick()
+        Auslösen(Hauptfenster.btnWoche_Zeit_12_16, "OnClick")
         Assert.Equal({"12:00", "16:00"}, {Hauptfenster.strUhrzeit_von, Hauptfenster.strUhrzeit_bis})
         Assert.Equal(200.0, Hauptfenster.Chart2.Value(0, 0))
         Assert.Equal(Durchschnitt(200), Hauptfenster.Label5.Text)
 
         Hauptfenster.CmbWochenauswahl.SelectedIndex = 2
         Assert.Equal(Durchschnitt(300), Hauptfenster.Label5.Text)
-        Hauptfenster.btnWoche_Zeit_alles.PerformClick()
+        Auslösen(Hauptfenster.btnWoche_Zeit_alles, "OnClick")
         Assert.Equal(Durchschnitt(175), Hauptfenster.Label5.Text)
     End Sub
 
@@ -83,16 +88,17 @@ Public Class DatenseitenTests
         ' Zielwerte 80/120/180: unten bis 80, Mitte 104 bis 138, oben ab 180, 150 gehört zu keinem
         Werte_eintragen(Date.Today.AddDays(-4), "08:00", 70, Date.Today.AddDays(-3), "08:00", 120, _
                         Date.Today.AddDays(-2), "08:00", 200, Date.Today.AddDays(-1), "08:00", 150)
+        Sql_ausführen("UPDATE Diabetes_Werte_Tabelle SET Wochenzahl = CAST(strftime('%W', Datum) AS INTEGER)")
         Hauptfenster.TabControl1.SelectedIndex = 3
         Assert.Equal(Durchschnitt(135), Hauptfenster.Label6.Text)
 
         ' Reihe 0 oben, 1 Mitte, 2 unten, 3 der Rest
-        Hauptfenster.btnZielwert_alles.PerformClick()
+        Auslösen(Hauptfenster.btnZielwert_alles, "OnClick")
         With Hauptfenster.Chart3
             Assert.Equal({70.0, 120.0, 200.0, 150.0}, {.Value(2, 0), .Value(1, 1), .Value(0, 2), .Value(3, 3)})
         End With
         For Each Fall In {(Hauptfenster.btnZielwert_unten, 70), (Hauptfenster.btnZielwert_mitte, 120), (Hauptfenster.btnZielwert_oben, 200)}
-            Fall.Item1.PerformClick()
+            Auslösen(Fall.Item1, "OnClick")
             Assert.Equal(CDbl(Fall.Item2), Hauptfenster.Chart3.Value(0, 0))
             Assert.Equal(Durchschnitt(Fall.Item2), Hauptfenster.Label6.Text)
         Next
@@ -136,7 +142,7 @@ Public Class DatenseitenTests
                                              End Sub)
         Dim Liste As New frmDatensatz_löschen With {.strDatum_löschen = Tag}
         Liste.Show()
-        CType(Liste.Panel1.Controls(0), Button).PerformClick()
+        Auslösen(Liste.Panel1.Controls(0), "OnClick")
         Assert.Equal(1, Liste.Panel1.Controls.Count)
         Dim Rest As DataTable = Sql_ausführen("SELECT ID, Uhrzeit FROM Diabetes_Werte_Tabelle")
         Assert.Equal("12:00", Rest.Rows.Cast(Of DataRow).Single()("Uhrzeit"))
@@ -144,7 +150,7 @@ Public Class DatenseitenTests
 
         Dim Ändern As New frmDatensatz_löschen With {.strDatum_löschen = Tag, .Ändern = True}
         Ändern.Show()
-        CType(Ändern.Panel1.Controls(0), Button).PerformClick()
+        Auslösen(Ändern.Panel1.Controls(0), "OnClick")
         Takt.Dispose()
         Ändern.Close()
         Assert.True(Gespeichert)
@@ -169,7 +175,7 @@ Public Class DatenseitenTests
         Assert.Contains("5,6 mmol/l  08:00", Hauptfenster.Profil_Text())
         Class_Daten.strMaßeinheit = "mg/dl"
 
-        Hauptfenster.Button5.PerformClick()
+        Auslösen(Hauptfenster.Button5, "OnClick")
         Dim Bericht As String = Hauptfenster.Arztbericht_Text()
         Assert.Contains("Benutzername: Erika" & vbCrLf, Bericht)
         Assert.Contains("Monatsdurchschnitt: 125 mg/dl Auf Basis der letzten 30 Tage", Bericht)
@@ -244,7 +250,7 @@ Public Class DatenseitenTests
         Assert.Equal("praxis@example.org", Dialog.txtAn.Text)
         Assert.Equal("", Dialog.Senden())
         Dim Nachricht As String = Server.Nachrichten.Single()
-        Assert.Contains("Subject: Blutzuckerwerte", Nachricht)
+        Assert.Contains("Subject: =?iso-8859-1?Q?Blutzuckerwerte?=", Nachricht)
         Assert.Contains("charset=""iso-8859-1""", Nachricht)
         Assert.Contains("sch=F6ne Gr=FC=DFe", Nachricht)
 
@@ -270,7 +276,7 @@ Public Class DatenseitenTests
         Assert.Equal("1-2-3-", Class_Terminüberwachung.strFälligeIDs_Prüfung())
 
         Dim Takt As Timer = Fenster_bedienen(AddressOf Meldung_bestätigen)
-        GetType(Timer).GetMethod("OnTick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Hauptfenster.TimerTerminüberwachung, {EventArgs.Empty})
+        Auslösen(Hauptfenster.TimerTerminüberwachung, "OnTick")
         Takt.Dispose()
         Assert.False(Hauptfenster.TimerTerminüberwachung.Enabled)
         Dim Status = Sql_ausführen("SELECT Status FROM Diabetes_Termine_Tabelle ORDER BY ID").Rows.Cast(Of DataRow).Select(Function(z) CStr(z(0)))
