@@ -1143,7 +1143,7 @@ Partial Class Form1
         Me.Label23.Name = "Label23"
         Me.Label23.Size = New System.Drawing.Size(248, 20)
         Me.Label23.TabIndex = 0
-        Me.Label23.Text = "Durchschnittswert :"
+        Me.Label23.Visible = False
         '
         'Btn_TagesChart_ausdrucken
         '
@@ -1314,7 +1314,7 @@ Partial Class Form1
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(248, 20)
         Me.Label5.TabIndex = 0
-        Me.Label5.Text = "Durchschnittswert :"
+        Me.Label5.Visible = False
         '
         'Btn_WochenChart_ausdrucken
         '
@@ -1430,7 +1430,7 @@ Partial Class Form1
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(248, 20)
         Me.Label6.TabIndex = 0
-        Me.Label6.Text = "Durchschnittswert :"
+        Me.Label6.Visible = False
         '
         'Btn_MonatsChart_ausdrucken
         '
@@ -1499,7 +1499,7 @@ Partial Class Form1
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(248, 20)
         Me.Label7.TabIndex = 0
-        Me.Label7.Text = "Durchschnittswert :"
+        Me.Label7.Visible = False
         '
         'Btn_GesamtChart_ausdrucken
         '
