@@ -16,7 +16,7 @@ Public Class frmBenutzer_wechseln
         For Each Zeile As DataRow In dtBenutzer.Rows
             cmbBenutzer.Items.Add(Zeile("BenutzerLoginName"))
         Next
-        cmbBenutzer.SelectedIndex = Math.Max(0, cmbBenutzer.Items.IndexOf(Class_Daten.UserName))
+        cmbBenutzer.SelectedIndex = Math.Max(0, cmbBenutzer.Items.IndexOf(Class_Daten.UserName & ""))
     End Sub
 
     ''' <summary>True, wenn das eingegebene Passwort zum gespeicherten Hash passt oder keins gespeichert ist.</summary>

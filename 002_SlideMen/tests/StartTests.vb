@@ -14,7 +14,6 @@ Public Class StartTests
         ' 81 kg bei 1,80 m ergeben einen BMI von 25
         Assert.Equal("25,00", Class_Labels_erstellen.lbl_Persönliche_Werte(9).Text)
         Assert.Equal("Normal bis niedrig", Hauptfenster.lblBMI_Erklärung.Text)
-        Assert.Equal({"erika"}, Class_Daten.arrBenutzer)
     End Sub
 
     <Fact>

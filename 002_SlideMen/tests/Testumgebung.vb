@@ -30,8 +30,8 @@ Public Module Testumgebung
         NeuerBenutzer.txtNachname.Text = "Muster"
         NeuerBenutzer.txtpasswort_1.Text = Passwort
         NeuerBenutzer.txtpasswort_2.Text = Passwort
-        NeuerBenutzer.ComboBox3.Text = Geburtsdatum.Day.ToString
-        NeuerBenutzer.ComboBox4.Text = Geburtsdatum.Month.ToString
+        NeuerBenutzer.ComboBox3.Text = Geburtsdatum.ToString("dd")
+        NeuerBenutzer.ComboBox4.Text = Geburtsdatum.ToString("MM")
         NeuerBenutzer.ComboBox5.Text = Geburtsdatum.Year.ToString
         NeuerBenutzer.ComboBoxGroesse.Text = Groesse
         NeuerBenutzer.ComboBoxGewicht.Text = Gewicht
