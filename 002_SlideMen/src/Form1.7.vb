@@ -92,6 +92,8 @@ Partial Public Class Form1
 
     Private Sub Btn_Chart_ausdrucken_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_TagesChart_ausdrucken.Click, Btn_WochenChart_ausdrucken.Click, Btn_MonatsChart_ausdrucken.Click, Btn_GesamtChart_ausdrucken.Click
         Dim i As Integer = Array.IndexOf(New Button() {Btn_TagesChart_ausdrucken, Btn_WochenChart_ausdrucken, Btn_MonatsChart_ausdrucken, Btn_GesamtChart_ausdrucken}, sender)
+        ' Die Profildiagramme sind breiter als eine Seite im Hochformat.
+        Class_Chart_print.Landscape_print = True
         Class_Chart_print.PrintForm(New Chart() {Chart1, Chart2, Chart3, Chart4}(i))
     End Sub
 
@@ -101,7 +103,7 @@ Partial Public Class Form1
 
     Private Sub Tabelle_senden_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_WochenChart_Textformat.Click, Button3.Click, Button7.Click
         Dim EMail As New frmEMail(Profil_Text())
-        EMail.ShowDialog()
+        EMail.ShowDialog(Me)
         EMail.Dispose()
     End Sub
 
@@ -161,14 +163,15 @@ Partial Public Class Form1
         Next
         Dim Text As New System.Text.StringBuilder(strTitel & vbCrLf & vbCrLf)
         For Each Felder As String() In Zeilen
+            Dim Zeile As String = ""
             For s As Integer = 0 To Felder.Length - 1
                 Dim Breite As Integer = 0
                 For Each Andere As String() In Zeilen
                     Breite = Math.Max(Breite, Andere(s).Length)
                 Next
-                Text.Append(Felder(s).PadRight(Breite + 2))
+                Zeile &= Felder(s).PadRight(Breite + 2)
             Next
-            Text.Append(vbCrLf)
+            Text.Append(Zeile.TrimEnd() & vbCrLf)
         Next
         Return Text.ToString
     End Function
@@ -234,7 +237,7 @@ Partial Public Class Form1
         Dim Einträge As New frmDatensatz_löschen
         Einträge.strDatum_löschen = DateTimePicker1.Value.Date
         Einträge.Ändern = sender Is Button2
-        Einträge.ShowDialog()
+        Einträge.ShowDialog(Me)
         Einträge.Dispose()
     End Sub
 

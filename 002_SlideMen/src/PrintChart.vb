@@ -222,7 +222,7 @@ Public Class PrintChart
             formImage = New Bitmap(Me.Width, Me.Height, g)
 
             ' The form has no border, so its client area matches the full bitmap size.
-            Me.DrawToBitmap(formImage, Me.ClientRectangle)
+            Zeichnen(Me, Me.ClientRectangle)
 
             g.Dispose()
 
@@ -246,6 +246,18 @@ Public Class PrintChart
 
 
     End Sub
+    ''' <summary>
+    ''' Draws a control and, front ones last, its visible children into formImage; DrawToBitmap
+    ''' alone leaves the children out under Mono.
+    ''' </summary>
+    Private Sub Zeichnen(ByVal Element As Control, ByVal Bereich As Rectangle)
+        Element.DrawToBitmap(formImage, Bereich)
+        For i As Integer = Element.Controls.Count - 1 To 0 Step -1
+            Dim Kind As Control = Element.Controls(i)
+            If Kind.Visible Then Zeichnen(Kind, New Rectangle(Bereich.X + Kind.Left, Bereich.Y + Kind.Top, Kind.Width, Kind.Height))
+        Next
+    End Sub
+
     Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         ' The image is drawn 20 pixels in from the page origin. Only one page is printed.
         e.Graphics.DrawImage(formImage, 20, 20)

@@ -6,7 +6,7 @@ Public Class DatenseitenTests
 
     Private Function Hauptfenster_mit_Benutzer() As Form1
         Dim Hauptfenster As Form1 = Programm_starten()
-        Benutzer_anlegen("Erika", Geburtsdatum:=#11/15/1980#)
+        Benutzer_anlegen("Erika")
         Hauptfenster.Benutzer_laden()
         ' SelectedIndexChanged der Seiten kommt erst, wenn das TabControl ein Fensterhandle hat.
         Dim Griff As IntPtr = Hauptfenster.TabControl1.Handle
