@@ -36,7 +36,6 @@ tmpW = .PaperSize.Width - .Margins.Left - .Margins.Right
 
  With PrintDocument1.DefaultPageSettings
 
-   tmpH = 2970
 tmpW = 600
 
 
@@ -47,7 +46,7 @@ tmpW = 600
 
     ‘Aus 90°-Seiten umkehren:
     If PrintDocument1.DefaultPageSettings.Landscape = True Then
-      ' Landscape swaps the sizes, e.g. 2970 × 600 becomes 600 × 2970.
+      ' Landscape swaps the height and the width.
       i = tmpH
      tmpH = tmpW
      tmpW = i

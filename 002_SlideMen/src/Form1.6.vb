@@ -37,6 +37,7 @@ Partial Public Class Form1
         strUhrzeit_von = "00:00"
         strUhrzeit_bis = "23:59"
         Class_Daten.TabPageWert = TabControl1.SelectedIndex + 1
+        Halbjahre_eintragen()
     End Sub
 
     ''' <summary>
@@ -129,6 +130,7 @@ Partial Public Class Form1
         Class_DB_Connection.Gesamtprofile_laden()
         Class_DB_Connection.Durchschnittswerte()
         Class_DB_Connection.Termine_laden()
+        Lauftext_erstellen()
     End Sub
 
     Public Sub Mainform_ausblenden()

@@ -111,7 +111,6 @@ Public Class DatenseitenTests
         Sql_ausführen("INSERT INTO Diabetes_Werte_Tabelle (BenutzerLoginName, Datum, Uhrzeit, Blutzucker, Wochenzahl) VALUES " & _
                       "('Erika', ?, '08:00', 100, 7), ('Erika', ?, '08:00', 140, 7), ('Erika', ?, '08:00', 200, 19), ('Erika', ?, '08:00', 90, 31)", _
                       Jahr & "-02-15", Jahr & "-02-16", Jahr & "-05-10", Jahr & "-08-05")
-        Hauptfenster.Halbjahre_eintragen()
         Assert.Equal(22, Hauptfenster.CmbGesamtauswahl.Items.Count)
         Hauptfenster.TabControl1.SelectedIndex = 4
 
