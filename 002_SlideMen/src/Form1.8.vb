@@ -73,7 +73,7 @@ Partial Public Class Form1
         Else
             Dialog = New frmLaborwerte(sender Is Tab_1_Button3)
         End If
-        Dialog.ShowDialog()
+        Dialog.ShowDialog(Me)
         Diagramme_aktualisieren()
     End Sub
 
@@ -186,7 +186,7 @@ Partial Public Class Form1
         frmNeuerBenutzer.Benutzer_bearbeiten = True
         Try
             Dim Bearbeiten As New frmNeuerBenutzer
-            Bearbeiten.ShowDialog()
+            Bearbeiten.ShowDialog(Me)
         Finally
             frmNeuerBenutzer.Benutzer_bearbeiten = False
         End Try
@@ -215,7 +215,7 @@ Partial Public Class Form1
 #Region "Menü Arzt"
 
     Private Sub Tab_4_Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_4_Button1.Click, Tab_4_Button2.Click
-        Call New frmTermine().ShowDialog()
+        Call New frmTermine().ShowDialog(Me)
         Class_DB_Connection.Termine_laden()
     End Sub
 
@@ -224,7 +224,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Tab_4_Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_4_Button4.Click
-        Call New frmEMail(Arztbericht_Text()).ShowDialog()
+        Call New frmEMail(Arztbericht_Text()).ShowDialog(Me)
     End Sub
 
 #End Region
@@ -232,11 +232,11 @@ Partial Public Class Form1
 #Region "Menü Extras"
 
     Private Sub Tab_5_Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_5_Button1.Click
-        Call New frmEinstellungen().ShowDialog()
+        Call New frmEinstellungen().ShowDialog(Me)
     End Sub
 
     Private Sub Tab_5_Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_5_Button2.Click
-        Call New frmBE_Tabelle().ShowDialog()
+        Call New frmBE_Tabelle().ShowDialog(Me)
     End Sub
 
     Private Sub Tab_5_Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_5_Button3.Click
@@ -250,7 +250,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Tab_5_Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_5_Button4.Click
-        MessageBox.Show(Application.ProductName & " " & Application.ProductVersion & vbCrLf & vbCrLf & _
+        MessageBox.Show(Application.ProductName & " " & Application.ProductVersion.Split("+"c)(0) & vbCrLf & vbCrLf & _
                         "Ein Tagebuch für Blutzucker, Insulin, BE und Laborwerte." & vbCrLf & _
                         "Angemeldet: " & Class_Daten.UserName, "Info", MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub

@@ -12,7 +12,10 @@ Public Class frmBE_Tabelle
 
     Public Sub Lebensmittel_anzeigen()
         dgvNährwerte.DataSource = Form1.Mainform.Tabelle_lesen("Select ID, Produkt, Hersteller, Produktart, Kohlenhydrate, Fett, Eiweiß, kcal, kj from Diabetes_Nährwerttabelle order by Produkt")
-        If dgvNährwerte.Columns.Contains("ID") Then dgvNährwerte.Columns("ID").Visible = False
+    End Sub
+
+    Private Sub dgvNährwerte_DataBindingComplete(ByVal sender As Object, ByVal e As DataGridViewBindingCompleteEventArgs) Handles dgvNährwerte.DataBindingComplete
+        dgvNährwerte.Columns("ID").Visible = False
     End Sub
 
     Private Function Auswahl() As DataRowView
@@ -52,7 +55,7 @@ Public Class frmBE_Tabelle
             MessageBox.Show("Bitte wählen Sie zuerst ein Lebensmittel aus.", "Kein Lebensmittel gewählt", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
         End If
-        Lebensmittel_Dialog(sender Is Button3).ShowDialog()
+        Lebensmittel_Dialog(sender Is Button3).ShowDialog(Me)
         frmNeuesLebensmittel.Update_Lebensmittel = False
         Lebensmittel_anzeigen()
     End Sub

@@ -32,9 +32,13 @@ Public Class frmTermine
             Zeile("Erinnerung") = Erinnerung_Text(CInt(Zeile("Stufe")))
         Next
         dgvTermine.DataSource = dtTermine
-        For Each Spalte As String In New String() {"ID", "Stufe"}
-            If dgvTermine.Columns.Contains(Spalte) Then dgvTermine.Columns(Spalte).Visible = False
-        Next
+    End Sub
+
+    ''' <summary>Die Spalten entstehen erst mit der Bindung: ID und Stufe ausblenden, Datum ohne Uhrzeit.</summary>
+    Private Sub dgvTermine_DataBindingComplete(ByVal sender As Object, ByVal e As DataGridViewBindingCompleteEventArgs) Handles dgvTermine.DataBindingComplete
+        dgvTermine.Columns("ID").Visible = False
+        dgvTermine.Columns("Stufe").Visible = False
+        dgvTermine.Columns("Datum").DefaultCellStyle.Format = "dd.MM.yyyy"
     End Sub
 
     ''' <summary>Fügt den Termin aus der Eingabezeile ein; ohne Bezeichnung gelb markiert und False.</summary>
