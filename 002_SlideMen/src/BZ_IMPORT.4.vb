@@ -145,6 +145,7 @@ Sub Datenimport_AccuChekMobile(ByVal strDateiPfad As String)
        ReDim EndBZWert(strTestDaten.Length - 1)
        ReDim EndUhrzeit(strTestDaten.Length - 1)
        ReDim EndAktivitäten(strTestDaten.Length - 1)
+       ReDim EndTemperatur(strTestDaten.Length - 1)
 	
 	For Datensatz = 1 To strTestDaten.Length
 		
