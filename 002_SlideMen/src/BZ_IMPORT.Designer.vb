@@ -139,7 +139,7 @@ Partial Class BZ_IMPORT
         Me.Label1.ForeColor = System.Drawing.Color.White
         Me.Label1.Location = New System.Drawing.Point(20, 12)
         Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(600, 44)
+        Me.Label1.Size = New System.Drawing.Size(740, 44)
         Me.Label1.TabIndex = 0
         Me.Label1.Text = ""
         Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
@@ -151,7 +151,7 @@ Partial Class BZ_IMPORT
         Me.Panel1.Enabled = False
         Me.Panel1.Location = New System.Drawing.Point(20, 64)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(600, 40)
+        Me.Panel1.Size = New System.Drawing.Size(740, 40)
         Me.Panel1.TabIndex = 1
         '
         'RadioButton1
@@ -164,7 +164,7 @@ Partial Class BZ_IMPORT
         '
         'RadioButton2
         '
-        Me.RadioButton2.Location = New System.Drawing.Point(92, 10)
+        Me.RadioButton2.Location = New System.Drawing.Point(110, 10)
         Me.RadioButton2.Name = "RadioButton2"
         Me.RadioButton2.Size = New System.Drawing.Size(68, 20)
         Me.RadioButton2.TabIndex = 1
@@ -172,7 +172,7 @@ Partial Class BZ_IMPORT
         '
         'RadioButton3
         '
-        Me.RadioButton3.Location = New System.Drawing.Point(164, 10)
+        Me.RadioButton3.Location = New System.Drawing.Point(200, 10)
         Me.RadioButton3.Name = "RadioButton3"
         Me.RadioButton3.Size = New System.Drawing.Size(68, 20)
         Me.RadioButton3.TabIndex = 2
@@ -180,7 +180,7 @@ Partial Class BZ_IMPORT
         '
         'RadioButton4
         '
-        Me.RadioButton4.Location = New System.Drawing.Point(236, 10)
+        Me.RadioButton4.Location = New System.Drawing.Point(290, 10)
         Me.RadioButton4.Name = "RadioButton4"
         Me.RadioButton4.Size = New System.Drawing.Size(68, 20)
         Me.RadioButton4.TabIndex = 3
@@ -188,7 +188,7 @@ Partial Class BZ_IMPORT
         '
         'RadioButton5
         '
-        Me.RadioButton5.Location = New System.Drawing.Point(308, 10)
+        Me.RadioButton5.Location = New System.Drawing.Point(380, 10)
         Me.RadioButton5.Name = "RadioButton5"
         Me.RadioButton5.Size = New System.Drawing.Size(68, 20)
         Me.RadioButton5.TabIndex = 4
@@ -196,7 +196,7 @@ Partial Class BZ_IMPORT
         '
         'RadioButton6
         '
-        Me.RadioButton6.Location = New System.Drawing.Point(380, 10)
+        Me.RadioButton6.Location = New System.Drawing.Point(470, 10)
         Me.RadioButton6.Name = "RadioButton6"
         Me.RadioButton6.Size = New System.Drawing.Size(68, 20)
         Me.RadioButton6.TabIndex = 5
@@ -204,7 +204,7 @@ Partial Class BZ_IMPORT
         '
         'RadioButton7
         '
-        Me.RadioButton7.Location = New System.Drawing.Point(452, 10)
+        Me.RadioButton7.Location = New System.Drawing.Point(560, 10)
         Me.RadioButton7.Name = "RadioButton7"
         Me.RadioButton7.Size = New System.Drawing.Size(68, 20)
         Me.RadioButton7.TabIndex = 6
@@ -212,7 +212,7 @@ Partial Class BZ_IMPORT
         '
         'RadioButton8
         '
-        Me.RadioButton8.Location = New System.Drawing.Point(524, 10)
+        Me.RadioButton8.Location = New System.Drawing.Point(650, 10)
         Me.RadioButton8.Name = "RadioButton8"
         Me.RadioButton8.Size = New System.Drawing.Size(68, 20)
         Me.RadioButton8.TabIndex = 7
@@ -225,7 +225,7 @@ Partial Class BZ_IMPORT
         Me.Panel2.Enabled = False
         Me.Panel2.Location = New System.Drawing.Point(20, 112)
         Me.Panel2.Name = "Panel2"
-        Me.Panel2.Size = New System.Drawing.Size(600, 308)
+        Me.Panel2.Size = New System.Drawing.Size(740, 308)
         Me.Panel2.TabIndex = 2
         '
         'TabControl1
@@ -234,7 +234,7 @@ Partial Class BZ_IMPORT
         Me.TabControl1.Enabled = False
         Me.TabControl1.Location = New System.Drawing.Point(8, 8)
         Me.TabControl1.Name = "TabControl1"
-        Me.TabControl1.Size = New System.Drawing.Size(584, 292)
+        Me.TabControl1.Size = New System.Drawing.Size(724, 292)
         Me.TabControl1.TabIndex = 0
         '
         'TabPage1
@@ -243,7 +243,7 @@ Partial Class BZ_IMPORT
         Me.TabPage1.Controls.AddRange(New System.Windows.Forms.Control() {Me.Panel3})
         Me.TabPage1.Location = New System.Drawing.Point(4, 22)
         Me.TabPage1.Name = "TabPage1"
-        Me.TabPage1.Size = New System.Drawing.Size(576, 266)
+        Me.TabPage1.Size = New System.Drawing.Size(716, 266)
         Me.TabPage1.TabIndex = 0
         Me.TabPage1.Text = "Bayer"
         '
@@ -253,7 +253,7 @@ Partial Class BZ_IMPORT
         Me.TabPage2.Controls.AddRange(New System.Windows.Forms.Control() {Me.Panel4, Me.Panel13, Me.Panel6, Me.Panel14, Me.Panel5})
         Me.TabPage2.Location = New System.Drawing.Point(4, 22)
         Me.TabPage2.Name = "TabPage2"
-        Me.TabPage2.Size = New System.Drawing.Size(576, 266)
+        Me.TabPage2.Size = New System.Drawing.Size(716, 266)
         Me.TabPage2.TabIndex = 1
         Me.TabPage2.Text = "FreeStyle"
         '
@@ -263,7 +263,7 @@ Partial Class BZ_IMPORT
         Me.TabPage3.Controls.AddRange(New System.Windows.Forms.Control() {Me.Panel9, Me.Label3})
         Me.TabPage3.Location = New System.Drawing.Point(4, 22)
         Me.TabPage3.Name = "TabPage3"
-        Me.TabPage3.Size = New System.Drawing.Size(576, 266)
+        Me.TabPage3.Size = New System.Drawing.Size(716, 266)
         Me.TabPage3.TabIndex = 2
         Me.TabPage3.Text = "OneTouch"
         '
@@ -273,7 +273,7 @@ Partial Class BZ_IMPORT
         Me.TabPage5.Controls.AddRange(New System.Windows.Forms.Control() {Me.Panel15, Me.Panel16, Me.Panel7})
         Me.TabPage5.Location = New System.Drawing.Point(4, 22)
         Me.TabPage5.Name = "TabPage5"
-        Me.TabPage5.Size = New System.Drawing.Size(576, 266)
+        Me.TabPage5.Size = New System.Drawing.Size(716, 266)
         Me.TabPage5.TabIndex = 3
         Me.TabPage5.Text = "Finetest"
         '
@@ -283,7 +283,7 @@ Partial Class BZ_IMPORT
         Me.TabPage7.Controls.AddRange(New System.Windows.Forms.Control() {Me.Button3})
         Me.TabPage7.Location = New System.Drawing.Point(4, 22)
         Me.TabPage7.Name = "TabPage7"
-        Me.TabPage7.Size = New System.Drawing.Size(576, 266)
+        Me.TabPage7.Size = New System.Drawing.Size(716, 266)
         Me.TabPage7.TabIndex = 4
         Me.TabPage7.Text = "GlucoCheckPlus"
         '
@@ -293,7 +293,7 @@ Partial Class BZ_IMPORT
         Me.TabPage8.Controls.AddRange(New System.Windows.Forms.Control() {Me.Panel10})
         Me.TabPage8.Location = New System.Drawing.Point(4, 22)
         Me.TabPage8.Name = "TabPage8"
-        Me.TabPage8.Size = New System.Drawing.Size(576, 266)
+        Me.TabPage8.Size = New System.Drawing.Size(716, 266)
         Me.TabPage8.TabIndex = 5
         Me.TabPage8.Text = "GlucoMen Lx"
         '
@@ -303,7 +303,7 @@ Partial Class BZ_IMPORT
         Me.TabPage9.Controls.AddRange(New System.Windows.Forms.Control() {Me.Button1, Me.Button2, Me.Button5, Me.Button13, Me.Button16, Me.Button19})
         Me.TabPage9.Location = New System.Drawing.Point(4, 22)
         Me.TabPage9.Name = "TabPage9"
-        Me.TabPage9.Size = New System.Drawing.Size(576, 266)
+        Me.TabPage9.Size = New System.Drawing.Size(716, 266)
         Me.TabPage9.TabIndex = 6
         Me.TabPage9.Text = "Weitere Messgeräte"
         '
@@ -313,7 +313,7 @@ Partial Class BZ_IMPORT
         Me.TabPage10.Controls.AddRange(New System.Windows.Forms.Control() {Me.Button23})
         Me.TabPage10.Location = New System.Drawing.Point(4, 22)
         Me.TabPage10.Name = "TabPage10"
-        Me.TabPage10.Size = New System.Drawing.Size(576, 266)
+        Me.TabPage10.Size = New System.Drawing.Size(716, 266)
         Me.TabPage10.TabIndex = 7
         Me.TabPage10.Text = "ACCU-CHEK Mobile"
         '
@@ -323,7 +323,7 @@ Partial Class BZ_IMPORT
         Me.TabPage11.Controls.AddRange(New System.Windows.Forms.Control() {Me.Panel8})
         Me.TabPage11.Location = New System.Drawing.Point(4, 22)
         Me.TabPage11.Name = "TabPage11"
-        Me.TabPage11.Size = New System.Drawing.Size(576, 266)
+        Me.TabPage11.Size = New System.Drawing.Size(716, 266)
         Me.TabPage11.TabIndex = 8
         Me.TabPage11.Text = "GlucoMen Gm"
         '
@@ -533,7 +533,7 @@ Partial Class BZ_IMPORT
         Me.Panel3.Controls.Add(Me.Label2)
         Me.Panel3.Location = New System.Drawing.Point(16, 16)
         Me.Panel3.Name = "Panel3"
-        Me.Panel3.Size = New System.Drawing.Size(536, 112)
+        Me.Panel3.Size = New System.Drawing.Size(676, 112)
         Me.Panel3.TabIndex = 0
         '
         'Label2
@@ -542,7 +542,7 @@ Partial Class BZ_IMPORT
         Me.Label2.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.Location = New System.Drawing.Point(0, 0)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(536, 112)
+        Me.Label2.Size = New System.Drawing.Size(676, 112)
         Me.Label2.TabIndex = 0
         Me.Label2.Text = "Bayer Messgeräte (Breeze, Contour, DEX, Elite XL): COM-Anschluss auswählen, Messgerät mit dem PC verbinden und einschalten - der Datenimport startet von selbst, sobald sich das Messgerät meldet."
         Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -553,7 +553,7 @@ Partial Class BZ_IMPORT
         Me.Panel8.Controls.Add(Me.Label4)
         Me.Panel8.Location = New System.Drawing.Point(16, 16)
         Me.Panel8.Name = "Panel8"
-        Me.Panel8.Size = New System.Drawing.Size(536, 112)
+        Me.Panel8.Size = New System.Drawing.Size(676, 112)
         Me.Panel8.TabIndex = 0
         '
         'Label4
@@ -562,7 +562,7 @@ Partial Class BZ_IMPORT
         Me.Label4.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.Location = New System.Drawing.Point(0, 0)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(536, 112)
+        Me.Label4.Size = New System.Drawing.Size(676, 112)
         Me.Label4.TabIndex = 0
         Me.Label4.Text = "GlucoMen Gm: Der Datenimport aus diesem Messgerät ist im Moment noch nicht möglich."
         Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
@@ -669,7 +669,7 @@ Partial Class BZ_IMPORT
         '
         Me.ProgressBar1.Location = New System.Drawing.Point(20, 432)
         Me.ProgressBar1.Name = "ProgressBar1"
-        Me.ProgressBar1.Size = New System.Drawing.Size(472, 28)
+        Me.ProgressBar1.Size = New System.Drawing.Size(612, 28)
         Me.ProgressBar1.TabIndex = 3
         Me.ProgressBar1.Maximum = 960
         '
@@ -678,7 +678,7 @@ Partial Class BZ_IMPORT
         Me.Button14.BackColor = System.Drawing.Color.White
         Me.Button14.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Button14.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button14.Location = New System.Drawing.Point(504, 432)
+        Me.Button14.Location = New System.Drawing.Point(644, 432)
         Me.Button14.Name = "Button14"
         Me.Button14.Size = New System.Drawing.Size(116, 28)
         Me.Button14.TabIndex = 4
@@ -720,7 +720,7 @@ Partial Class BZ_IMPORT
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.BackColor = System.Drawing.Color.Black
-        Me.ClientSize = New System.Drawing.Size(640, 476)
+        Me.ClientSize = New System.Drawing.Size(780, 476)
         Me.ControlBox = False
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label1, Me.Panel1, Me.Panel2, Me.ProgressBar1, Me.Button14})
         Me.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -730,7 +730,7 @@ Partial Class BZ_IMPORT
         Me.MinimizeBox = False
         Me.Name = "BZ_IMPORT"
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Datenimport aus dem Messgerät"
         Me.Panel1.ResumeLayout(False)
         Me.Panel2.ResumeLayout(False)
