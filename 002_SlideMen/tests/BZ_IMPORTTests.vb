@@ -1,6 +1,3 @@
-Imports System.Diagnostics
-Imports System.Linq
-Imports System.IO
 Imports System.Globalization
 
 ''' <summary>

@@ -1,5 +1,3 @@
-Imports System.IO
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
