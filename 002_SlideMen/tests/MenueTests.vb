@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>Die Menüfunktionen Tab_1 bis Tab_6 und ihre Dialoge (Issue "Form1 menu functions").</summary>
 Public Class MenueTests
 
