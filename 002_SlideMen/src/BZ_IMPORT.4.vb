@@ -76,7 +76,6 @@ Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.Even
            For Each myFile In myFiles
                ' Every Diary*.csv file in the folder is imported in turn.
                If myFile.Name.StartsWith("Diary") And myFile.Name.EndsWith(".csv") Then
-                   strNameBlutzuckergerät = "ACCU-CHEK Mobile"
                    Datenimport_AccuChekMobile(strAccuCheck_Mobile & "\" & myFile.Name)
                End If
            Next
@@ -91,6 +90,7 @@ End Sub
 
 Sub Datenimport_AccuChekMobile(ByVal strDateiPfad As String)
 
+       strNameBlutzuckergerät = "ACCU-CHEK Mobile"
 	Cursor.Current = Cursors.WaitCursor
 	strTempWerte = ""
        Call System.Windows.Forms.Application.DoEvents()

@@ -19,6 +19,13 @@ Namespace Global.System.Data.OleDb
             Next
         End Sub
 
+        ''' <summary>Die Datei, die Data Source nennt.</summary>
+        Public ReadOnly Property DataSource As String
+            Get
+                Return strDatei
+            End Get
+        End Property
+
         Public ReadOnly Property State As ConnectionState
             Get
                 Return If(Sqlite Is Nothing, ConnectionState.Closed, ConnectionState.Open)
