@@ -1,34 +1,7 @@
 Imports System.Net
-Imports System.Reflection
 
 ''' <summary>Die Datenseiten des Hauptfensters (Issue "Form1 data pages").</summary>
 Public Class DatenseitenTests
-
-    Private Function Hauptfenster_mit_Benutzer() As Form1
-        Dim Hauptfenster As Form1 = Programm_starten()
-        Benutzer_anlegen("Erika")
-        Hauptfenster.Benutzer_laden()
-        ' SelectedIndexChanged der Seiten kommt erst, wenn das TabControl ein Fensterhandle hat.
-        Dim Griff As IntPtr = Hauptfenster.TabControl1.Handle
-        Return Hauptfenster
-    End Function
-
-    ''' <summary>Ruft Aktion alle 50 ms für jedes offene Fenster auf, so lange ein modales Fenster offen ist.</summary>
-    Private Function Fenster_bedienen(ByVal Aktion As Action(Of Form)) As Timer
-        Dim Takt As New Timer With {.Interval = 50}
-        AddHandler Takt.Tick, Sub()
-                                  For Each Fenster As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                      Aktion(Fenster)
-                                  Next
-                              End Sub
-        Takt.Start()
-        Return Takt
-    End Function
-
-    ''' <summary>Löst ein Ereignis über die On…-Methode aus; PerformClick wirkt nur in einem sichtbaren Fenster.</summary>
-    Private Sub Auslösen(ByVal Objekt As Object, ByVal strMethode As String)
-        Objekt.GetType().GetMethod(strMethode, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Objekt, {EventArgs.Empty})
-    End Sub
 
     Private Sub Meldung_bestätigen(ByVal Fenster As Form)
         If Fenster.GetType.Name.Contains("MessageBox") Then Fenster.DialogResult = DialogResult.Yes
@@ -40,7 +13,7 @@ Public Class DatenseitenTests
 
     <Fact>
     Public Sub Tagesprofil_des_gewählten_und_des_letzten_Tages()
-        Dim Hauptfenster As Form1 = Hauptfenster_mit_Benutzer()
+        Dim Hauptfenster As Form1 = Angemeldet("Erika")
         Dim Tag As Date = Date.Today.AddDays(-2)
         Werte_eintragen(Tag, "12:00", 150, Tag, "08:00", 100, Tag, "18:00", 10, Date.Today.AddDays(-9), "09:00", 300)
         Sql_ausführen("UPDATE Diabetes_Werte_Tabelle SET IE_1 = 4 WHERE Uhrzeit = '08:00'")
@@ -50,13 +23,13 @@ Public Class DatenseitenTests
         Assert.Equal({100.0, 150.0}, {Hauptfenster.Chart1.Value(0, 0), Hauptfenster.Chart1.Value(0, 1)})
         Assert.Equal(Durchschnitt(125), Hauptfenster.Label23.Text)
 
-        Auslösen(Hauptfenster.btn_Insulin, "OnClick")
+        Auslösen(Hauptfenster.btn_Insulin)
         Assert.Equal(2, Class_Daten.Tagesprofil_Anzeige)
         Assert.Equal(4.0, Hauptfenster.Chart1.Value(0, 0))
 
         ' Von einem Tag ohne Werte zurück zum letzten Tag mit Werten, als Blutzuckerprofil
         Hauptfenster.DateTimePicker1.Value = Date.Today
-        Auslösen(Hauptfenster.btn_letzter, "OnClick")
+        Auslösen(Hauptfenster.btn_letzter)
         Assert.Equal(Tag, Hauptfenster.DateTimePicker1.Value.Date)
         Assert.Equal(1, Class_Daten.Tagesprofil_Anzeige)
         Assert.Equal(Durchschnitt(125), Hauptfenster.Label23.Text)
@@ -64,27 +37,27 @@ Public Class DatenseitenTests
 
     <Fact>
     Public Sub Wochenprofil_nach_Woche_und_Zeitfenster()
-        Dim Hauptfenster As Form1 = Hauptfenster_mit_Benutzer()
+        Dim Hauptfenster As Form1 = Angemeldet("Erika")
         Werte_eintragen(Date.Today.AddDays(-1), "06:30", 90, Date.Today.AddDays(-2), "13:00", 200, _
                         Date.Today.AddDays(-20), "14:00", 300, Date.Today.AddDays(-20), "21:00", 50)
         Hauptfenster.TabControl1.SelectedIndex = 2
         Assert.Equal("1 Woche zurück", Hauptfenster.CmbWochenauswahl.Text)
         Assert.Equal(Durchschnitt(145), Hauptfenster.Label5.Text)
 
-        Auslösen(Hauptfenster.btnWoche_Zeit_12_16, "OnClick")
+        Auslösen(Hauptfenster.btnWoche_Zeit_12_16)
         Assert.Equal({"12:00", "16:00"}, {Hauptfenster.strUhrzeit_von, Hauptfenster.strUhrzeit_bis})
         Assert.Equal(200.0, Hauptfenster.Chart2.Value(0, 0))
         Assert.Equal(Durchschnitt(200), Hauptfenster.Label5.Text)
 
         Hauptfenster.CmbWochenauswahl.SelectedIndex = 2
         Assert.Equal(Durchschnitt(300), Hauptfenster.Label5.Text)
-        Auslösen(Hauptfenster.btnWoche_Zeit_alles, "OnClick")
+        Auslösen(Hauptfenster.btnWoche_Zeit_alles)
         Assert.Equal(Durchschnitt(175), Hauptfenster.Label5.Text)
     End Sub
 
     <Fact>
     Public Sub Monatsprofil_und_Zielwertanalyse_nach_Zielbereichen()
-        Dim Hauptfenster As Form1 = Hauptfenster_mit_Benutzer()
+        Dim Hauptfenster As Form1 = Angemeldet("Erika")
         ' Zielwerte 80/120/180: unten bis 80, Mitte 104 bis 138, oben ab 180, 150 gehört zu keinem
         Werte_eintragen(Date.Today.AddDays(-4), "08:00", 70, Date.Today.AddDays(-3), "08:00", 120, _
                         Date.Today.AddDays(-2), "08:00", 200, Date.Today.AddDays(-1), "08:00", 150)
@@ -93,12 +66,12 @@ Public Class DatenseitenTests
         Assert.Equal(Durchschnitt(135), Hauptfenster.Label6.Text)
 
         ' Reihe 0 oben, 1 Mitte, 2 unten, 3 der Rest
-        Auslösen(Hauptfenster.btnZielwert_alles, "OnClick")
+        Auslösen(Hauptfenster.btnZielwert_alles)
         With Hauptfenster.Chart3
             Assert.Equal({70.0, 120.0, 200.0, 150.0}, {.Value(2, 0), .Value(1, 1), .Value(0, 2), .Value(3, 3)})
         End With
         For Each Fall In {(Hauptfenster.btnZielwert_unten, 70), (Hauptfenster.btnZielwert_mitte, 120), (Hauptfenster.btnZielwert_oben, 200)}
-            Auslösen(Fall.Item1, "OnClick")
+            Auslösen(Fall.Item1)
             Assert.Equal(CDbl(Fall.Item2), Hauptfenster.Chart3.Value(0, 0))
             Assert.Equal(Durchschnitt(Fall.Item2), Hauptfenster.Label6.Text)
         Next
@@ -106,7 +79,7 @@ Public Class DatenseitenTests
 
     <Fact>
     Public Sub Halbjahresprofil_nach_Eintrag()
-        Dim Hauptfenster As Form1 = Hauptfenster_mit_Benutzer()
+        Dim Hauptfenster As Form1 = Angemeldet("Erika")
         Dim Jahr As Integer = Date.Today.Year - 1
         Sql_ausführen("INSERT INTO Diabetes_Werte_Tabelle (BenutzerLoginName, Datum, Uhrzeit, Blutzucker, Wochenzahl) VALUES " & _
                       "('Erika', ?, '08:00', 100, 7), ('Erika', ?, '08:00', 140, 7), ('Erika', ?, '08:00', 200, 19), ('Erika', ?, '08:00', 90, 31)", _
@@ -125,7 +98,7 @@ Public Class DatenseitenTests
 
     <Fact>
     Public Sub Eintrag_löschen_und_ändern()
-        Dim Hauptfenster As Form1 = Hauptfenster_mit_Benutzer()
+        Dim Hauptfenster As Form1 = Angemeldet("Erika")
         Dim Tag As Date = Date.Today.AddDays(-1)
         Werte_eintragen(Tag, "08:00", 100, Tag, "12:00", 160)
         Dim Gespeichert As Boolean
@@ -141,7 +114,7 @@ Public Class DatenseitenTests
                                              End Sub)
         Dim Liste As New frmDatensatz_löschen With {.strDatum_löschen = Tag}
         Liste.Show()
-        Auslösen(Liste.Panel1.Controls(0), "OnClick")
+        Auslösen(Liste.Panel1.Controls(0))
         Assert.Equal(1, Liste.Panel1.Controls.Count)
         Dim Rest As DataTable = Sql_ausführen("SELECT ID, Uhrzeit FROM Diabetes_Werte_Tabelle")
         Assert.Equal("12:00", Rest.Rows.Cast(Of DataRow).Single()("Uhrzeit"))
@@ -149,7 +122,7 @@ Public Class DatenseitenTests
 
         Dim Ändern As New frmDatensatz_löschen With {.strDatum_löschen = Tag, .Ändern = True}
         Ändern.Show()
-        Auslösen(Ändern.Panel1.Controls(0), "OnClick")
+        Auslösen(Ändern.Panel1.Controls(0))
         Takt.Dispose()
         Ändern.Close()
         Assert.True(Gespeichert)
@@ -161,7 +134,7 @@ Public Class DatenseitenTests
 
     <Fact>
     Public Sub Texttabelle_des_Profils_und_Arztbericht()
-        Dim Hauptfenster As Form1 = Hauptfenster_mit_Benutzer()
+        Dim Hauptfenster As Form1 = Angemeldet("Erika")
         Dim Tag As Date = Date.Today.AddDays(-3)
         Werte_eintragen(Tag, "08:00", 100, Tag, "12:30", 150)
         Hauptfenster.DateTimePicker1.Value = Tag
@@ -174,7 +147,7 @@ Public Class DatenseitenTests
         Assert.Contains("5,6 mmol/l  08:00", Hauptfenster.Profil_Text())
         Class_Daten.strMaßeinheit = "mg/dl"
 
-        Auslösen(Hauptfenster.Button5, "OnClick")
+        Auslösen(Hauptfenster.Button5)
         Dim Bericht As String = Hauptfenster.Arztbericht_Text()
         Assert.Contains("Benutzername: Erika" & vbCrLf, Bericht)
         Assert.Contains("Monatsdurchschnitt: 125 mg/dl Auf Basis der letzten 30 Tage", Bericht)
@@ -262,7 +235,7 @@ Public Class DatenseitenTests
 
     <Fact>
     Public Sub Terminerinnerung_meldet_fällige_Termine()
-        Dim Hauptfenster As Form1 = Hauptfenster_mit_Benutzer()
+        Dim Hauptfenster As Form1 = Angemeldet("Erika")
         Dim Datum = Function(Tage As Integer) Date.Today.AddDays(Tage).ToString("yyyy-MM-dd")
         ' 1 gestern, 2 heute 00:00, 3 in drei Tagen mit drei Tagen Vorlauf: fällig;
         ' 4 in zehn Tagen mit sieben Tagen Vorlauf, 5 ohne Erinnerung, 6 erledigt: nicht fällig

@@ -1,22 +1,10 @@
 ''' <summary>Die Menüfunktionen Tab_1 bis Tab_6 und ihre Dialoge (Issue "Form1 menu functions").</summary>
 Public Class MenueTests
 
-    ''' <summary>Löst Click eines Knopfs aus wie ein Mausklick, auch wenn das Fenster nicht angezeigt wird.</summary>
-    Private Class Klicker
-        Inherits Control
-        Public Sub Klicken(ByVal Knopf As Control)
-            InvokeOnClick(Knopf, EventArgs.Empty)
-        End Sub
-    End Class
-
     ''' <summary>Für Bedienen, wenn nur Meldungen zu schließen sind.</summary>
     Private Class Nur_Meldungen
         Inherits Form
     End Class
-
-    Private Shared Sub Klicken(ByVal Knopf As Control)
-        Call New Klicker().Klicken(Knopf)
-    End Sub
 
     ''' <summary>
     ''' Führt Auslöser aus; öffnet sich dabei ein Fenster vom Typ T, wird es mit Bedienung bedient
@@ -24,32 +12,20 @@ Public Class MenueTests
     ''' </summary>
     Private Shared Function Bedienen(Of T As Form)(ByVal Auslöser As Action, Optional ByVal Bedienung As Action(Of T) = Nothing) As Boolean
         Dim Gesehen As Boolean
-        Dim Zeitgeber As New Timer With {.Interval = 100}
-        AddHandler Zeitgeber.Tick, Sub()
-                                       For Each Fenster As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                           If Fenster.GetType.Name = "MessageBoxForm" Then
-                                               Fenster.Close()
-                                           ElseIf TypeOf Fenster Is T AndAlso Not Gesehen AndAlso Fenster.Visible Then
-                                               Gesehen = True
-                                               If Bedienung Is Nothing Then Fenster.Close() Else Bedienung(CType(Fenster, T))
-                                           End If
-                                       Next
-                                   End Sub
-        Zeitgeber.Start()
+        Dim Zeitgeber As Timer = Fenster_bedienen(Sub(Fenster)
+                                                      If Fenster.GetType.Name = "MessageBoxForm" Then
+                                                          Fenster.Close()
+                                                      ElseIf TypeOf Fenster Is T AndAlso Not Gesehen AndAlso Fenster.Visible Then
+                                                          Gesehen = True
+                                                          If Bedienung Is Nothing Then Fenster.Close() Else Bedienung(CType(Fenster, T))
+                                                      End If
+                                                  End Sub)
         Try
             Auslöser()
         Finally
             Zeitgeber.Dispose()
         End Try
         Return Gesehen
-    End Function
-
-    Private Shared Function Angemeldet(ByVal Name As String) As Form1
-        Dim Hauptfenster As Form1 = Programm_starten()
-        ' Zweistellige Tage und Monate: ComboBox3/4 führen "01".."31" und "01".."12".
-        Benutzer_anlegen(Name, "geheim", #11/25/1980#)
-        Hauptfenster.Benutzer_laden()
-        Return Hauptfenster
     End Function
 
     Private Shared Function Anzahl(ByVal strTabelle As String, Optional ByVal Benutzer As String = "Erika") As Long
@@ -126,21 +102,21 @@ Public Class MenueTests
 
     <Fact>
     Public Sub Benutzer_wechseln_bearbeiten_und_entfernen()
-        Dim Hauptfenster As Form1 = Angemeldet("Erika")
+        Dim Hauptfenster As Form1 = Angemeldet("Erika", "geheim")
         Benutzer_anlegen("Max", Geburtsdatum:=#11/25/1980#)
         Hauptfenster.Benutzer_laden()
         Assert.Equal("Max", Class_Daten.UserName)
 
-        Assert.True(Bedienen(Of frmBenutzer_wechseln)(Sub() Klicken(Hauptfenster.Tab_3_Button1), _
+        Assert.True(Bedienen(Of frmBenutzer_wechseln)(Sub() Auslösen(Hauptfenster.Tab_3_Button1), _
                                                       Sub(Anmeldung)
                                                           Anmeldung.cmbBenutzer.SelectedItem = "Erika"
                                                           Anmeldung.txtPasswort.Text = "geheim"
-                                                          Klicken(Anmeldung.btnAnmelden)
+                                                          Auslösen(Anmeldung.btnAnmelden)
                                                       End Sub))
         Assert.Equal("Erika", Class_Daten.UserName)
 
         Dim Gezeigt As String = ""
-        Assert.True(Bedienen(Of frmNeuerBenutzer)(Sub() Klicken(Hauptfenster.Tab_3_Button3), _
+        Assert.True(Bedienen(Of frmNeuerBenutzer)(Sub() Auslösen(Hauptfenster.Tab_3_Button3), _
                                                   Sub(Bearbeiten)
                                                       Gezeigt = Bearbeiten.txtBenutzername.Text & " " & Bearbeiten.txtNachname.Text & " " & Bearbeiten.ComboBox5.Text
                                                       Bearbeiten.txtNachname.Text = "Beispiel"
@@ -208,7 +184,7 @@ Public Class MenueTests
         Assert.Equal(3, Hauptfenster.TabControl2.SelectedIndex)
         Assert.Equal("Arzttermine anzeigen", New frmEinstellungen().cboFavorit2.Text)
 
-        Assert.True(Bedienen(Of frmTermine)(Sub() Klicken(Hauptfenster.Tab_6_Button2)))
+        Assert.True(Bedienen(Of frmTermine)(Sub() Auslösen(Hauptfenster.Tab_6_Button2)))
     End Sub
 
     <Fact>

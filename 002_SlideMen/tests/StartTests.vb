@@ -37,9 +37,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub Durchschnittswerte_aus_bekannten_Werten()
-        Dim Hauptfenster As Form1 = Programm_starten()
-        Benutzer_anlegen("Max")
-        Hauptfenster.Benutzer_laden()
+        Angemeldet("Max")
         Dim Heute As Date = Date.Today
         ' 7 Tage: 100 und 140; 30 Tage zusätzlich 120; gesamt zusätzlich 200 vor 100 Tagen
         Werte_eintragen(Heute, "08:00", 100, Heute.AddDays(-2), "12:00", 140, Heute.AddDays(-20), "18:00", 120, Heute.AddDays(-100), "08:00", 200)

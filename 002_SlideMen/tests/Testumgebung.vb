@@ -18,6 +18,33 @@ Public Module Testumgebung
         Return Hauptfenster
     End Function
 
+    ''' <summary>Startet das Programm und meldet einen neuen Benutzer an wie nach dem ersten Start.</summary>
+    Public Function Angemeldet(ByVal Name As String, Optional ByVal Passwort As String = "") As Form1
+        Dim Hauptfenster As Form1 = Programm_starten()
+        Benutzer_anlegen(Name, Passwort)
+        Hauptfenster.Benutzer_laden()
+        ' SelectedIndexChanged der Seiten kommt erst, wenn das TabControl ein Fensterhandle hat.
+        Dim Griff As IntPtr = Hauptfenster.TabControl1.Handle
+        Return Hauptfenster
+    End Function
+
+    ''' <summary>Löst ein Ereignis über seine On…-Methode aus (Klick, Takt), auch in einem nicht angezeigten Fenster.</summary>
+    Public Sub Auslösen(ByVal Objekt As Object, Optional ByVal strMethode As String = "OnClick")
+        Objekt.GetType().GetMethod(strMethode, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Objekt, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Ruft Aktion alle 50 ms für jedes offene Fenster auf, auch während ein modales Fenster offen ist.</summary>
+    Public Function Fenster_bedienen(ByVal Aktion As Action(Of Form)) As Timer
+        Dim Takt As New Timer With {.Interval = 50}
+        AddHandler Takt.Tick, Sub()
+                                  For Each Fenster As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                      Aktion(Fenster)
+                                  Next
+                              End Sub
+        Takt.Start()
+        Return Takt
+    End Function
+
     ''' <summary>Legt einen Benutzer über frmNeuerBenutzer an; er ist danach angemeldet.</summary>
     Public Sub Benutzer_anlegen(ByVal Name As String, Optional ByVal Passwort As String = "", _
                                 Optional ByVal Geburtsdatum As Date = #3/15/1980#, Optional ByVal Groesse As String = "180", _
