@@ -725,11 +725,13 @@ namespace ZalbeRen.Smtp
 			//start separate thread responsible to send the message
 			System.Threading.ThreadStart start = new System.Threading.ThreadStart(Execute);
 			System.Threading.Thread runner = new System.Threading.Thread(start);
+			// exit is cleared before the worker starts, so a worker that finishes at once is not
+			// missed.
+			exit = false;
 			runner.Start();
 
 			//wait for exit with timeout checkout
 			DateTime started = DateTime.Now;
-			exit = false;
 			while (!exit)
 			{
 				// DoEvents keeps a Windows Forms caller responsive while this loop waits for the
