@@ -44,15 +44,13 @@ Partial Public Class Form1
     ''' Liest alle Benutzer (Name und Passwort-Hash) und legt die Namen in Kleinschreibung in arrBenutzer ab.
     ''' </summary>
     Public Function Benutzer_einlesen() As DataTable
-        Dim dsBenutzer As New DataSet
-        Dim daBenutzer As New OleDbDataAdapter(New OleDbCommand("Select BenutzerLoginName, Benutzerpasswort from Diabetes_Persoenliche_Daten_Tabelle order by BenutzerLoginName", conn))
-        daBenutzer.Fill(dsBenutzer)
+        Dim dtBenutzer As DataTable = Tabelle_lesen("Select BenutzerLoginName, Benutzerpasswort from Diabetes_Persoenliche_Daten_Tabelle order by BenutzerLoginName")
         Dim Namen As New List(Of String)
-        For Each Zeile As DataRow In dsBenutzer.Tables(0).Rows
+        For Each Zeile As DataRow In dtBenutzer.Rows
             Namen.Add(CStr(Zeile("BenutzerLoginName")).ToLower)
         Next
         Class_Daten.arrBenutzer = Namen.ToArray
-        Return dsBenutzer.Tables(0)
+        Return dtBenutzer
     End Function
 
     ''' <summary>

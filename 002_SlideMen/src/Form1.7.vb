@@ -44,7 +44,7 @@ Partial Public Class Form1
 
     ''' <summary>Der neueste Tag mit Blutzuckerwerten kommt in DateTimePicker1 und wird als Blutzuckerprofil gezeigt.</summary>
     Private Sub btn_letzter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_letzter.Click
-        Dim dtLetzter As DataTable = SQL_ausführen("Select Datum from Diabetes_Werte_Tabelle where Blutzucker >= 20 and BenutzerLoginName = ? order by Datum desc", Class_Daten.UserName & "")
+        Dim dtLetzter As DataTable = Tabelle_lesen("Select Datum from Diabetes_Werte_Tabelle where Blutzucker >= 20 and BenutzerLoginName = ? order by Datum desc", Class_Daten.UserName & "")
         If dtLetzter.Rows.Count = 0 Then
             MessageBox.Show("Es sind noch keine Blutzuckerwerte eingetragen.", "Keine Blutzuckerwerte", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
@@ -190,7 +190,7 @@ Partial Public Class Form1
             Next
             Text.Append(vbCrLf)
         Next
-        Dim dtWerte As DataTable = SQL_ausführen("Select Datum, Uhrzeit, Blutzucker as Wert_0, IE_1 as Wert_1, IE_2 as Wert_2, IE_3 as Wert_3, BE " & _
+        Dim dtWerte As DataTable = Tabelle_lesen("Select Datum, Uhrzeit, Blutzucker as Wert_0, IE_1 as Wert_1, IE_2 as Wert_2, IE_3 as Wert_3, BE " & _
                                                  "from Diabetes_Werte_Tabelle where BenutzerLoginName = ? and Datum >= ? order by Datum, Uhrzeit", _
                                                  Class_Daten.UserName & "", Date.Today.AddDays(-30))
         Return Text.ToString & Tabelle_Text(dtWerte, "Messwerte der letzten 30 Tage")
@@ -310,7 +310,7 @@ Partial Public Class Form1
         strLauftext = If(Date.Now.Hour < 11, "Guten Morgen", If(Date.Now.Hour < 18, "Guten Tag", "Guten Abend")) & " " & _
                       Class_Labels_erstellen.lbl_Persönliche_Werte(1).Text & "!   +++   Ihr Wochendurchschnitt: " & If(Woche = "", "keine Werte", Woche) & _
                       "   +++   Ihr Monatsdurchschnitt: " & If(Monat = "", "keine Werte", Monat) & "   +++   "
-        Dim dtTermin As DataTable = SQL_ausführen("Select Datum_Beginn, Uhrzeit_Beginn, Bezeichnung from Diabetes_Termine_Tabelle " & _
+        Dim dtTermin As DataTable = Tabelle_lesen("Select Datum_Beginn, Uhrzeit_Beginn, Bezeichnung from Diabetes_Termine_Tabelle " & _
                                                   "where BenutzerLoginName = ? and Status = 'Offen' and Datum_Beginn >= ? order by Datum_Beginn, Uhrzeit_Beginn", _
                                                   Class_Daten.UserName & "", Date.Today)
         If dtTermin.Rows.Count > 0 Then
@@ -360,41 +360,14 @@ Partial Public Class Form1
         TimerTerminüberwachung.Enabled = False
         Class_Terminüberwachung.Sound_abspielen()
         For Each strID As String In strIDs.Split(New Char() {"-"c}, StringSplitOptions.RemoveEmptyEntries)
-            Dim dtTermin As DataTable = SQL_ausführen("Select Datum_Beginn, Uhrzeit_Beginn, Bezeichnung from Diabetes_Termine_Tabelle where ID = ?", CInt(strID))
+            Dim dtTermin As DataTable = Tabelle_lesen("Select Datum_Beginn, Uhrzeit_Beginn, Bezeichnung from Diabetes_Termine_Tabelle where ID = ?", CInt(strID))
             If dtTermin.Rows.Count > 0 AndAlso MessageBox.Show("Termin am " & Termin_Text(dtTermin.Rows(0)) & vbCrLf & vbCrLf & "Möchten Sie den Termin als erledigt markieren?", _
                                                               "Terminerinnerung", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.Yes Then
-                SQL_ausführen("UPDATE Diabetes_Termine_Tabelle set Status = 'Erledigt' where ID = ?", CInt(strID))
+                Befehl_ausführen("UPDATE Diabetes_Termine_Tabelle set Status = 'Erledigt' where ID = ?", CInt(strID))
             End If
         Next
     End Sub
 
-    ''' <summary>
-    ''' Führt eine Anweisung mit Parametern (die ? der Reihe nach) über conn aus; Datumswerte gehen als
-    ''' Datum hinein. Select liefert die Ergebnistabelle, sonst Nothing.
-    ''' </summary>
-    Private Function SQL_ausführen(ByVal strSql As String, ByVal ParamArray Werte() As Object) As DataTable
-        Dim Befehl As New OleDbCommand(strSql, conn)
-        For i As Integer = 0 To Werte.Length - 1
-            If TypeOf Werte(i) Is Date Then
-                Befehl.Parameters.Add("@p" & i, OleDbType.DBDate).Value = Werte(i)
-            Else
-                Befehl.Parameters.AddWithValue("@p" & i, Werte(i))
-            End If
-        Next
-        If strSql.StartsWith("Select") Then
-            Dim dsErgebnis As New DataSet
-            Dim daErgebnis As New OleDbDataAdapter(Befehl)
-            daErgebnis.Fill(dsErgebnis)
-            Return dsErgebnis.Tables(0)
-        End If
-        Try
-            If conn.State = ConnectionState.Closed Then conn.Open()
-            Befehl.ExecuteNonQuery()
-        Finally
-            conn.Close()
-        End Try
-        Return Nothing
-    End Function
 
 #End Region
 
