@@ -1,7 +1,6 @@
 Public Class Class_Terminüberwachung
 
     Public Shared Sub Sound_abspielen()
-        Dim ret As Integer
 
         If IO.File.Exists("c:\windows\media\notify.wav") Then
             ' Play returns without waiting for playback.
