@@ -373,7 +373,7 @@ Public Class BZ_Wert_eingeben
         ComboBox2.Text = ""
         ComboBox3.Text = ""
         ComboBox4.Text = ""
-        ComboBox5.SelectedIndex = -1
+        ComboBox5.Text = ""
         ComboBox8.SelectedIndex = -1
         ComboBox9.SelectedIndex = -1
         ComboBox11.SelectedIndex = -1

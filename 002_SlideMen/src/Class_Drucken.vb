@@ -21,6 +21,8 @@ Dim rLineCount, rLineHeight As Integer
 
 
  Try
+   ' Alle Maße in Punkt, damit MeasureString in derselben Einheit misst, in der DrawString zeichnet.
+   e.Graphics.PageUnit = GraphicsUnit.Point
 
    ’Für die druckbaren Bereiche (kein Range-Prüfung vorgesehen)
  f = New Font("Arial", 12)
@@ -43,6 +45,10 @@ tmpW = 600
     tmpY = 4
 
    End With
+
+    ' Seitenmaße von 1/100 Zoll in Punkt (72 je Zoll):
+    tmpH = tmpH * 72 \ 100
+    tmpW = tmpW * 72 \ 100
 
     ‘Aus 90°-Seiten umkehren:
     If PrintDocument1.DefaultPageSettings.Landscape = True Then

@@ -62,16 +62,18 @@ Partial Public Class Form1
         If dtBenutzer.Rows.Count = 0 Then
             Return Neuen_Benutzer_anlegen()
         End If
-        Dim Anmeldung As New frmBenutzer_wechseln(dtBenutzer)
-        Return Anmeldung.ShowDialog() = Windows.Forms.DialogResult.OK
+        Using Anmeldung As New frmBenutzer_wechseln(dtBenutzer)
+            Return Anmeldung.ShowDialog() = Windows.Forms.DialogResult.OK
+        End Using
     End Function
 
     ''' <summary>Zeigt frmNeuerBenutzer; True, wenn ein Benutzer gespeichert wurde (er ist dann angemeldet).</summary>
     Public Function Neuen_Benutzer_anlegen() As Boolean
         Dim strBisher As String = Class_Daten.UserName
         Class_Daten.UserName = Nothing
-        Dim NeuerBenutzer As New frmNeuerBenutzer
-        NeuerBenutzer.ShowDialog()
+        Using NeuerBenutzer As New frmNeuerBenutzer
+            NeuerBenutzer.ShowDialog()
+        End Using
         If Class_Daten.UserName Is Nothing Then
             Class_Daten.UserName = strBisher
             Return False

@@ -366,6 +366,7 @@ Partial Public Class Form1
                 Befehl_ausführen("UPDATE Diabetes_Termine_Tabelle set Status = 'Erledigt' where ID = ?", CInt(strID))
             End If
         Next
+        Lauftext_erstellen()
     End Sub
 
 

@@ -74,6 +74,7 @@ Partial Public Class Form1
             Dialog = New frmLaborwerte(sender Is Tab_1_Button3)
         End If
         Dialog.ShowDialog(Me)
+        Dialog.Dispose()
         Diagramme_aktualisieren()
     End Sub
 
@@ -85,10 +86,11 @@ Partial Public Class Form1
     Private Sub Tab_2_Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_2_Button2.Click, Tab_2_Button3.Click
         Dim Sichern As Boolean = sender Is Tab_2_Button3
         If Class_Daten.strSicherungsPfad & "" = "" OrElse Not IO.Directory.Exists(Class_Daten.strSicherungsPfad) Then
-            Dim Ordnerwahl As New FolderBrowserDialog
-            Ordnerwahl.Description = "Bitte wählen Sie den Ordner für die Datensicherung aus."
-            If Ordnerwahl.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
-            Class_Daten.strSicherungsPfad = Ordnerwahl.SelectedPath
+            Using Ordnerwahl As New FolderBrowserDialog
+                Ordnerwahl.Description = "Bitte wählen Sie den Ordner für die Datensicherung aus."
+                If Ordnerwahl.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
+                Class_Daten.strSicherungsPfad = Ordnerwahl.SelectedPath
+            End Using
         End If
         If Not Sichern AndAlso MessageBox.Show("Alle Daten werden durch die Sicherung aus " & Class_Daten.strSicherungsPfad & " ersetzt. Fortfahren?", "Datenimport", MessageBoxButtons.YesNo, MessageBoxIcon.Question) <> Windows.Forms.DialogResult.Yes Then Exit Sub
         Try
@@ -120,25 +122,29 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Tab_2_Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_2_Button4.Click
-        Dim Dateiwahl As New OpenFileDialog
-        Dateiwahl.Filter = "CSV-Dateien (*.csv)|*.csv|Alle Dateien (*.*)|*.*"
-        If Dateiwahl.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
-        Try
-            MessageBox.Show(CSV_importieren(Dateiwahl.FileName), "CSV Import", MessageBoxButtons.OK, MessageBoxIcon.Information)
-        Catch ex As Exception
-            MessageBox.Show("Die Datei konnte nicht eingelesen werden: " & ex.Message, "CSV Import", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-        End Try
+        Using Dateiwahl As New OpenFileDialog
+            Dateiwahl.Filter = "CSV-Dateien (*.csv)|*.csv|Alle Dateien (*.*)|*.*"
+            If Dateiwahl.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
+            Try
+                Dim strMeldung As String = CSV_importieren(Dateiwahl.FileName)
+                If strMeldung <> "" Then MessageBox.Show(strMeldung, "CSV Import", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Catch ex As Exception
+                MessageBox.Show("Die Datei konnte nicht eingelesen werden: " & ex.Message, "CSV Import", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            End Try
+        End Using
     End Sub
 
     ''' <summary>
     ''' Liest eine CSV-Datei im Format des ACCU-CHEK Mobile über BZ_IMPORT ein. Das Formular wird
-    ''' dafür nicht angezeigt, so sucht sein Load keine COM-Anschlüsse. Gibt die Statusmeldung zurück.
+    ''' dafür nicht angezeigt, so sucht sein Load keine COM-Anschlüsse. Gibt die Statusmeldung zurück,
+    ''' "" wenn die Datei abgelehnt wurde (BZ_IMPORT hat das dann schon gemeldet).
     ''' </summary>
     Public Function CSV_importieren(ByVal strDatei As String) As String
         Dim Import As New BZ_IMPORT
         Try
             Import.Datenimport_AccuChekMobile(strDatei)
-            Return Import.Label1.Text
+            ' Nur ein Import setzt den Fortschrittsbalken auf das Maximum; die Ablehnung setzt ihn auf 0.
+            Return If(Import.ProgressBar1.Value = Import.ProgressBar1.Maximum, Import.Label1.Text, "")
         Finally
             Import.Dispose()
             Diagramme_aktualisieren()
@@ -146,12 +152,13 @@ Partial Public Class Form1
     End Function
 
     Private Sub Tab_2_Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_2_Button5.Click
-        Dim Dateiwahl As New SaveFileDialog
-        Dateiwahl.Filter = "CSV-Dateien (*.csv)|*.csv"
-        Dateiwahl.FileName = "Diary_" & Class_Daten.UserName & ".csv"
-        If Dateiwahl.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
-        CSV_exportieren(Dateiwahl.FileName)
-        MessageBox.Show("Die Messwerte wurden in " & Dateiwahl.FileName & " gespeichert.", "CSV Export", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        Using Dateiwahl As New SaveFileDialog
+            Dateiwahl.Filter = "CSV-Dateien (*.csv)|*.csv"
+            Dateiwahl.FileName = "Tagebuch_" & Class_Daten.UserName & ".csv"
+            If Dateiwahl.ShowDialog() <> Windows.Forms.DialogResult.OK Then Exit Sub
+            CSV_exportieren(Dateiwahl.FileName)
+            MessageBox.Show("Die Messwerte wurden in " & Dateiwahl.FileName & " gespeichert.", "CSV Export", MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End Using
     End Sub
 
     ''' <summary>
@@ -185,8 +192,9 @@ Partial Public Class Form1
     Private Sub Tab_3_Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_3_Button3.Click
         frmNeuerBenutzer.Benutzer_bearbeiten = True
         Try
-            Dim Bearbeiten As New frmNeuerBenutzer
-            Bearbeiten.ShowDialog(Me)
+            Using Bearbeiten As New frmNeuerBenutzer
+                Bearbeiten.ShowDialog(Me)
+            End Using
         Finally
             frmNeuerBenutzer.Benutzer_bearbeiten = False
         End Try
@@ -215,8 +223,11 @@ Partial Public Class Form1
 #Region "Menü Arzt"
 
     Private Sub Tab_4_Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_4_Button1.Click, Tab_4_Button2.Click
-        Call New frmTermine().ShowDialog(Me)
+        Using Dialog As New frmTermine()
+            Dialog.ShowDialog(Me)
+        End Using
         Class_DB_Connection.Termine_laden()
+        Lauftext_erstellen()
     End Sub
 
     Private Sub Tab_4_Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_4_Button3.Click
@@ -224,7 +235,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Tab_4_Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_4_Button4.Click
-        Call New frmEMail(Arztbericht_Text()).ShowDialog(Me)
+        Using Dialog As New frmEMail(Arztbericht_Text())
+            Dialog.ShowDialog(Me)
+        End Using
     End Sub
 
 #End Region
@@ -232,11 +245,15 @@ Partial Public Class Form1
 #Region "Menü Extras"
 
     Private Sub Tab_5_Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_5_Button1.Click
-        Call New frmEinstellungen().ShowDialog(Me)
+        Using Dialog As New frmEinstellungen()
+            Dialog.ShowDialog(Me)
+        End Using
     End Sub
 
     Private Sub Tab_5_Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_5_Button2.Click
-        Call New frmBE_Tabelle().ShowDialog(Me)
+        Using Dialog As New frmBE_Tabelle()
+            Dialog.ShowDialog(Me)
+        End Using
     End Sub
 
     Private Sub Tab_5_Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Tab_5_Button3.Click

@@ -70,6 +70,43 @@ Public Class MenueTests
     End Sub
 
     <Fact>
+    Public Sub Blutzucker_nacheinander_hinzufügen()
+        Angemeldet("Erika")
+        Dim Eingabe As New BZ_Wert_eingeben
+        Eingabe.Show()
+        Eingabe.txtBzWert.Text = "110"
+        ' Getippt, also keiner der Listeneinträge (so bleibt SelectedIndex -1).
+        Eingabe.ComboBox5.Text = "3,7"
+        Eingabe.Daten_speichern()
+        ' Der zweite Wert ohne BE übernimmt nichts vom ersten.
+        Eingabe.txtBzWert.Text = "130"
+        Eingabe.Daten_speichern()
+        Eingabe.Close()
+        Dim Werte = Sql_ausführen("Select Blutzucker, BE from Diabetes_Werte_Tabelle order by ID").Rows.Cast(Of DataRow).Select(Function(Z) Z(0) & " " & Z(1))
+        Assert.Equal({"110 3,7", "130 0"}, Werte.ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub Langer_Text_wird_auf_allen_Seiten_vollständig_gedruckt()
+        Dim Hauptfenster As Form1 = Programm_starten()
+        ' Die PDF-Warteschlange von CUPS legt jeden Druck als PDF in ~/PDF ab (README).
+        Dim Ordner As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim Beginn As Date = Date.Now
+        Bedienen(Of Nur_Meldungen)(Sub() Hauptfenster.Text_drucken(String.Join(vbCrLf, Enumerable.Range(1, 100).Select(Function(i) "Zeile " & i))))
+        Dim Datei As String = Nothing, Größe As Long = -1
+        For Versuch As Integer = 1 To 60
+            Threading.Thread.Sleep(1000)
+            Dim Neu As String = If(Directory.Exists(Ordner), Directory.GetFiles(Ordner, "*.pdf").FirstOrDefault(Function(D) File.GetLastWriteTime(D) >= Beginn), Nothing)
+            If Neu IsNot Nothing AndAlso New FileInfo(Neu).Length = Größe Then Datei = Neu : Exit For
+            If Neu IsNot Nothing Then Größe = New FileInfo(Neu).Length
+        Next
+        Assert.NotNull(Datei)
+        Dim Umwandlung As Process = Process.Start(New ProcessStartInfo("pdftotext", """" & Datei & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim Gedruckt = Text.RegularExpressions.Regex.Matches(Umwandlung.StandardOutput.ReadToEnd(), "Zeile (\d+)").Cast(Of Text.RegularExpressions.Match).Select(Function(M) CInt(M.Groups(1).Value))
+        Assert.Equal(Enumerable.Range(1, 100), Gedruckt)
+    End Sub
+
+    <Fact>
     Public Sub Datensicherung_und_Wiederherstellung()
         Dim Hauptfenster As Form1 = Angemeldet("Erika")
         Class_Daten.strSicherungsPfad = Path.Combine(Path.GetDirectoryName(Datenbank), "Sicherung")
@@ -89,7 +126,7 @@ Public Class MenueTests
     Public Sub CSV_Export_und_Import_ergeben_dieselben_Werte()
         Dim Hauptfenster As Form1 = Angemeldet("Erika")
         Werte_eintragen(#5/2/2024#, "07:30", 110, #5/3/2024#, "12:15", 145)
-        Dim Datei As String = Path.Combine(Path.GetDirectoryName(Datenbank), "Diary.csv")
+        Dim Datei As String = Path.Combine(Path.GetDirectoryName(Datenbank), "Tagebuch.csv")
         Hauptfenster.CSV_exportieren(Datei)
         Assert.Equal("Datum;Uhrzeit;Messwert;Einheit;Temperaturwarnung;Außerhalb Zielbereich;Sonstiges;Vor Mahlzeit;Nach Mahlzeit;Kontrolle", File.ReadAllLines(Datei)(0))
 
@@ -98,6 +135,12 @@ Public Class MenueTests
         Sql_ausführen("DELETE FROM Diabetes_Werte_Tabelle")
         Assert.Contains("2 Datensätze hinzugefügt", Hauptfenster.CSV_importieren(Datei))
         Assert.Equal(Vorher, Lesen())
+
+        ' Eine Datei ohne Kopfzeile lehnt BZ_IMPORT mit einer Warnung ab; danach keine Statusmeldung.
+        File.WriteAllText(Datei, "02.05.2024;07:30;110;mg/dl;;;;;;")
+        Dim Meldung As String = Nothing
+        Bedienen(Of Nur_Meldungen)(Sub() Meldung = Hauptfenster.CSV_importieren(Datei))
+        Assert.Equal("", Meldung)
     End Sub
 
     <Fact>
