@@ -19,7 +19,7 @@ Partial Public Class Class_DB_Connection
 
         Dim Heute As Date = Date.Today
         Try
-            Dim dtBZ As DataTable = Tabelle_laden("Select Datum, Blutzucker from Diabetes_Werte_Tabelle where Blutzucker > 0 and BenutzerLoginName = ?")
+            Dim dtBZ As DataTable = Form1.Mainform.Tabelle_lesen("Select Datum, Blutzucker from Diabetes_Werte_Tabelle where Blutzucker > 0 and BenutzerLoginName = ?", Class_Daten.UserName & "")
             Dim Mittel90 As Double = Mittelwert(dtBZ, "Blutzucker", Heute.AddDays(-90))
             Dim Mittel() As Double = {Mittelwert(dtBZ, "Blutzucker", Heute.AddDays(-7)), _
                                       Mittelwert(dtBZ, "Blutzucker", Heute.AddDays(-30)), _
@@ -43,7 +43,7 @@ Partial Public Class Class_DB_Connection
             Next
             Class_Labels_erstellen.lbl_Durchschnittswerte_Information(4).Text = If(Anzahl = 0, "", Format(Treffer / Anzahl * 100, "0") & " %")
 
-            Dim dtBD As DataTable = Tabelle_laden("Select Blutdruck_1, Blutdruck_2 from Diabetes_Blutdruck_Tabelle where BenutzerLoginName = ?")
+            Dim dtBD As DataTable = Form1.Mainform.Tabelle_lesen("Select Blutdruck_1, Blutdruck_2 from Diabetes_Blutdruck_Tabelle where BenutzerLoginName = ?", Class_Daten.UserName & "")
             Dim Sys As Double = Mittelwert(dtBD, "Blutdruck_1", Nothing)
             Class_Labels_erstellen.lbl_Durchschnittswerte_Information(5).Text = _
                 If(Double.IsNaN(Sys), "", Format(Sys, "0") & "/" & Format(Mittelwert(dtBD, "Blutdruck_2", Nothing), "0"))
@@ -53,7 +53,7 @@ Partial Public Class Class_DB_Connection
             Dim Muster() As String = {"0", "0.00", "0.00"}
             Dim Einheit() As String = {" mg/dl", " mg/dl", ""}
             For i As Integer = 0 To 2
-                Dim dtLabor As DataTable = Tabelle_laden("Select " & Labor(i) & " where BenutzerLoginName = ? order by Datum desc")
+                Dim dtLabor As DataTable = Form1.Mainform.Tabelle_lesen("Select " & Labor(i) & " where BenutzerLoginName = ? order by Datum desc", Class_Daten.UserName & "")
                 While dtLabor.Rows.Count > 5
                     dtLabor.Rows.RemoveAt(5)
                 End While
@@ -65,15 +65,6 @@ Partial Public Class Class_DB_Connection
         End Try
 
     End Sub
-
-    Private Shared Function Tabelle_laden(ByVal strSql As String) As DataTable
-        cmd = New OleDbCommand(strSql, Form1.Mainform.conn)
-        cmd.Parameters.AddWithValue("BenutzerLoginName", Class_Daten.UserName & "")
-        da = New OleDbDataAdapter(cmd)
-        ds = New DataSet
-        da.Fill(ds)
-        Return ds.Tables(0)
-    End Function
 
     ''' <summary>Mittelwert einer Spalte (ohne leere Werte), ab einem Datum, falls angegeben; NaN ohne Werte.</summary>
     Private Shared Function Mittelwert(ByVal dt As DataTable, ByVal Spalte As String, ByVal Ab As Date) As Double

@@ -36,17 +36,17 @@ Partial Public Class Form1
         Return cmdBefehl
     End Function
 
-    ''' <summary>Gemeinsames Verhalten der Menüdialoge: runde Ecken, Kopfleiste, Esc und X schließen.</summary>
-    Public Shared Sub Dialog_einrichten(ByVal Dialog As Form, ByVal Rahmen As Panel, ByVal Schließen As Button)
+    ''' <summary>Gemeinsames Verhalten der Menüdialoge: runde Ecken (auch des Rahmens, falls angegeben), Kopfleiste, Esc und X schließen.</summary>
+    Public Shared Sub Dialog_einrichten(ByVal Dialog As Form, Optional ByVal Rahmen As Panel = Nothing, Optional ByVal Schließen As Button = Nothing)
         AddHandler Dialog.Load, Sub()
                                     Class_Daten.abrunden(Dialog, 0, 0, Dialog.Width, Dialog.Height, 20)
-                                    Class_Daten.abrunden(Rahmen, 0, 0, Rahmen.Width, Rahmen.Height, 20)
+                                    If Rahmen IsNot Nothing Then Class_Daten.abrunden(Rahmen, 0, 0, Rahmen.Width, Rahmen.Height, 20)
                                 End Sub
         AddHandler Dialog.Paint, Sub(sender As Object, e As PaintEventArgs) Class_Daten.Kopfleiste_zeichnen(Dialog, e)
         AddHandler Dialog.KeyPress, Sub(sender As Object, e As KeyPressEventArgs)
                                         If e.KeyChar = Chr(27) Then Dialog.Close()
                                     End Sub
-        AddHandler Schließen.Click, Sub() Dialog.Close()
+        If Schließen IsNot Nothing Then AddHandler Schließen.Click, Sub() Dialog.Close()
     End Sub
 
     ''' <summary>Schreibt die Spalten einer Zeile (DataRow oder DataRowView) als Text in die Felder.</summary>

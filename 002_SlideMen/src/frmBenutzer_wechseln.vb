@@ -8,11 +8,11 @@ Public Class frmBenutzer_wechseln
 
     Public Sub New(ByVal Benutzer As DataTable)
         InitializeComponent()
+        Form1.Dialog_einrichten(Me)
         dtBenutzer = Benutzer
     End Sub
 
     Private Sub frmBenutzer_wechseln_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Class_Daten.abrunden(Me, 0, 0, Me.Width, Me.Height, 20)
         For Each Zeile As DataRow In dtBenutzer.Rows
             cmbBenutzer.Items.Add(Zeile("BenutzerLoginName"))
         Next
@@ -35,10 +35,6 @@ Public Class frmBenutzer_wechseln
             txtPasswort.BackColor = Color.Yellow
             txtPasswort.Focus()
         End If
-    End Sub
-
-    Private Sub frmBenutzer_wechseln_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
-        Class_Daten.Kopfleiste_zeichnen(Me, e)
     End Sub
 
 End Class

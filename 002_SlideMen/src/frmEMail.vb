@@ -11,29 +11,13 @@ Public Class frmEMail
     Public Sub New(ByVal strText As String)
         'Dieser Aufruf ist für den Windows Form-Designer erforderlich.
         InitializeComponent()
+        Form1.Dialog_einrichten(Me, Panel1, Button1)
         txtVon.Text = Class_Daten.EMailAdresseVorgabe(0)
         txtAn.Text = Class_Daten.EMailAdresseVorgabe(1)
         txtBetreff.Text = Class_Daten.EMailAdresseVorgabe(2)
         txtText.Text = strText
         txtSMTP_Host.Text = Class_Daten.SMTP_HostName
         txtSMTP_Benutzer.Text = Class_Daten.SMTP_UserName
-    End Sub
-
-    Private Sub frmEMail_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Class_Daten.abrunden(Me, 0, 0, Me.Width, Me.Height, 20)
-        Class_Daten.abrunden(Panel1, 0, 0, Panel1.Width, Panel1.Height, 20)
-    End Sub
-
-    Private Sub frmEMail_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
-        Class_Daten.Kopfleiste_zeichnen(Me, e)
-    End Sub
-
-    Private Sub frmEMail_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        If e.KeyChar = Chr(27) Then Me.Close()
-    End Sub
-
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Me.Close()
     End Sub
 
     Private Sub btnSenden_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSenden.Click

@@ -1,7 +1,7 @@
 Imports System.Globalization
 
 ''' <summary>
-''' Datenimport aus Messgeräten (Issue "Device import"): jeder Importweg durch BZ_IMPORT, an der
+''' Datenimport aus Messgeräten: jeder Importweg durch BZ_IMPORT, an der
 ''' Messgeräte-Attrappe stubs/meter, deren Pseudo-Terminal als COMn im Arbeitsordner liegt. Der
 ''' Testlauf braucht LD_PRELOAD mit stubs/meter/bin/ptymodem.so (siehe README).
 ''' </summary>

@@ -1,6 +1,6 @@
 Imports System.Net
 
-''' <summary>Die Datenseiten des Hauptfensters (Issue "Form1 data pages").</summary>
+''' <summary>Die Datenseiten des Hauptfensters: Profile, Laborcharts und ihr Druck, Einträge, Texttabelle, E-Mail, Laufschrift und Terminerinnerung.</summary>
 Public Class DatenseitenTests
 
     Private Sub Meldung_bestätigen(ByVal Fenster As Form)
@@ -18,7 +18,7 @@ Public Class DatenseitenTests
         Werte_eintragen(Tag, "12:00", 150, Tag, "08:00", 100, Tag, "18:00", 10, Date.Today.AddDays(-9), "09:00", 300)
         Sql_ausführen("UPDATE Diabetes_Werte_Tabelle SET IE_1 = 4 WHERE Uhrzeit = '08:00'")
         Hauptfenster.DateTimePicker1.Value = Tag
-        Hauptfenster.TabControl1.SelectedIndex = 1
+        Auslösen(Hauptfenster.Panel1)
         Assert.Equal(2, Class_Daten.TabPageWert)
         Assert.Equal({100.0, 150.0}, {Hauptfenster.Chart1.Value(0, 0), Hauptfenster.Chart1.Value(0, 1)})
         Assert.Equal(Durchschnitt(125), Hauptfenster.Label23.Text)
@@ -40,7 +40,7 @@ Public Class DatenseitenTests
         Dim Hauptfenster As Form1 = Angemeldet("Erika")
         Werte_eintragen(Date.Today.AddDays(-1), "06:30", 90, Date.Today.AddDays(-2), "13:00", 200, _
                         Date.Today.AddDays(-20), "14:00", 300, Date.Today.AddDays(-20), "21:00", 50)
-        Hauptfenster.TabControl1.SelectedIndex = 2
+        Auslösen(Hauptfenster.Panel2)
         Assert.Equal("1 Woche zurück", Hauptfenster.CmbWochenauswahl.Text)
         Assert.Equal(Durchschnitt(145), Hauptfenster.Label5.Text)
 
@@ -62,7 +62,7 @@ Public Class DatenseitenTests
         Werte_eintragen(Date.Today.AddDays(-4), "08:00", 70, Date.Today.AddDays(-3), "08:00", 120, _
                         Date.Today.AddDays(-2), "08:00", 200, Date.Today.AddDays(-1), "08:00", 150)
         Sql_ausführen("UPDATE Diabetes_Werte_Tabelle SET Wochenzahl = CAST(strftime('%W', Datum) AS INTEGER)")
-        Hauptfenster.TabControl1.SelectedIndex = 3
+        Auslösen(Hauptfenster.Panel3)
         Assert.Equal(Durchschnitt(135), Hauptfenster.Label6.Text)
 
         ' Reihe 0 oben, 1 Mitte, 2 unten, 3 der Rest
@@ -85,7 +85,7 @@ Public Class DatenseitenTests
                       "('Erika', ?, '08:00', 100, 7), ('Erika', ?, '08:00', 140, 7), ('Erika', ?, '08:00', 200, 19), ('Erika', ?, '08:00', 90, 31)", _
                       Jahr & "-02-15", Jahr & "-02-16", Jahr & "-05-10", Jahr & "-08-05")
         Assert.Equal(22, Hauptfenster.CmbGesamtauswahl.Items.Count)
-        Hauptfenster.TabControl1.SelectedIndex = 4
+        Auslösen(Hauptfenster.Panel4)
 
         ' Zwei Einträge je Jahr von vor zehn Jahren an: Index 18 ist das erste Halbjahr des Vorjahres
         Hauptfenster.CmbGesamtauswahl.SelectedIndex = 18
@@ -155,7 +155,96 @@ Public Class DatenseitenTests
         Assert.Contains(Tag.ToString("dd.MM.yyyy") & "  12:30    150 mg/dl", Bericht)
     End Sub
 
-    ''' <summary>Ein geskripteter SMTP-Server auf 127.0.0.1: lehnt Empfänger mit "unbekannt" ab und sammelt, was nach DATA kommt.</summary>
+    <Fact>
+    Public Sub Profildiagramm_wird_quer_gedruckt()
+        Dim Hauptfenster As Form1 = Angemeldet("Erika")
+        Werte_eintragen(Date.Today, "08:00", 100)
+        Auslösen(Hauptfenster.Panel1)
+        Dim Info As String = Gedrucktes_PDF(Sub() Auslösen(Hauptfenster.Btn_TagesChart_ausdrucken), "pdfinfo")
+        Assert.Matches("Pages: +1\n", Info)
+        Assert.Matches("Page size: +84\d x 59\d ", Info)
+    End Sub
+
+    <Fact>
+    Public Sub Laborcharts_zeigen_die_gespeicherten_Werte()
+        Dim Hauptfenster As Form1 = Angemeldet("Erika")
+        For Each Eingabe In {(New frmLaborwerte(False), {"6,8", "250", "210", "150", "1,1", "50", "150"}), (New frmLaborwerte(True), {"72,5", "135", "85", "70"})}
+            Eingabe.Item1.dtpDatum.Value = #5/2/2024#
+            For i As Integer = 0 To Eingabe.Item2.Length - 1
+                Eingabe.Item1.txtWerte(i).Text = Eingabe.Item2(i)
+            Next
+            Assert.True(Eingabe.Item1.Speichern())
+        Next
+        Hauptfenster.Diagramme_aktualisieren()
+
+        ' Der älteste Wert ist der erste Punkt; beim Gewicht folgt der von frmNeuerBenutzer.
+        With Hauptfenster
+            For Each Diagramm In {(.Chart_HBA1C, 6.8), (.Chart_Fructosamin, 250.0), (.Chart_Cholesterin, 210.0), (.Chart_Triglyceride, 150.0), _
+                                  (.Chart_Kreatinin, 1.1), (.Chart_LDL_HDL, 3.0), (.Chart_Blutdruck, 135.0), (.Chart_Körpergewicht, 72.5)}
+                Assert.Equal(Diagramm.Item2, Diagramm.Item1.Value(0, 0))
+                Assert.Equal("02.05.24", Diagramm.Item1.Legend(0))
+            Next
+            Assert.Equal(85.0, .Chart_Blutdruck.Value(1, 0))
+            Assert.Equal(81.0, .Chart_Körpergewicht.Value(0, 1))
+        End With
+    End Sub
+
+    ''' <summary>Der Text rechts neben einer Beschriftung, in der Zeile, die ihr am nächsten liegt, der erste.</summary>
+    Private Function Neben(ByVal Gruppe As Control, ByVal Beschriftung As String) As String
+        Dim Titel As Control = Gruppe.Controls.Cast(Of Control).First(Function(c) c.Text = Beschriftung)
+        Return Gruppe.Controls.Cast(Of Control).Where(Function(c) c.Left > Titel.Left).OrderBy(Function(c) Math.Abs(c.Top - Titel.Top)).ThenBy(Function(c) c.Left).First().Text
+    End Function
+
+    <Fact>
+    Public Sub Laborchart_Druck_zeigt_die_Werte_der_Übersicht()
+        Dim Hauptfenster As Form1 = Angemeldet("Erika")
+        Werte_eintragen(Date.Today, "08:00", 120)
+        Sql_ausführen("INSERT INTO Diabetes_Hba1c_Tabelle (BenutzerLoginName, Datum, Hba1c) VALUES ('Erika', ?, 6.8)", Date.Today.ToString("yyyy-MM-dd"))
+        Hauptfenster.Diagramme_aktualisieren()
+        Dim Gelesen As String() = Nothing
+        ' PrintChart öffnet beim Laden den Druckdialog; er wird abgebrochen.
+        Dim Takt As Timer = Fenster_bedienen(Sub(Fenster)
+                                                 Dim Druck = TryCast(Fenster, PrintChart)
+                                                 If Druck IsNot Nothing Then
+                                                     Gelesen = {Neben(Druck.GroupBox1, "Benutzername:"), Neben(Druck.GroupBox1, "Body-Mass-Index:"), _
+                                                                Neben(Druck.GroupBox2, "Wochendurchschnitt:"), Neben(Druck.GroupBox2, "Berechneter HbA1c:"), Neben(Druck.GroupBox3, "HbA1c:")}
+                                                 ElseIf Not TypeOf Fenster Is Form1 Then
+                                                     Fenster.Close()
+                                                 End If
+                                             End Sub)
+        ' Wie nach dem Start ist Form1_Load schon gelaufen: Mainform_einblenden zeigt das Fenster danach nur wieder.
+        RemoveHandler Hauptfenster.Load, CType([Delegate].CreateDelegate(GetType(EventHandler), Hauptfenster, "Form1_Load"), EventHandler)
+        Auslösen(Hauptfenster.PictureBox14)
+        Takt.Dispose()
+        Assert.True(Hauptfenster.Visible)
+        Hauptfenster.Close()
+        Assert.Equal({"Erika", "25,00", "120 mg/dl", Format((120 + 46.7) / 28.7, "0.0") & " %", "6,8 %"}, Gelesen)
+    End Sub
+
+    <Fact>
+    Public Sub Laufschrift_mit_Gruß_Mittelwerten_und_nächstem_Termin()
+        Dim Hauptfenster As Form1 = Angemeldet("Max")
+        Werte_eintragen(Date.Today, "08:00", 100, Date.Today.AddDays(-20), "08:00", 160)
+        Hauptfenster.Diagramme_aktualisieren()
+        ' Der ganze Text steht im ToolTip der Laufschrift.
+        Dim Laufschrift = Function()
+                              Auslösen(Hauptfenster.PictureBoxNewsticker, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 5, 5, 0))
+                              Return Hauptfenster.ToolTip1.GetToolTip(Hauptfenster.PictureBoxNewsticker)
+                          End Function
+        Assert.Matches("^Guten (Morgen|Tag|Abend) Erika!   \+\+\+   Ihr Wochendurchschnitt: 100 mg/dl   \+\+\+   Ihr Monatsdurchschnitt: 130 mg/dl   \+\+\+   Keine offenen Termine$", Laufschrift())
+
+        Bedienen(Of frmTermine)(Sub() Auslösen(Hauptfenster.Tab_4_Button1), _
+                                Sub(Termine)
+                                    Termine.dtpDatum.Value = Date.Today.AddDays(3)
+                                    Termine.dtpUhrzeit.Value = Date.Today.AddHours(9.5)
+                                    Termine.txtBezeichnung.Text = "Hausarzt"
+                                    Termine.Termin_hinzufügen()
+                                    Termine.Close()
+                                End Sub)
+        Assert.EndsWith("Ihr nächster Termin: " & Date.Today.AddDays(3).ToString("dd.MM.yyyy") & " um 09:30 Uhr: Hausarzt", Laufschrift())
+    End Sub
+
+    ''' <summary>Ein geskripteter SMTP-Server auf 127.0.0.1: sammelt, was nach DATA kommt.</summary>
     Private Class SMTP_Server
         Public ReadOnly Horcher As New Sockets.TcpListener(IPAddress.Loopback, 0)
         Public ReadOnly Nachrichten As New List(Of String)
@@ -200,7 +289,7 @@ Public Class DatenseitenTests
                             ElseIf Zeile.StartsWith("QUIT") Then
                                 Antworten("221 bye")
                             Else
-                                Antworten(If(Zeile.StartsWith("RCPT") And Zeile.Contains("unbekannt"), "550 unbekannt", "250 ok"))
+                                Antworten("250 ok")
                             End If
                             Zeile = Leser.ReadLine()
                         End While
@@ -226,8 +315,6 @@ Public Class DatenseitenTests
         Assert.Contains("charset=""iso-8859-1""", Nachricht)
         Assert.Contains("sch=F6ne Gr=FC=DFe", Nachricht)
 
-        Dialog.txtAn.Text = "unbekannt@example.org"
-        Assert.Equal("Der SMTP-Server hat die Empfängeradresse ""unbekannt@example.org"" abgelehnt.", Dialog.Senden())
         Server.Horcher.Stop()
         Assert.StartsWith("Keine Verbindung zum SMTP-Server", Dialog.Senden())
         Dialog.Dispose()

@@ -1,32 +1,5 @@
-''' <summary>Die Menüfunktionen Tab_1 bis Tab_6 und ihre Dialoge (Issue "Form1 menu functions").</summary>
+''' <summary>Die Menüfunktionen Tab_1 bis Tab_6 und ihre Dialoge: Eintragen, Datenaustausch, Benutzer, Arzt, Extras, Favoriten.</summary>
 Public Class MenueTests
-
-    ''' <summary>Für Bedienen, wenn nur Meldungen zu schließen sind.</summary>
-    Private Class Nur_Meldungen
-        Inherits Form
-    End Class
-
-    ''' <summary>
-    ''' Führt Auslöser aus; öffnet sich dabei ein Fenster vom Typ T, wird es mit Bedienung bedient
-    ''' (ohne Bedienung geschlossen). Meldungsfenster werden geschlossen. True, wenn T erschien.
-    ''' </summary>
-    Private Shared Function Bedienen(Of T As Form)(ByVal Auslöser As Action, Optional ByVal Bedienung As Action(Of T) = Nothing) As Boolean
-        Dim Gesehen As Boolean
-        Dim Zeitgeber As Timer = Fenster_bedienen(Sub(Fenster)
-                                                      If Fenster.GetType.Name = "MessageBoxForm" Then
-                                                          Fenster.Close()
-                                                      ElseIf TypeOf Fenster Is T AndAlso Not Gesehen AndAlso Fenster.Visible Then
-                                                          Gesehen = True
-                                                          If Bedienung Is Nothing Then Fenster.Close() Else Bedienung(CType(Fenster, T))
-                                                      End If
-                                                  End Sub)
-        Try
-            Auslöser()
-        Finally
-            Zeitgeber.Dispose()
-        End Try
-        Return Gesehen
-    End Function
 
     Private Shared Function Anzahl(ByVal strTabelle As String, Optional ByVal Benutzer As String = "Erika") As Long
         Return CLng(Sql_ausführen("Select count(*) from " & strTabelle & " where BenutzerLoginName = ?", Benutzer).Rows(0)(0))
@@ -89,20 +62,8 @@ Public Class MenueTests
     <Fact>
     Public Sub Langer_Text_wird_auf_allen_Seiten_vollständig_gedruckt()
         Dim Hauptfenster As Form1 = Programm_starten()
-        ' Die PDF-Warteschlange von CUPS legt jeden Druck als PDF in ~/PDF ab (README).
-        Dim Ordner As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
-        Dim Beginn As Date = Date.Now
-        Bedienen(Of Nur_Meldungen)(Sub() Hauptfenster.Text_drucken(String.Join(vbCrLf, Enumerable.Range(1, 100).Select(Function(i) "Zeile " & i))))
-        Dim Datei As String = Nothing, Größe As Long = -1
-        For Versuch As Integer = 1 To 60
-            Threading.Thread.Sleep(1000)
-            Dim Neu As String = If(Directory.Exists(Ordner), Directory.GetFiles(Ordner, "*.pdf").FirstOrDefault(Function(D) File.GetLastWriteTime(D) >= Beginn), Nothing)
-            If Neu IsNot Nothing AndAlso New FileInfo(Neu).Length = Größe Then Datei = Neu : Exit For
-            If Neu IsNot Nothing Then Größe = New FileInfo(Neu).Length
-        Next
-        Assert.NotNull(Datei)
-        Dim Umwandlung As Process = Process.Start(New ProcessStartInfo("pdftotext", """" & Datei & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim Gedruckt = Text.RegularExpressions.Regex.Matches(Umwandlung.StandardOutput.ReadToEnd(), "Zeile (\d+)").Cast(Of Text.RegularExpressions.Match).Select(Function(M) CInt(M.Groups(1).Value))
+        Dim Ausgabe As String = Gedrucktes_PDF(Sub() Hauptfenster.Text_drucken(String.Join(vbCrLf, Enumerable.Range(1, 100).Select(Function(i) "Zeile " & i))), "pdftotext")
+        Dim Gedruckt = Text.RegularExpressions.Regex.Matches(Ausgabe, "Zeile (\d+)").Cast(Of Text.RegularExpressions.Match).Select(Function(M) CInt(M.Groups(1).Value))
         Assert.Equal(Enumerable.Range(1, 100), Gedruckt)
     End Sub
 
@@ -153,6 +114,10 @@ Public Class MenueTests
         Assert.True(Bedienen(Of frmBenutzer_wechseln)(Sub() Auslösen(Hauptfenster.Tab_3_Button1), _
                                                       Sub(Anmeldung)
                                                           Anmeldung.cmbBenutzer.SelectedItem = "Erika"
+                                                          ' Ein falsches Passwort wird abgewiesen, die Anmeldung bleibt offen.
+                                                          Anmeldung.txtPasswort.Text = "falsch"
+                                                          Bedienen(Of Nur_Meldungen)(Sub() Auslösen(Anmeldung.btnAnmelden))
+                                                          Assert.Equal("Max", Class_Daten.UserName)
                                                           Anmeldung.txtPasswort.Text = "geheim"
                                                           Auslösen(Anmeldung.btnAnmelden)
                                                       End Sub))
@@ -181,6 +146,9 @@ Public Class MenueTests
         Next
         Assert.Equal(1, Anzahl("Diabetes_Einstellungen_Tabelle", "Max"))
         Assert.Equal({"max"}, Class_Daten.arrBenutzer)
+        ' Ohne gespeichertes Passwort braucht die Anmeldung keins.
+        Assert.True(Bedienen(Of frmBenutzer_wechseln)(Sub() Auslösen(Hauptfenster.Tab_3_Button1), Sub(Anmeldung) Auslösen(Anmeldung.btnAnmelden)))
+        Assert.Equal("Max", Class_Daten.UserName)
     End Sub
 
     <Fact>

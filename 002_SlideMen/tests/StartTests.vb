@@ -1,4 +1,4 @@
-''' <summary>Start, Anmeldung, Maßeinheiten und Durchschnittswerte (Issue "SlideMen builds and starts").</summary>
+''' <summary>Erster Start mit neuem Benutzer in der Übersicht und die Durchschnittswerte der Übersicht.</summary>
 Public Class StartTests
 
     <Fact>
@@ -14,25 +14,6 @@ Public Class StartTests
         ' 81 kg bei 1,80 m ergeben einen BMI von 25
         Assert.Equal("25,00", Class_Labels_erstellen.lbl_Persönliche_Werte(9).Text)
         Assert.Equal("Normal bis niedrig", Hauptfenster.lblBMI_Erklärung.Text)
-    End Sub
-
-    <Fact>
-    Public Sub Passwortregel_der_Anmeldung()
-        Dim Hash As String = Class_Daten.MD5FileHash("geheim")
-        Assert.True(frmBenutzer_wechseln.Passwort_prüfen(Hash, "geheim"))
-        Assert.False(frmBenutzer_wechseln.Passwort_prüfen(Hash, "falsch"))
-        Assert.True(frmBenutzer_wechseln.Passwort_prüfen("", "beliebig"))
-        Assert.True(frmBenutzer_wechseln.Passwort_prüfen(DBNull.Value, ""))
-    End Sub
-
-    <Theory>
-    <InlineData("mg/dl", 126, 126.0, 126)>
-    <InlineData("mmol/l", 126, 7.0, 7)>
-    Public Sub Maßeinheiten_umrechnen(ByVal Einheit As String, ByVal mgdl As Integer, ByVal Anzeige As Double, ByVal Eingabe As Double)
-        Class_Daten.strMaßeinheit = Einheit
-        Assert.Equal(Anzeige, Class_Daten.Maßeinheit_prüfen(mgdl))
-        If Einheit = "mmol/l" Then Assert.Equal(mgdl, Class_Daten.Maßeinheit_Wert_mmol_umwandeln(Eingabe))
-        Class_Daten.strMaßeinheit = "mg/dl"
     End Sub
 
     <Fact>

@@ -15,6 +15,8 @@ Public Module Testumgebung
         Datenbank = Path.Combine(Ordner, "Diabetes.mdb")
         Dim Hauptfenster As New Form1()
         Hauptfenster.Programm_vorbereiten(Datenbank)
+        ' Wie Benutzer_anmelden beim Start: die Benutzerliste (arrBenutzer) kommt aus dieser Datenbank.
+        Hauptfenster.Benutzer_einlesen()
         Return Hauptfenster
     End Function
 
@@ -28,9 +30,9 @@ Public Module Testumgebung
         Return Hauptfenster
     End Function
 
-    ''' <summary>Löst ein Ereignis über seine On…-Methode aus (Klick, Takt), auch in einem nicht angezeigten Fenster.</summary>
-    Public Sub Auslösen(ByVal Objekt As Object, Optional ByVal strMethode As String = "OnClick")
-        Objekt.GetType().GetMethod(strMethode, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Objekt, {EventArgs.Empty})
+    ''' <summary>Löst ein Ereignis über seine On…-Methode aus (Klick, Takt, Maus), auch in einem nicht angezeigten Fenster.</summary>
+    Public Sub Auslösen(ByVal Objekt As Object, Optional ByVal strMethode As String = "OnClick", Optional ByVal Argumente As EventArgs = Nothing)
+        Objekt.GetType().GetMethod(strMethode, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Objekt, {If(Argumente, EventArgs.Empty)})
     End Sub
 
     ''' <summary>Ruft Aktion alle 50 ms für jedes offene Fenster auf, auch während ein modales Fenster offen ist.</summary>
@@ -43,6 +45,53 @@ Public Module Testumgebung
                               End Sub
         Takt.Start()
         Return Takt
+    End Function
+
+    ''' <summary>Für Bedienen, wenn nur Meldungen zu schließen sind.</summary>
+    Public Class Nur_Meldungen
+        Inherits Form
+    End Class
+
+    ''' <summary>
+    ''' Führt Auslöser aus; öffnet sich dabei ein Fenster vom Typ T, wird es mit Bedienung bedient
+    ''' (ohne Bedienung geschlossen). Meldungsfenster werden geschlossen. True, wenn T erschien.
+    ''' </summary>
+    Public Function Bedienen(Of T As Form)(ByVal Auslöser As Action, Optional ByVal Bedienung As Action(Of T) = Nothing) As Boolean
+        Dim Gesehen As Boolean
+        Dim Zeitgeber As Timer = Fenster_bedienen(Sub(Fenster)
+                                                      If Fenster.GetType.Name = "MessageBoxForm" Then
+                                                          Fenster.Close()
+                                                      ElseIf TypeOf Fenster Is T AndAlso Not Gesehen AndAlso Fenster.Visible Then
+                                                          Gesehen = True
+                                                          If Bedienung Is Nothing Then Fenster.Close() Else Bedienung(CType(Fenster, T))
+                                                      End If
+                                                  End Sub)
+        Try
+            Auslöser()
+        Finally
+            Zeitgeber.Dispose()
+        End Try
+        Return Gesehen
+    End Function
+
+    ''' <summary>
+    ''' Druckt mit Drucken (Meldungen werden geschlossen) und wartet auf das PDF, das die PDF-Warteschlange
+    ''' von CUPS (README) dafür in ~/PDF ablegt. Gibt die Ausgabe von pdftotext oder pdfinfo zu diesem PDF zurück.
+    ''' </summary>
+    Public Function Gedrucktes_PDF(ByVal Drucken As Action, ByVal strProgramm As String) As String
+        Dim Ordner As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim Beginn As Date = Date.Now
+        Bedienen(Of Nur_Meldungen)(Drucken)
+        Dim Datei As String = Nothing, Größe As Long = -1
+        For Versuch As Integer = 1 To 60
+            Threading.Thread.Sleep(1000)
+            Dim Neu As String = If(Directory.Exists(Ordner), Directory.GetFiles(Ordner, "*.pdf").FirstOrDefault(Function(D) File.GetLastWriteTime(D) >= Beginn), Nothing)
+            If Neu IsNot Nothing AndAlso New FileInfo(Neu).Length = Größe Then Datei = Neu : Exit For
+            If Neu IsNot Nothing Then Größe = New FileInfo(Neu).Length
+        Next
+        Assert.NotNull(Datei)
+        Dim Aufruf As Process = Process.Start(New ProcessStartInfo(strProgramm, """" & Datei & """" & If(strProgramm = "pdftotext", " -", "")) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Return Aufruf.StandardOutput.ReadToEnd()
     End Function
 
     ''' <summary>Legt einen Benutzer über frmNeuerBenutzer an; er ist danach angemeldet.</summary>
