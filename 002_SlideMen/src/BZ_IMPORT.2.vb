@@ -186,6 +186,7 @@ Partial Public Class BZ_IMPORT
                 Timer1.Enabled = True
             Catch ex As Exception
                 MessageBox.Show("Unable to write to comm port")
+                TabControl1.Enabled = True : Panel1.Enabled = True : Panel2.Enabled = True
                 Button4.Enabled = True
                 Button6.Enabled = True
                 Button7.Enabled = True
@@ -224,6 +225,7 @@ Partial Public Class BZ_IMPORT
                 Timer1.Enabled = True
             Catch ex As Exception
                 MessageBox.Show("Unable to write to comm port")
+                TabControl1.Enabled = True : Panel1.Enabled = True : Panel2.Enabled = True
                 Button4.Enabled = True
                 Button6.Enabled = True
                 Button7.Enabled = True
@@ -266,6 +268,7 @@ Partial Public Class BZ_IMPORT
                     m_CommPort.Close()
                 End If
                 MessageBox.Show("Unable to write to comm port")
+                TabControl1.Enabled = True : Panel1.Enabled = True : Panel2.Enabled = True
                 Button4.Enabled = True
                 Button6.Enabled = True
                 Button7.Enabled = True
@@ -304,6 +307,7 @@ Partial Public Class BZ_IMPORT
                 Timer1.Enabled = True
             Catch ex As Exception
                 MessageBox.Show("Unable to write to comm port")
+                TabControl1.Enabled = True : Panel1.Enabled = True : Panel2.Enabled = True
                 Button4.Enabled = True
                 Button6.Enabled = True
                 Button7.Enabled = True
@@ -344,6 +348,7 @@ Partial Public Class BZ_IMPORT
                     m_CommPort.Close()
                 End If
                 MessageBox.Show("Unable to write to comm port")
+                TabControl1.Enabled = True : Panel1.Enabled = True : Panel2.Enabled = True
                 Button4.Enabled = True
                 Button6.Enabled = True
                 Button7.Enabled = True

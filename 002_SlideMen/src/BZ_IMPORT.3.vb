@@ -168,7 +168,7 @@ Partial Public Class BZ_IMPORT
             Me.Close()
         Else
             ' On the seventh tick polling stops, strTempWerte_Final is written to
-            ' BayerLogFile.txt, replacing any earlier file, and parsing moves to a worker thread.
+            ' BayerLogFile.txt, replacing any earlier file, and parsing follows the tick.
             If Durchlauf = 7 Then
 
                 Timer6.Enabled = False
@@ -185,9 +185,9 @@ Partial Public Class BZ_IMPORT
                 f = Nothing
 
 
-                ' Datenformatieren runs off the UI thread, so this tick returns at once.
-                Dim ThreadA As New Thread(AddressOf Datenformatieren)
-                ThreadA.Start()
+                ' Datenformatieren runs on the UI thread, which owns the controls it updates, once
+                ' this tick has returned.
+                BeginInvoke(New MethodInvoker(AddressOf Datenformatieren))
 
             Else
                 Durchlauf = Durchlauf + 1

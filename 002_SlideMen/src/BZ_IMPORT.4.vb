@@ -112,6 +112,7 @@ Sub Datenimport_AccuChekMobile(ByVal strDateiPfad As String)
            Call System.Threading.Thread.Sleep(1)
            System.Windows.Forms.MessageBox.Show("Datenimport nicht möglich, bitte wiederholen Sie den Vorgang.", "Datenimport ACCU-CHEK Mobile", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
            Button23.Enabled = True
+           sr.Close()
            Exit Sub
        End If
 

@@ -91,6 +91,7 @@ Partial Public Class BZ_IMPORT
             tmrAntwort.Enabled = True
         Catch ex As Exception
             MessageBox.Show("Unable to write to comm port")
+            TabControl1.Enabled = True : Panel1.Enabled = True : Panel2.Enabled = True
             Button14.Enabled = True
         End Try
     End Sub

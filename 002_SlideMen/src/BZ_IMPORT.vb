@@ -188,9 +188,9 @@ Partial Public Class BZ_IMPORT
                 Timer2.Enabled = False '<-------Timer beenden
                 com_trennen() '<-----------COMM-Port wird wieder geschlossen!
                 ' Timer2 is stopped and the port closed first, so no further ACKs are sent while
-                ' parsing runs on its own thread.
-                Dim Datenauslesen As New System.Threading.Thread(AddressOf Datenformatieren)
-                Datenauslesen.Start()
+                ' parsing runs. It runs on the UI thread, which owns the controls it updates, once
+                ' this tick has returned.
+                BeginInvoke(New MethodInvoker(AddressOf Datenformatieren))
 
             Else
                 Durchlauf = Durchlauf + 1
@@ -211,6 +211,7 @@ Partial Public Class BZ_IMPORT
 
                     m_CommPort.Write(byteSendData)
                 Catch ex As Exception
+                    Timer2.Enabled = False
                     Cursor.Current = Cursors.Default
                     MessageBox.Show("Unable to write to comm port")
                     Button14.Enabled = True
@@ -364,12 +365,13 @@ Partial Public Class BZ_IMPORT
 
                 ' Readings of four or more characters lose one character. With a dot at position 1
                 ' the fourth character goes, so "5.55" becomes "5.5". Otherwise the fifth
-                ' character goes. Shorter readings pass unchanged.
+                ' character goes, where there is one, so "10.25" becomes "10.2" and "12.3" stays.
+                ' Shorter readings pass unchanged.
                 If BZ_Wert(Durchlauf_for).Length >= 4 Then 'Beim COMPASS sind das Punkte Minus es wird nach der ersten Stelle der Punkt gesetzt obwohl keiner da ist und dann hier aus herausgeschnitten..
                     If BZ_Wert(Durchlauf_for).IndexOf(".") = 1 Then
                         EndBZWert(Durchlauf_for) = BZ_Wert(Durchlauf_for).Remove(3, 1)
                     Else
-                        EndBZWert(Durchlauf_for) = BZ_Wert(Durchlauf_for).Remove(4, 1)
+                        EndBZWert(Durchlauf_for) = BZ_Wert(Durchlauf_for).Remove(4, Math.Min(1, BZ_Wert(Durchlauf_for).Length - 4))
                     End If
                 Else
                     EndBZWert(Durchlauf_for) = BZ_Wert(Durchlauf_for)

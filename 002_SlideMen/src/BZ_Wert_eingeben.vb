@@ -428,6 +428,7 @@ Public Class BZ_Wert_eingeben
         Dim r As Rectangle = New Rectangle(0, 0, Me.Width, 40)
         myBrush = New System.Drawing.Drawing2D.LinearGradientBrush(r, Color.White, Color.Black, System.Drawing.Drawing2D.LinearGradientMode.Vertical)
         e.Graphics.FillRectangle(myBrush, r)
+        myBrush.Dispose()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click

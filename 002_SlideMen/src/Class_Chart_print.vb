@@ -20,6 +20,7 @@ Public Class Class_Chart_print
             Dim gr As Graphics = ChartName.CreateGraphics()
             ' The snapshot goes into the shared formImage, because the PrintPage handler reads it
             ' from there. It must be set before Print is called.
+            If formImage IsNot Nothing Then formImage.Dispose()
             formImage = New Bitmap(ChartName.Width, ChartName.Height, gr)
             ChartName.DrawToBitmap(formImage, ChartName.ClientRectangle)
             gr.Dispose()

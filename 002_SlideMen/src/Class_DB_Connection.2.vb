@@ -126,7 +126,7 @@ Partial Public Class Class_DB_Connection
                     End If
 
                     .Border = False
-                    .OpenData(COD.Values, 1, Class_DB_Connection.ds.Tables(0).Rows.Count - 1)
+                    .OpenData(COD.Values, If(Class_Daten.Tagesprofil_Anzeige = 1, 1, Class_Daten.Tagesprofil_Anzeige + 1), Class_DB_Connection.ds.Tables(0).Rows.Count)
                     ' mg/dl labels show whole numbers. The other unit shows one decimal, so 5.6
                     ' appears as "5.6".
                     If Class_Daten.strMaßeinheit = "mg/dl" Then
@@ -183,17 +183,23 @@ Partial Public Class Class_DB_Connection
 
                     'Fensteranpassung und Beschriftung der Hochachse
                     If dt1.Rows.Count > 0 Then
+                        ' Modes 2 and 3 may leave any column of a row empty; it counts as 0.
+                        Dim Zahl = Function(Wert As Object) If(IsDBNull(Wert), 0, CDbl(Wert))
                         If Class_Daten.Tagesprofil_Anzeige = 3 Then
                             Dim result1 As Integer
-                            ' In mode 3 the limit comes from Wert_0 alone, even though the insulin
-                            ' bars are stacked on top of it.
-                            result1 = Class_Daten.Maßeinheit_prüfen(dt1.Compute("MAX(Wert_0)", ""))
+                            ' In mode 3 the insulin bars are stacked on top of the reading, so the
+                            ' highest stack of a row sets the limit.
+                            For Each Zeile As DataRow In dt1.Rows
+                                result1 = Math.Max(result1, Class_Daten.Maßeinheit_prüfen(Zahl(Zeile("Wert_0"))) + Zahl(Zeile("Wert_1")) + Zahl(Zeile("Wert_2")) + Zahl(Zeile("Wert_3")))
+                            Next
                             .AxisY.Max = result1 + 20
                         ElseIf Class_Daten.Tagesprofil_Anzeige = 2 Then
                             Dim result2 As Integer
-                            ' In mode 2 only Wert_1 sets the limit, and no unit conversion applies
-                            ' because these are insulin units.
-                            result2 = dt1.Compute("MAX(Wert_1)", "")
+                            ' In mode 2 the highest of the three doses sets the limit, and no unit
+                            ' conversion applies because these are insulin units.
+                            For Each Zeile As DataRow In dt1.Rows
+                                result2 = Math.Max(result2, Math.Max(Zahl(Zeile("Wert_1")), Math.Max(Zahl(Zeile("Wert_2")), Zahl(Zeile("Wert_3")))))
+                            Next
                             .AxisY.Max = result2 + 20
                         ElseIf Class_Daten.Tagesprofil_Anzeige = 1 Then
                             Dim result3 As Integer

@@ -198,7 +198,7 @@ Partial Public Class Class_DB_Connection
                     .Chart3D = False
 
                     'ChartFX öffnen
-                    .OpenData(COD.Values, 1, ds.Tables(0).Rows.Count - 1)
+                    .OpenData(COD.Values, 1, ds.Tables(0).Rows.Count)
 
                     Dim count As Integer
 
@@ -475,7 +475,7 @@ Partial Public Class Class_DB_Connection
                     .Chart3D = False
 
                     'ChartFX öffnen
-                    .OpenData(COD.Values, 1, ds.Tables(0).Rows.Count - 1)
+                    .OpenData(COD.Values, 1, ds.Tables(0).Rows.Count)
 
                     Dim count As Integer
 

@@ -95,7 +95,7 @@ Partial Public Class Class_DB_Connection
                 .Series(0).Color = Color.Red ' Farben 
                 .Border = False
                 .Chart3D = False ' 3DGrafik
-                .OpenData(SoftwareFX.ChartFX.Lite.COD.Values, 1, CInt(ds.Tables(0).Rows.Count) - 1) ' Anzahl der Werte
+                .OpenData(SoftwareFX.ChartFX.Lite.COD.Values, 1, CInt(ds.Tables(0).Rows.Count)) ' Anzahl der Werte
                 ' mg/dl labels are whole numbers, and the other unit gets one decimal place.
                 If Class_Daten.strMaßeinheit = "mg/dl" Then
                     .AxisY.LabelsFormat.CustomFormat = "#,##0;"
@@ -328,7 +328,7 @@ Partial Public Class Class_DB_Connection
                 .PointLabels = False ' Anzeigen der Benutzer
                 .Chart3D = False ' 3DGrafik
                 .Border = False
-                .OpenData(SoftwareFX.ChartFX.Lite.COD.Values, 1, CInt(ds.Tables(0).Rows.Count) - 1) ' Anzahl der Werte
+                .OpenData(SoftwareFX.ChartFX.Lite.COD.Values, If(Auswahl > 1, 1, 4), CInt(ds.Tables(0).Rows.Count)) ' Anzahl der Werte
 
                 For intRow As Integer = 0 To CInt(ds.Tables(0).Rows.Count) - 1
                     If Auswahl > 1 Then

@@ -271,7 +271,7 @@ Partial Public Class Class_DB_Connection
                     Form1.Mainform.Tab_6_Button4.Text = "Bearbeiten"
                 Case "Benutzer entfernen"
                     Form1.Mainform.Tab_6_Button4.Image = Form1.Mainform.Tab_3_Button4.Image
-                    Form1.Mainform.Tab_6_Button4.Text = "Benutzer entfernen"
+                    Form1.Mainform.Tab_6_Button4.Text = "Entfernen"
 
                 Case "Arzttermin hinzufügen"
                     Form1.Mainform.Tab_6_Button4.Image = Form1.Mainform.Tab_4_Button1.Image

@@ -71,10 +71,11 @@ Partial Public Class Class_DB_Connection
                 dtmNow = Now.ToShortDateString
                 If dtmGeburtsdatum <> dtmNow Then
                     Class_Labels_erstellen.lbl_Persönliche_Werte(5).Text = ds.Tables(0).Rows(0).Item("Geburtsdatum")
-                    ' DateDiff counts the month boundaries crossed, not whole months, and the
-                    ' result is divided by 12 and cut down with Int. For example, a birth date of
-                    ' 15.03.1980 and a date of 10.03.2020 give 480 months, so 40 years.
-                    decDiff = DateDiff(DateInterval.Month, dtmGeburtsdatum, dtmNow)
+                    ' DateDiff counts the month boundaries crossed; before the day of the month of
+                    ' the birth date the current month is not yet whole. The whole months are
+                    ' divided by 12 and cut down with Int. For example, a birth date of
+                    ' 15.03.1980 and a date of 10.03.2020 give 479 months, so 39 years.
+                    decDiff = DateDiff(DateInterval.Month, dtmGeburtsdatum, dtmNow) - If(dtmNow.Day < dtmGeburtsdatum.Day, 1, 0)
                     Class_Labels_erstellen.lbl_Persönliche_Werte(6).Text = CStr(Int(decDiff / 12)) & " Jahre"
                 Else
                     Class_Labels_erstellen.lbl_Persönliche_Werte(6).Text = ""
@@ -85,8 +86,8 @@ Partial Public Class Class_DB_Connection
             End If
 
             Dim decGröße As Decimal = 0
-            ' A height of zero leaves decGröße at 0, which turns off the BMI below.
-            If ds.Tables(0).Rows(0).Item("Groesse") > 0 Then
+            ' A height of zero or none leaves decGröße at 0, which turns off the BMI below.
+            If Not IsDBNull(ds.Tables(0).Rows(0).Item("Groesse")) AndAlso ds.Tables(0).Rows(0).Item("Groesse") > 0 Then
                 Class_Labels_erstellen.lbl_Persönliche_Werte(8).Text = CStr((ds.Tables(0).Rows(0).Item("Groesse") & " cm"))
                 ' The height in cm becomes metres squared for the BMI. For example, 180 cm gives
                 ' 1.80 m and 3.24.
@@ -176,11 +177,10 @@ Partial Public Class Class_DB_Connection
                 Class_Labels_erstellen.lbl_Korrekturfaktor_Information(4).Text = ""
             End If
 
-            ' The target values are read without a DBNull check. A null throws into the Catch, and
-            ' the weight and BMI part below is then skipped.
-            intZielwert(0) = ds.Tables(0).Rows(0).Item("Zielwert_1")
-            intZielwert(1) = ds.Tables(0).Rows(0).Item("Zielwert_2")
-            intZielwert(2) = ds.Tables(0).Rows(0).Item("Zielwert_3")
+            ' A target value that was never stored takes the column's default.
+            intZielwert(0) = If(IsDBNull(ds.Tables(0).Rows(0).Item("Zielwert_1")), 80, ds.Tables(0).Rows(0).Item("Zielwert_1"))
+            intZielwert(1) = If(IsDBNull(ds.Tables(0).Rows(0).Item("Zielwert_2")), 120, ds.Tables(0).Rows(0).Item("Zielwert_2"))
+            intZielwert(2) = If(IsDBNull(ds.Tables(0).Rows(0).Item("Zielwert_3")), 180, ds.Tables(0).Rows(0).Item("Zielwert_3"))
 
 
 

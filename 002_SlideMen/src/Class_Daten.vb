@@ -68,13 +68,32 @@ Public Module Class_Daten
     ''' <summary>Zeichnet den 40 Pixel hohen Farbverlauf (weiß nach schwarz) oben im Formular.</summary>
     Public Sub Kopfleiste_zeichnen(ByVal Formular As Form, ByVal e As PaintEventArgs)
         Dim rect As Rectangle = New Rectangle(0, 0, Formular.Width, 40)
-        e.Graphics.FillRectangle(New LinearGradientBrush(rect, Color.White, Color.Black, LinearGradientMode.Vertical), rect)
+        Using Pinsel As New LinearGradientBrush(rect, Color.White, Color.Black, LinearGradientMode.Vertical)
+            e.Graphics.FillRectangle(Pinsel, rect)
+        End Using
     End Sub
 
     ''' <summary>MD5-Prüfsumme des Textes als Hex-Zeichenfolge.</summary>
     Public Function MD5FileHash(ByVal Text As String) As String
         Dim Hash As Byte() = MD5.Create().ComputeHash(System.Text.Encoding.UTF8.GetBytes(Text))
         Return BitConverter.ToString(Hash).Replace("-", "").ToLower()
+    End Function
+
+    ''' <summary>
+    ''' Gespeicherter Passwort-Hash "Salz:Schlüssel" (Base64, 49 Zeichen): PBKDF2 mit 10000 Runden.
+    ''' Ohne Salz wird ein neues zufälliges gezogen; mit dem Salz eines gespeicherten Hashes ergibt
+    ''' dasselbe Passwort denselben Text.
+    ''' </summary>
+    Public Function Passwort_Hash(ByVal Passwort As String, Optional ByVal Salz As Byte() = Nothing) As String
+        If Salz Is Nothing Then
+            Salz = New Byte(11) {}
+            Using Zufall As RandomNumberGenerator = RandomNumberGenerator.Create()
+                Zufall.GetBytes(Salz)
+            End Using
+        End If
+        Using Ableitung As New Rfc2898DeriveBytes(Passwort, Salz, 10000)
+            Return Convert.ToBase64String(Salz) & ":" & Convert.ToBase64String(Ableitung.GetBytes(24))
+        End Using
     End Function
 
 End Module

@@ -82,6 +82,8 @@ tmpW = 600
         ' The offset returns to 0 only once all text is out, so the next job starts at the
         ' beginning.
         IF strPrintString < strDruckString.Length THEN e.HasMorePages = True Else e.HasMorePages = False : strPrintString=0
+        f.Dispose()
+        strFormat.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.ToString)

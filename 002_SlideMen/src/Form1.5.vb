@@ -458,6 +458,7 @@ Partial Public Class Form1
                 ' The old hint is removed before a new one is added, so repeated visits to the tab
                 ' never stack labels on the page.
                 Me.TP_Menü_6.Controls.Remove(Me.lblHinweiseBenutzerdefiniert)
+                If Me.lblHinweiseBenutzerdefiniert IsNot Nothing Then Me.lblHinweiseBenutzerdefiniert.Dispose()
                 Me.lblHinweiseBenutzerdefiniert = New Label()
                 Me.lblHinweiseBenutzerdefiniert.Font = New Font("Arial", 14, FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte))
                 Me.lblHinweiseBenutzerdefiniert.BackColor = Color.Transparent

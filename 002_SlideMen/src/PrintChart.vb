@@ -76,7 +76,7 @@ Public Class PrintChart
                     .Chart3D = False
                     ' Rows before intCountDatenmenge are left out. With 30 rows and
                     ' intCountDatenmenge 10, there are 20 points, indexed 0 to 19.
-                    .OpenData(COD.Values, 1, Me.ds.Tables(0).Rows.Count - Me.intCountDatenmenge)
+                    .OpenData(COD.Values, If(Me.ds.Tables(0).TableName = "Diabetes_Blutdruck_Tabelle", If(bolPuls, 3, 2), 1), Me.ds.Tables(0).Rows.Count - Me.intCountDatenmenge)
 
                     Dim i As Integer
 

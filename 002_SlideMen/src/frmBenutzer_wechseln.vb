@@ -1,5 +1,5 @@
 ''' <summary>
-''' Anmeldung: Benutzer auswählen, Passwort gegen das gespeicherte MD5 (Benutzerpasswort) prüfen.
+''' Anmeldung: Benutzer auswählen, Passwort gegen den gespeicherten Hash (Benutzerpasswort) prüfen.
 ''' Ein leeres gespeichertes Passwort verlangt keine Eingabe. Setzt bei Erfolg Class_Daten.UserName.
 ''' </summary>
 Public Class frmBenutzer_wechseln
@@ -19,9 +19,14 @@ Public Class frmBenutzer_wechseln
         cmbBenutzer.SelectedIndex = Math.Max(0, cmbBenutzer.Items.IndexOf(Class_Daten.UserName & ""))
     End Sub
 
-    ''' <summary>True, wenn das eingegebene Passwort zum gespeicherten Hash passt oder keins gespeichert ist.</summary>
+    ''' <summary>
+    ''' True, wenn das eingegebene Passwort zum gespeicherten Hash passt oder keins gespeichert ist.
+    ''' Ein Hash "Salz:Schlüssel" kommt von Passwort_Hash, ein älterer ohne Salz ist ein MD5.
+    ''' </summary>
     Public Shared Function Passwort_prüfen(ByVal Gespeichert As Object, ByVal Eingabe As String) As Boolean
         If IsDBNull(Gespeichert) OrElse CStr(Gespeichert) = "" Then Return True
+        Dim Teile() As String = CStr(Gespeichert).Split(":"c)
+        If Teile.Length = 2 Then Return Class_Daten.Passwort_Hash(Eingabe.Trim, Convert.FromBase64String(Teile(0))) = CStr(Gespeichert)
         Return Class_Daten.MD5FileHash(Eingabe.Trim) = CStr(Gespeichert)
     End Function
 

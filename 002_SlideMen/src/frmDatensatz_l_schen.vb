@@ -137,6 +137,7 @@ Public Class frmDatensatz_löschen
         Dim rect As Rectangle = New Rectangle(0, 0, Me.Width, 40)
         brush = New System.Drawing.Drawing2D.LinearGradientBrush(rect, Color.White, Color.Black, System.Drawing.Drawing2D.LinearGradientMode.Vertical)
         e.Graphics.FillRectangle(brush, rect)
+        brush.Dispose()
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click

@@ -156,7 +156,7 @@ Public Class frmNeuerBenutzer
             If ComboBoxGroesse.Text.Trim = "Auswählen/Eingeben" Or ComboBoxGroesse.Text.Trim = "" Then
                 p_groesse = 0
             Else
-                p_groesse = CInt(ComboBoxGroesse.Text.Trim)
+                Integer.TryParse(ComboBoxGroesse.Text.Trim, p_groesse)
             End If
 
             System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
@@ -173,7 +173,7 @@ Public Class frmNeuerBenutzer
             cmd.Parameters.Add("@p0", OleDbType.VarChar, 50, "BenutzerLoginName").Value = txtBenutzername.Text.Trim
 
             If txtpasswort_1.Text.Trim <> "" Then
-                cmd.Parameters.Add("@p1", OleDbType.VarChar, 50, "Benutzerpasswort").Value = MD5FileHash(txtpasswort_1.Text.Trim)
+                cmd.Parameters.Add("@p1", OleDbType.VarChar, 50, "Benutzerpasswort").Value = Passwort_Hash(txtpasswort_1.Text.Trim)
             Else
                 cmd.Parameters.Add("@p1", OleDbType.VarChar, 50, "Benutzerpasswort").Value = strPasswort_gespeichert
             End If
@@ -189,7 +189,7 @@ Public Class frmNeuerBenutzer
             cmd.Parameters.Add("@p10", OleDbType.VarChar, 50, "Diabetes_Typ").Value = ComboBox2.Text
             cmd.Parameters.Add("@p11", OleDbType.VarChar, 50, "Tabletten").Value = txtTabletten.Text.Trim
 
-            If txtZielwert.Text = "" Then
+            If Not Integer.TryParse(txtZielwert.Text, 0) Then
                 cmd.Parameters.Add("@p12", OleDbType.Integer, 8, "Zielwert_2").Value = 120
             Else
                 cmd.Parameters.Add("@p12", OleDbType.Integer, 8, "Zielwert_2").Value = CInt(txtZielwert.Text)
@@ -201,6 +201,10 @@ Public Class frmNeuerBenutzer
 
             Try
                 If Form1.Mainform.conn.State = ConnectionState.Closed Then Form1.Mainform.conn.Open()
+                ' Alle Zeilen des Benutzers oder keine: schlägt ein Schritt fehl, schließt der Catch die
+                ' Verbindung und verwirft damit die Transaktion.
+                Dim Transaktion As OleDbTransaction = Form1.Mainform.conn.BeginTransaction()
+                cmd.Transaction = Transaktion
                 cmd.ExecuteNonQuery()
 
                 If ComboBoxGewicht.Text.Trim <> "Auswählen/Eingeben" And ComboBoxGewicht.Text.Trim <> "" Then
@@ -209,7 +213,7 @@ Public Class frmNeuerBenutzer
                     gewicht = "INSERT INTO Diabetes_Gewichts_Tabelle " _
                         & "(BenutzerLoginName, Datum, Gewicht) " _
                         & "VALUES (?,?,?)"
-                    cmd = New OleDbCommand(gewicht, Form1.Mainform.conn)
+                    cmd = New OleDbCommand(gewicht, Form1.Mainform.conn, Transaktion)
 
                     cmd.Parameters.Add("@p0", OleDbType.VarChar, 50, "BenutzerLoginName").Value = txtBenutzername.Text.Trim
                     cmd.Parameters.Add("@p1", OleDbType.DBDate, 10, "Datum").Value = System.DateTime.Now.ToShortDateString
@@ -223,7 +227,7 @@ Public Class frmNeuerBenutzer
                     Dim cholesterin As String = "INSERT INTO Diabetes_Cholesterin_Tabelle " _
                     & "(BenutzerLoginName, Datum, Gesamtcholesterin) " _
                     & "VALUES (?,?,?)"
-                    cmd = New OleDbCommand(cholesterin, Form1.Mainform.conn)
+                    cmd = New OleDbCommand(cholesterin, Form1.Mainform.conn, Transaktion)
 
                     cmd.Parameters.Add("@p0", OleDbType.VarChar, 50, "BenutzerLoginName").Value = txtBenutzername.Text.Trim
                     cmd.Parameters.Add("@p1", OleDbType.DBDate, 10, "Datum").Value = System.DateTime.Now.ToShortDateString
@@ -236,7 +240,7 @@ Public Class frmNeuerBenutzer
                     Dim blutdruck As String = "INSERT INTO Diabetes_Blutdruck_Tabelle " _
                     & "(BenutzerLoginName, Datum, Blutdruck_1, Blutdruck_2) " _
                     & "VALUES (?,?,?,?)"
-                    cmd = New OleDbCommand(blutdruck, Form1.Mainform.conn)
+                    cmd = New OleDbCommand(blutdruck, Form1.Mainform.conn, Transaktion)
 
                     cmd.Parameters.Add("@p0", OleDbType.VarChar, 50, "BenutzerLoginName").Value = txtBenutzername.Text.Trim
                     cmd.Parameters.Add("@p1", OleDbType.DBDate, 10, "Datum").Value = System.DateTime.Now.ToShortDateString
@@ -250,7 +254,7 @@ Public Class frmNeuerBenutzer
                     Dim blutdruck As String = "INSERT INTO Diabetes_Hba1c_Tabelle " _
                     & "(BenutzerLoginName, Datum, Hba1c) " _
                     & "VALUES (?,?,?)"
-                    cmd = New OleDbCommand(blutdruck, Form1.Mainform.conn)
+                    cmd = New OleDbCommand(blutdruck, Form1.Mainform.conn, Transaktion)
 
                     cmd.Parameters.Add("@p0", OleDbType.VarChar, 50, "BenutzerLoginName").Value = txtBenutzername.Text.Trim
                     cmd.Parameters.Add("@p1", OleDbType.DBDate, 10, "Datum").Value = System.DateTime.Now.ToShortDateString
@@ -266,7 +270,7 @@ Public Class frmNeuerBenutzer
                 Dim einstellung_Cmd = "INSERT INTO Diabetes_Einstellungen_Tabelle " _
                     & "(BenutzerLoginName, Startleiste, EigenerButton_0, EigenerButton_1, EigenerButton_2, EigenerButton_3, EigenerButton_4, GhostModus, Maßeinheit, Terminüberwachung,Tempfeld3, Tempfeld2) " _
                     & "VALUES (?,?,?,?,?,?,?,?,?,?,?,?)"
-                cmd = New OleDbCommand(einstellung_Cmd, Form1.Mainform.conn)
+                cmd = New OleDbCommand(einstellung_Cmd, Form1.Mainform.conn, Transaktion)
                 ' @Feldbezeichnung=max Länge des Wertes
                 cmd.Parameters.Add("@p0", OleDbType.VarChar, 50, "BenutzerLoginName").Value = txtBenutzername.Text.Trim
                 cmd.Parameters.Add("@p1", OleDbType.Integer, 8, "Startleiste").Value = 0
@@ -282,6 +286,7 @@ Public Class frmNeuerBenutzer
                 cmd.Parameters.Add("@p11", OleDbType.VarChar, 150, "Tempfeld2").Value = "C:\VeldaRio\SugarBook4\"
 
                 If Not Benutzer_bearbeiten Then cmd.ExecuteNonQuery()
+                Transaktion.Commit()
 
                 If Form1.Mainform.conn.State = ConnectionState.Open Then Form1.Mainform.conn.Close()
 
@@ -427,5 +432,6 @@ Public Class frmNeuerBenutzer
         Dim myBrush As Drawing2D.LinearGradientBrush
         myBrush = New Drawing2D.LinearGradientBrush(myRect, Color.White, Color.Black, Drawing2D.LinearGradientMode.Vertical)
         e.Graphics.FillRectangle(myBrush, myRect)
+        myBrush.Dispose()
     End Sub
 End Class

@@ -59,35 +59,36 @@ Public Class frmNeuesLebensmittel
             txtProduktnameNeu.BackColor = Color.White
         End If
 
-        If txtFettNeu.Text = "" Then
+        ' A nutrient field counts as missing unless it holds a number, so a lone comma is marked too.
+        If Not IsNumeric(txtFettNeu.Text) Then
             txtFettNeu.BackColor = Color.Yellow
             zähler_fehlende_angaben = zähler_fehlende_angaben + 1
         Else
             txtFettNeu.BackColor = Color.White
         End If
 
-        If txtEiweißNeu.Text = "" Then
+        If Not IsNumeric(txtEiweißNeu.Text) Then
             txtEiweißNeu.BackColor = Color.Yellow
             zähler_fehlende_angaben = zähler_fehlende_angaben + 1
         Else
             txtEiweißNeu.BackColor = Color.White
         End If
 
-        If txtKohlenhydrateNeu.Text = "" Then
+        If Not IsNumeric(txtKohlenhydrateNeu.Text) Then
             txtKohlenhydrateNeu.BackColor = Color.Yellow
             zähler_fehlende_angaben = zähler_fehlende_angaben + 1
         Else
             txtKohlenhydrateNeu.BackColor = Color.White
         End If
 
-        If txtkjNeu.Text = "" Then
+        If Not IsNumeric(txtkjNeu.Text) Then
             txtkjNeu.BackColor = Color.Yellow
             zähler_fehlende_angaben = zähler_fehlende_angaben + 1
         Else
             txtkjNeu.BackColor = Color.White
         End If
 
-        If txtkcalNeu.Text = "" Then
+        If Not IsNumeric(txtkcalNeu.Text) Then
             txtkcalNeu.BackColor = Color.Yellow
             zähler_fehlende_angaben = zähler_fehlende_angaben + 1
         Else
@@ -210,6 +211,7 @@ Public Class frmNeuesLebensmittel
         Dim rectGradient As Rectangle = New Rectangle(0, 0, Me.Width, 40)
         Dim brushGradient As System.Drawing.Drawing2D.LinearGradientBrush = New System.Drawing.Drawing2D.LinearGradientBrush(rectGradient, Color.White, Color.Black, System.Drawing.Drawing2D.LinearGradientMode.Vertical)
         e.Graphics.FillRectangle(brushGradient, rectGradient)
+        brushGradient.Dispose()
     End Sub
 
     Private Sub txtProduktnameNeu_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtProduktnameNeu.KeyPress, txtHerstellernameNeu.KeyPress
@@ -227,8 +229,8 @@ Public Class frmNeuesLebensmittel
     End Sub
 
     Private Sub txtkjNeu_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtkjNeu.LostFocus
-        ' An empty kJ box leaves kcal untouched.
-        If txtkjNeu.Text.Trim = "" Then
+        ' An empty kJ box, or one with no number such as a lone comma, leaves kcal untouched.
+        If Not IsNumeric(txtkjNeu.Text) Then
             Exit Sub
         Else
             ' Converts kJ to kcal and overwrites the kcal box whenever the kJ box is left

@@ -1,5 +1,3 @@
-Imports System.Globalization
-
 ''' <summary>
 ''' Datenimport aus Messgeräten: jeder Importweg durch BZ_IMPORT, an der
 ''' Messgeräte-Attrappe stubs/meter, deren Pseudo-Terminal als COMn im Arbeitsordner liegt. Der
@@ -19,15 +17,15 @@ Public Class BZ_IMPORTTests
         Messgerät_anschließen("bayer", 3, "2024-03-07 08:15 7.2" & vbLf & "2024-03-07 12:30 10.25", "--mmol")
         Dim f As BZ_IMPORT = Import_öffnen()
         Assert.True(f.RadioButton3.Checked)
-        ' Datenformatieren läuft auf einem eigenen Thread mit der Kultur des Systems, hier eines deutschen.
-        CultureInfo.DefaultThreadCurrentCulture = New CultureInfo("de-DE")
+        ' Wie unter dem Debugger wirft jeder Zugriff auf die Steuerelemente von einem anderen Thread aus.
+        Control.CheckForIllegalCrossThreadCalls = True
         Try
             ' Zurück auf der Seite Bayer öffnet das Programm den Anschluss; das zweite ENQ startet den Import.
             f.TabControl1.SelectedTab = f.TabPage2
             f.TabControl1.SelectedTab = f.TabPage1
             Warten_bis(Function() f.Label1.Text.Contains("erfolgreich beendet"))
         Finally
-            CultureInfo.DefaultThreadCurrentCulture = Nothing
+            Control.CheckForIllegalCrossThreadCalls = False
         End Try
         Assert.Equal("Datenimport aus dem CONTOURE erfolgreich beendet, 2 Datensätze hinzugefügt!", f.Label1.Text)
         ' Gesendet 7.20 und 10.25 mmol/l; der Parser behält eine Nachkommastelle, gespeichert wird mg/dl.

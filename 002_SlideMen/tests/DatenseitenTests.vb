@@ -17,6 +17,7 @@ Public Class DatenseitenTests
         Dim Tag As Date = Date.Today.AddDays(-2)
         Werte_eintragen(Tag, "12:00", 150, Tag, "08:00", 100, Tag, "18:00", 10, Date.Today.AddDays(-9), "09:00", 300)
         Sql_ausführen("UPDATE Diabetes_Werte_Tabelle SET IE_1 = 4 WHERE Uhrzeit = '08:00'")
+        Sql_ausführen("UPDATE Diabetes_Werte_Tabelle SET IE_1 = NULL, IE_2 = 30 WHERE Uhrzeit = '12:00'")
         Hauptfenster.DateTimePicker1.Value = Tag
         Auslösen(Hauptfenster.Panel1)
         Assert.Equal(2, Class_Daten.TabPageWert)
@@ -26,6 +27,11 @@ Public Class DatenseitenTests
         Auslösen(Hauptfenster.btn_Insulin)
         Assert.Equal(2, Class_Daten.Tagesprofil_Anzeige)
         Assert.Equal(4.0, Hauptfenster.Chart1.Value(0, 0))
+        ' Die Achse reicht über die höchste Dosis jeder Art; mit Blutzucker über den höchsten Stapel.
+        Assert.Equal(50.0, Hauptfenster.Chart1.AxisY.Max)
+        Auslösen(Hauptfenster.btn_Blutzucker_Insulin)
+        Assert.Equal({150.0, 30.0}, {Hauptfenster.Chart1.Value(0, 1), Hauptfenster.Chart1.Value(2, 1)})
+        Assert.Equal(200.0, Hauptfenster.Chart1.AxisY.Max)
 
         ' Von einem Tag ohne Werte zurück zum letzten Tag mit Werten, als Blutzuckerprofil
         Hauptfenster.DateTimePicker1.Value = Date.Today

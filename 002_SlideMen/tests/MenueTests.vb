@@ -134,7 +134,9 @@ Public Class MenueTests
         Assert.Equal("Erika Muster 1980", Gezeigt)
         Assert.False(frmNeuerBenutzer.Benutzer_bearbeiten)
         Dim Person As DataTable = Sql_ausführen("Select Benutzer_Nachname, Benutzerpasswort from Diabetes_Persoenliche_Daten_Tabelle where BenutzerLoginName = 'Erika'")
-        Assert.Equal({"Beispiel", Class_Daten.MD5FileHash("geheim")}, {Person.Rows(0)(0).ToString, Person.Rows(0)(1).ToString})
+        ' Gespeichert ist ein gesalzener Hash, kein MD5 des Passworts.
+        Assert.Equal("Beispiel", Person.Rows(0)(0).ToString)
+        Assert.NotEqual(Class_Daten.MD5FileHash("geheim"), Person.Rows(0)(1).ToString)
         Assert.Equal(1, Person.Rows.Count)
         Assert.Equal(1, Anzahl("Diabetes_Einstellungen_Tabelle"))
         Assert.Equal(1, Anzahl("Diabetes_Hba1c_Tabelle"))
@@ -209,6 +211,16 @@ Public Class MenueTests
         For Each Feld As TextBox In {Neu.txtFettNeu, Neu.txtEiweißNeu, Neu.txtKohlenhydrateNeu, Neu.txtkcalNeu, Neu.txtkjNeu}
             Feld.Text = "48"
         Next
+        ' Nur ein Komma ist keine Angabe: das Feld wird markiert, nichts gespeichert, kcal bleibt.
+        Neu.txtFettNeu.Text = ","
+        Neu.txtkjNeu.Text = ","
+        Auslösen(Neu.txtkjNeu, "OnLostFocus")
+        Bedienen(Of Nur_Meldungen)(Sub() Neu.neues_lebensmittel_prüfung())
+        Assert.Equal({Color.Yellow, Color.Yellow, Color.White}, {Neu.txtFettNeu.BackColor, Neu.txtkjNeu.BackColor, Neu.txtkcalNeu.BackColor})
+        Assert.Equal("48", Neu.txtkcalNeu.Text)
+        Assert.Empty(Sql_ausführen("Select ID from Diabetes_Nährwerttabelle").Rows)
+        Neu.txtFettNeu.Text = "48"
+        Neu.txtkjNeu.Text = "48"
         Bedienen(Of Nur_Meldungen)(Sub() Neu.neues_lebensmittel_prüfung())
         Tabelle.Lebensmittel_anzeigen()
         Tabelle.Show()

@@ -14,6 +14,17 @@ Public Class StartTests
         ' 81 kg bei 1,80 m ergeben einen BMI von 25
         Assert.Equal("25,00", Class_Labels_erstellen.lbl_Persönliche_Werte(9).Text)
         Assert.Equal("Normal bis niedrig", Hauptfenster.lblBMI_Erklärung.Text)
+
+        ' Geburtstag erst morgen; Größe und Zielwerte ohne Angabe: kein BMI, die Zielwerte der Vorgabe.
+        Sql_ausführen("UPDATE Diabetes_Persoenliche_Daten_Tabelle SET Geburtsdatum = ?, Groesse = NULL, Zielwert_1 = NULL, Zielwert_3 = NULL", Date.Today.AddYears(-40).AddDays(1).ToString("yyyy-MM-dd"))
+        Bedienen(Of Nur_Meldungen)(Sub() Hauptfenster.Benutzer_laden())
+        Assert.Equal("39 Jahre", Class_Labels_erstellen.lbl_Persönliche_Werte(6).Text)
+        Assert.Equal("", Class_Labels_erstellen.lbl_Persönliche_Werte(9).Text)
+        Assert.Equal({80, 120, 180}, Class_Daten.intZielwert)
+
+        ' Scheitert ein späterer Schritt (Gewicht nur ein Komma), bleibt vom neuen Benutzer nichts gespeichert.
+        Bedienen(Of Nur_Meldungen)(Sub() Benutzer_anlegen("Max", Gewicht:=","))
+        Assert.Empty(Sql_ausführen("Select ID from Diabetes_Persoenliche_Daten_Tabelle where BenutzerLoginName = 'Max'").Rows)
     End Sub
 
     <Fact>

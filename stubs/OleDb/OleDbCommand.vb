@@ -11,10 +11,13 @@ Namespace Global.System.Data.OleDb
         Private ReadOnly strSql As String
         Friend ReadOnly Connection As OleDbConnection
         Public ReadOnly Parameters As New OleDbParameterCollection
+        ''' <summary>Wie bei OLE DB anzugeben, solange die Verbindung eine Transaktion hat; SQLite braucht es nicht.</summary>
+        Public Property Transaction As OleDbTransaction
 
-        Public Sub New(ByVal cmdText As String, ByVal connection As OleDbConnection)
+        Public Sub New(ByVal cmdText As String, ByVal connection As OleDbConnection, Optional ByVal transaction As OleDbTransaction = Nothing)
             strSql = cmdText
             Me.Connection = connection
+            Me.Transaction = transaction
         End Sub
 
         Public Function ExecuteNonQuery() As Integer

@@ -44,6 +44,12 @@ Namespace Global.System.Data.OleDb
             End If
         End Sub
 
+        ''' <summary>SQLite hält eine Transaktion je Verbindung; jeder Befehl auf ihr gehört dazu.</summary>
+        Public Function BeginTransaction() As OleDbTransaction
+            Return New OleDbTransaction(Sqlite.BeginTransaction())
+        End Function
+
+        ''' <summary>Schließen ohne Commit verwirft eine offene Transaktion, wie bei Jet.</summary>
         Public Sub Close()
             If Sqlite IsNot Nothing Then Sqlite.Dispose()
             Sqlite = Nothing
@@ -51,6 +57,20 @@ Namespace Global.System.Data.OleDb
 
         Public Sub Dispose() Implements IDisposable.Dispose
             Close()
+        End Sub
+
+    End Class
+
+    Public Class OleDbTransaction
+
+        Private ReadOnly Transaktion As SqliteTransaction
+
+        Friend Sub New(ByVal Transaktion As SqliteTransaction)
+            Me.Transaktion = Transaktion
+        End Sub
+
+        Public Sub Commit()
+            Transaktion.Commit()
         End Sub
 
     End Class
