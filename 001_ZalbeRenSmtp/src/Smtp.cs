@@ -663,20 +663,28 @@ namespace ZalbeRen.Smtp
 			// back from it.
 			reply = false;
 
-			if (HELO()) 
+			try
 			{
-				bool doSend = true;
-				// AUTH runs only when a username is set; a null username also counts as set and
-				// goes through AUTH.
-				if (config.Username != string.Empty)
+				if (HELO()) 
 				{
-					doSend = AUTH();
-				}
+					bool doSend = true;
+					// AUTH runs only when a username is set; a null username also counts as set and
+					// goes through AUTH.
+					if (config.Username != string.Empty)
+					{
+						doSend = AUTH();
+					}
     
-				if (doSend && MAIL_FROM() && RCPT_TO() && DATA() && QUIT()) 
-				{
-					reply = true;
+					if (doSend && MAIL_FROM() && RCPT_TO() && DATA() && QUIT()) 
+					{
+						reply = true;
+					}
 				}
+			}
+			catch (Exception)
+			{
+				// The server closed the connection or the socket failed during the dialogue.
+				exception = new Exceptions.UnableToConnectException();
 			}
 			// The socket is closed on every path, whether a step failed or all succeeded.
 			socket.Close();

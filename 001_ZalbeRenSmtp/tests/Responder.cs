@@ -11,7 +11,7 @@ namespace ZalbeRen.Smtp.Tests
 	/// <summary>
 	/// Scripted SMTP/POP3 responder on 127.0.0.1 for one client. Rules are "KEY=reply" (the reply
 	/// holds no '='): KEY is a whole received line or its first word, GREETING the reply on
-	/// connect; an empty reply sends nothing, an unknown line gets "500 unknown". After a 354 reply the lines up to "." are only
+	/// connect; an empty reply sends nothing, "close" closes the connection, an unknown line gets "500 unknown". After a 354 reply the lines up to "." are only
 	/// recorded. Each reply goes out in one write, as the library reads one Receive per reply.
 	/// </summary>
 	public sealed class Responder : IDisposable
@@ -74,6 +74,10 @@ namespace ZalbeRen.Smtp.Tests
 						if (!rules.TryGetValue(line, out reply) && !rules.TryGetValue(line.Split(' ')[0], out reply))
 						{
 							reply = "500 unknown";
+						}
+						if (reply == "close")
+						{
+							break;
 						}
 						inData = reply.StartsWith("354");
 						if (reply != string.Empty)

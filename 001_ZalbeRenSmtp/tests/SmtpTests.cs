@@ -141,6 +141,7 @@ namespace ZalbeRen.Smtp.Tests
 		[InlineData("HELO=500 no", typeof(UnableToConnectException))]
 		[InlineData("AUTH LOGIN=334 VXNlcm5hbWU6", typeof(AuthFailedException))]
 		[InlineData("MAIL=550 no", typeof(MailfromErrorException))]
+		[InlineData("MAIL=close", typeof(UnableToConnectException))]
 		[InlineData("RCPT=550 no", typeof(RcptErrorException))]
 		[InlineData("DATA=554 no", typeof(DataErrorException))]
 		[InlineData(".=554 rejected", typeof(DataErrorException))]
