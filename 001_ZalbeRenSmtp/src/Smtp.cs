@@ -116,16 +116,23 @@ namespace ZalbeRen.Smtp
 		/// <returns>Reply sent by server.</returns>
 		private string GetReply() 
 		{
-			// One Receive call returns whatever bytes have arrived, up to 1024; a longer or split
-			// reply is read in pieces by later calls.
-			receivedSize = socket.Receive(bufferSize);
+			string received = string.Empty;
+			// Receive is called until the reply's last line, the one without '-' after the code,
+			// has ended; so a multi-line or split reply is read whole. Zero bytes mean the server
+			// closed the connection.
+			do
+			{
+				receivedSize = socket.Receive(bufferSize);
+				received = received + System.Text.ASCIIEncoding.ASCII.GetString(bufferSize, 0, receivedSize);
+			}
+			while (receivedSize > 0 && !System.Text.RegularExpressions.Regex.IsMatch(received, "(^|\n)[0-9]{3}([^-\n][^\n]*)?\n$"));
 			if (config.Logging)
 			{
-				logger.Add("SERVER:  " + System.Text.ASCIIEncoding.ASCII.GetString(bufferSize, 0, receivedSize));
+				logger.Add("SERVER:  " + received);
 			}
 			// Callers take the first three characters as the reply code, so an empty reply of zero
 			// bytes makes Substring throw.
-			return(System.Text.ASCIIEncoding.ASCII.GetString(bufferSize, 0, receivedSize));
+			return(received);
 		}
 
 		/// <summary>

@@ -12,7 +12,7 @@ namespace ZalbeRen.Smtp.Tests
 	/// Scripted SMTP/POP3 responder on 127.0.0.1 for one client. Rules are "KEY=reply" (the reply
 	/// holds no '='): KEY is a whole received line or its first word, GREETING the reply on
 	/// connect; an empty reply sends nothing, "close" closes the connection, an unknown line gets "500 unknown". After a 354 reply the lines up to "." are only
-	/// recorded. Each reply goes out in one write, as the library reads one Receive per reply.
+	/// recorded. Each reply goes out in one write; a '|' splits it into writes 100 ms apart.
 	/// </summary>
 	public sealed class Responder : IDisposable
 	{
@@ -82,8 +82,12 @@ namespace ZalbeRen.Smtp.Tests
 						inData = reply.StartsWith("354");
 						if (reply != string.Empty)
 						{
-							byte[] bytes = Encoding.ASCII.GetBytes(reply + "\r\n");
-							stream.Write(bytes, 0, bytes.Length);
+							foreach (string part in (reply + "\r\n").Split('|'))
+							{
+								byte[] bytes = Encoding.ASCII.GetBytes(part);
+								stream.Write(bytes, 0, bytes.Length);
+								Thread.Sleep(reply.Contains("|") ? 100 : 0);
+							}
 						}
 					}
 					while ((line = reader.ReadLine()) != null);

@@ -79,8 +79,9 @@ namespace ZalbeRen.Smtp.Tests
 		[Fact]
 		public void SendsUtf8BodyAsBase64AfterEhlo()
 		{
-			// This server only knows EHLO, so the library falls back from HELO.
-			using (Responder server = new Responder(SmtpWith("HELO=502 no", "EHLO=250 hello")))
+			// This server only knows EHLO, so the library falls back from HELO; the EHLO reply has
+			// two lines that arrive apart.
+			using (Responder server = new Responder(SmtpWith("HELO=502 no", "EHLO=250-hello\r\n|250 SIZE 1000")))
 			{
 				Smtp smtp = Client(server.Port, "");
 				smtp.Message.Charset = new MailCharset(Charset.utf_8);
