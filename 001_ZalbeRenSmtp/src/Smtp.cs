@@ -111,6 +111,16 @@ namespace ZalbeRen.Smtp
 		}
 
 		/// <summary>
+		/// Doubles a dot that begins a line, so that no line of the body ends the DATA text.
+		/// </summary>
+		/// <param name="value">Body text that starts on a new line.</param>
+		/// <returns>Body text with each line-starting dot doubled.</returns>
+		private static string StuffDots(string value)
+		{
+			return ("\n" + value).Replace("\n.", "\n..").Substring(1);
+		}
+
+		/// <summary>
 		/// Receives a reply from server socket.
 		/// </summary>
 		/// <returns>Reply sent by server.</returns>
@@ -531,7 +541,7 @@ namespace ZalbeRen.Smtp
 				//Message body convert to QP if necessary and then send
 				if (message.Charset.GetEncoding() == "quoted-printable")
 				{
-					SendToServer(Encoder.ConvertToQP(bodyText) + "\r\n\r\n", false);
+					SendToServer(StuffDots(Encoder.ConvertToQP(bodyText)) + "\r\n\r\n", false);
 				}
 				else if (message.Charset.GetEncoding() == "base64")
 				{
@@ -566,7 +576,7 @@ namespace ZalbeRen.Smtp
 				}
 				else if (message.Charset.GetEncoding() == "")
 				{
-					SendToServer("\r\n" + bodyText + "\r\n\r\n", false);
+					SendToServer("\r\n" + StuffDots(bodyText) + "\r\n\r\n", false);
 				}
 
 				//Attachments

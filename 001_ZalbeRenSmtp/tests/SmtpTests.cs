@@ -58,7 +58,7 @@ namespace ZalbeRen.Smtp.Tests
 				smtp.Message.BCC.Add(new Email("bcc@example.org"));
 				smtp.Message.Priority = Message.MailPriority.High;
 				smtp.Message.AddHeader("X-Test", "eins\r\nzwei");
-				smtp.Message.Body = "Grüße aus Köln, a = b " + new string('x', 100);
+				smtp.Message.Body = "Grüße aus Köln, a = b " + new string('x', 100) + Environment.NewLine + ".";
 
 				Assert.True(smtp.SendMail());
 				string received = server.Received;
@@ -72,6 +72,8 @@ namespace ZalbeRen.Smtp.Tests
 				Assert.Contains("Content-Type: text/plain; charset=\"iso-8859-1\"\r\nContent-Transfer-Encoding: quoted-printable\r\n\r\nGr=FC=DFe aus K=F6ln, a =3D b xxx", received);
 				// Quoted-printable lines end with a soft break before 76 characters.
 				Assert.All(Part(received, "quoted-printable"), line => Assert.True(line.Length <= 76, line));
+				// A line of the body that begins with a dot gets a second dot.
+				Assert.Equal("..", Part(received, "quoted-printable").Last());
 				Assert.EndsWith("\r\n.\r\nQUIT\r\n", received);
 			}
 		}
@@ -106,7 +108,7 @@ namespace ZalbeRen.Smtp.Tests
 				Smtp smtp = Client(server.Port, "");
 				smtp.Message.Charset = new MailCharset(Charset.us_ascii);
 				smtp.Message.HTMLBody = true;
-				smtp.Message.Body = "<p><img src=\"" + imagePath + "\"></p>";
+				smtp.Message.Body = "<p><img src=\"" + imagePath + "\"></p>\r\n.";
 				smtp.Message.Attachments.Add(new Attachment(attachmentPath));
 				smtp.Message.Images.Add(new Image(imagePath));
 
@@ -115,7 +117,7 @@ namespace ZalbeRen.Smtp.Tests
 				Assert.Contains("\r\nContent-Type: multipart/related; boundary=", Headers(received));
 				string id = Regex.Match(received, "\r\nContent-ID: <(.+)>\r\n\r\n" + Convert.ToBase64String(Encoding.UTF8.GetBytes("kein echtes Bild")) + "\r\n").Groups[1].Value;
 				Assert.NotEmpty(id);
-				Assert.Contains("Content-Type: text/html; charset=\"us-ascii\"\r\n\r\n<p><img src=\"cid:" + id + "\"></p>\r\n", received);
+				Assert.Contains("Content-Type: text/html; charset=\"us-ascii\"\r\n\r\n<p><img src=\"cid:" + id + "\"></p>\r\n..\r\n", received);
 				Assert.Contains("Content-Disposition: attachment; filename=\"Bericht.txt\"\r\n\r\n" + Convert.ToBase64String(Encoding.UTF8.GetBytes("Werte der Woche")) + "\r\n", received);
 			}
 		}
