@@ -240,8 +240,8 @@ namespace ZalbeRen.Smtp
 		private bool AUTH() 
 		{
 			string response;
-			// The second column tells how credentials are sent: "1" base64-encodes them, "0" sends
-			// them as typed.
+			// The second column tells how credentials are sent: "1" base64-encodes them one by one,
+			// "0" sends both in one base64 string, each after a NUL, as PLAIN takes them.
 			string[,] authMethod = new string[,]
 				{
 					{"AUTH LOGIN", "1"}, 
@@ -259,15 +259,13 @@ namespace ZalbeRen.Smtp
 				{
 					if (authMethod[i,1] == "0") 
 					{
-						SendToServer(config.Username + "\r\n", true);
-						// The reply to the username is read only to keep replies in step; its code
-						// is not checked.
-						response = GetReply().Substring(0,3);
-						SendToServer(config.Password + "\r\n", true);
+						SendToServer(Encoder.ConvertToBase64("\0" + config.Username + "\0" + config.Password) + "\r\n", true);
 					}
 					else
 					{
 						SendToServer(Encoder.ConvertToBase64(config.Username) + "\r\n", true);
+						// The reply to the username is read only to keep replies in step; its code
+						// is not checked.
 						response = GetReply().Substring(0,3);
 						SendToServer(Encoder.ConvertToBase64(config.Password) + "\r\n", true);
 					}

@@ -124,17 +124,19 @@ namespace ZalbeRen.Smtp.Tests
 
 		[Theory]
 		[InlineData("AUTH LOGIN=334 VXNlcm5hbWU6", "Ym9i=334 UGFzc3dvcmQ6", "c2VjcmV0=235 ok")]
-		[InlineData("AUTH PLAIN=334", "bob=334", "secret=235 ok")]
-		public void LogsInAndHidesCredentialsInLog(string method, string username, string password)
+		[InlineData("AUTH PLAIN=334", "AGJvYgBzZWNyZXQ==235 ok")]
+		public void LogsInAndHidesCredentialsInLog(params string[] rules)
 		{
-			using (Responder server = new Responder(SmtpWith(method, username, password)))
+			using (Responder server = new Responder(SmtpWith(rules)))
 			{
 				Smtp smtp = Client(server.Port, "bob");
+				// The credential lines are the keys of the rules after the AUTH command.
+				string credentials = string.Concat(rules.Skip(1).Select(rule => "\r\n" + rule.Substring(0, rule.LastIndexOf('='))));
 
 				Assert.True(smtp.SendMail());
-				Assert.Contains("\r\n" + username.Split('=')[0] + "\r\n" + password.Split('=')[0] + "\r\nMAIL FROM:", server.Received);
-				Assert.Equal(2, Regex.Matches(smtp.Log, "CLIENT:  <hidden>SERVER:  ").Count);
-				Assert.All(new[] { "bob", "Ym9i", "secret", "c2VjcmV0" }, secret => Assert.DoesNotContain(secret, smtp.Log));
+				Assert.Contains(credentials + "\r\nMAIL FROM:", server.Received);
+				Assert.Equal(rules.Length - 1, Regex.Matches(smtp.Log, "CLIENT:  <hidden>SERVER:  ").Count);
+				Assert.All(new[] { "bob", "Ym9i", "secret", "c2VjcmV0", "AGJvYgBzZWNyZXQ" }, secret => Assert.DoesNotContain(secret, smtp.Log));
 			}
 		}
 
