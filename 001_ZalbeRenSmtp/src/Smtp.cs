@@ -292,7 +292,7 @@ namespace ZalbeRen.Smtp
 		/// <returns>True if send is succeeded.</returns>
 		private bool MAIL_FROM() 
 		{
-			SendToServer("MAIL FROM:" + StripLineBreaks(message.From.Address) + "\r\n", false);
+			SendToServer("MAIL FROM:<" + StripLineBreaks(message.From.Address) + ">\r\n", false);
 			if (GetReply().Substring(0,3) == "250") 
 			{
 				return true;
@@ -315,7 +315,7 @@ namespace ZalbeRen.Smtp
 
 			foreach (Email email in message.To)
 			{
-				SendToServer("RCPT TO:" + StripLineBreaks(email.Address) + "\r\n", false);
+				SendToServer("RCPT TO:<" + StripLineBreaks(email.Address) + ">\r\n", false);
 				if (GetReply().Substring(0,3) == "250") 
 				{
 					acceptedOne = true;
@@ -328,13 +328,13 @@ namespace ZalbeRen.Smtp
 				// codes do not affect the result.
 				foreach (Email email in message.CC)
 				{
-					SendToServer("RCPT TO:" + StripLineBreaks(email.Address) + "\r\n", false);
+					SendToServer("RCPT TO:<" + StripLineBreaks(email.Address) + ">\r\n", false);
 					response = GetReply().Substring(0,3);
 				}
     
 				foreach (Email email in message.BCC)
 				{
-					SendToServer("RCPT TO:" + StripLineBreaks(email.Address) + "\r\n", false);
+					SendToServer("RCPT TO:<" + StripLineBreaks(email.Address) + ">\r\n", false);
 					response = GetReply().Substring(0,3);
 				}
 				return acceptedOne;

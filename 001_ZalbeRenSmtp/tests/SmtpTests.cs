@@ -63,7 +63,7 @@ namespace ZalbeRen.Smtp.Tests
 				Assert.True(smtp.SendMail());
 				string received = server.Received;
 				string headers = Headers(received);
-				Assert.Contains("MAIL FROM:from@example.org\r\nRCPT TO:to@example.org\r\nRCPT TO:second@example.org\r\nRCPT TO:cc@example.org\r\nRCPT TO:bcc@example.org\r\nDATA\r\n", received);
+				Assert.Contains("MAIL FROM:<from@example.org>\r\nRCPT TO:<to@example.org>\r\nRCPT TO:<second@example.org>\r\nRCPT TO:<cc@example.org>\r\nRCPT TO:<bcc@example.org>\r\nDATA\r\n", received);
 				Assert.Matches("\r\nTo: .*<to@example.org>, \"=\\?iso-8859-1\\?Q\\?Zweiter\\?=\" <second@example.org>\r\n", headers);
 				Assert.Contains("\r\nCC: cc@example.org\r\n", headers);
 				Assert.DoesNotContain("bcc@", headers);
