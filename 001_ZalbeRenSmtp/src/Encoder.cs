@@ -67,7 +67,7 @@ namespace ZalbeRen.Smtp
 			{
 				case "quoted-printable":
 				{
-					encodedSubject = "=?" + charset.ToString() + "?Q?" + ConvertToQP(s) + "?=";
+					encodedSubject = "=?" + charset.ToString() + "?Q?" + ConvertToQ(s, charset) + "?=";
 					break;
 				}
 				case "base64":
@@ -101,7 +101,7 @@ namespace ZalbeRen.Smtp
 			{
 				case "quoted-printable":
 				{
-					encodedSubject = "=?" + charset.ToString() + "?Q?" + ConvertToQP(s) + "?=";
+					encodedSubject = "=?" + charset.ToString() + "?Q?" + ConvertToQ(s, charset) + "?=";
 					break;
 				}
 				case "base64":
@@ -117,6 +117,19 @@ namespace ZalbeRen.Smtp
 			}
 
 			return encodedSubject;
+		}
+
+		/// <summary>
+		/// Encodes a string to the Q encoding of a header's encoded word
+		/// </summary>
+		/// <param name="s">Text to be encoded</param>
+		/// <param name="charset">Encoding type</param>
+		/// <returns>Encoded string</returns>
+		internal static string ConvertToQ(string s, MailCharset charset)
+		{
+			// '_' stands for a space in a word, and white space or '?' would end it; a soft line
+			// break ends the word and folds the header into a new one.
+			return ConvertToQP(s).Replace("_", "=5F").Replace("?", "=3F").Replace(" ", "_").Replace("\t", "=09").Replace("=\r\n", "?=\r\n =?" + charset.ToString() + "?Q?");
 		}
 
 		/// <summary>

@@ -53,7 +53,8 @@ namespace ZalbeRen.Smtp.Tests
 			using (Responder server = new Responder(Responder.SmtpRules))
 			{
 				Smtp smtp = Client(server.Port, "");
-				smtp.Message.To.Add(new Email("second@example.org", "Zweiter"));
+				smtp.Message.To.Add(new Email("second@example.org", "Anna Zweiter"));
+				smtp.Message.Subject = "Grüße? Ja_gern " + new string('x', 70);
 				smtp.Message.CC.Add(new Email("cc@example.org", ""));
 				smtp.Message.BCC.Add(new Email("bcc@example.org"));
 				smtp.Message.Priority = Message.MailPriority.High;
@@ -64,11 +65,12 @@ namespace ZalbeRen.Smtp.Tests
 				string received = server.Received;
 				string headers = Headers(received);
 				Assert.Contains("MAIL FROM:<from@example.org>\r\nRCPT TO:<to@example.org>\r\nRCPT TO:<second@example.org>\r\nRCPT TO:<cc@example.org>\r\nRCPT TO:<bcc@example.org>\r\nDATA\r\n", received);
-				Assert.Matches("\r\nTo: .*<to@example.org>, \"=\\?iso-8859-1\\?Q\\?Zweiter\\?=\" <second@example.org>\r\n", headers);
+				Assert.Matches("\r\nTo: .*<to@example.org>, \"=\\?iso-8859-1\\?Q\\?Anna_Zweiter\\?=\" <second@example.org>\r\n", headers);
 				Assert.Contains("\r\nCC: cc@example.org\r\n", headers);
 				Assert.DoesNotContain("bcc@", headers);
 				Assert.Contains("\r\nX-Priority: 2\r\nX-Mailer: ZalbeRen.Smtp\r\nX-Test: einszwei\r\n", headers);
-				Assert.Contains("\r\nSubject: =?iso-8859-1?Q?Gr=FC=DFe?=\r\n", headers);
+				// A long subject is folded into a second encoded word.
+				Assert.Matches("\r\nSubject: =\\?iso-8859-1\\?Q\\?Gr=FC=DFe=3F_Ja=5Fgern_x+\\?=\r\n =\\?iso-8859-1\\?Q\\?x+\\?=\r\n", headers);
 				Assert.Contains("Content-Type: text/plain; charset=\"iso-8859-1\"\r\nContent-Transfer-Encoding: quoted-printable\r\n\r\nGr=FC=DFe aus K=F6ln, a =3D b xxx", received);
 				// Quoted-printable lines end with a soft break before 76 characters.
 				Assert.All(Part(received, "quoted-printable"), line => Assert.True(line.Length <= 76, line));
