@@ -122,8 +122,16 @@ namespace ZalbeRen.Smtp
 		/// <returns>POP3 reply code</returns>
 		private string GetReply() 
 		{
-			receivedSize=socket.Receive(bufferSize);
-			return Encoding.ASCII.GetString(bufferSize,0,receivedSize);
+			string received=string.Empty;
+			// Receive is called until the reply line has ended, so a reply split across packets
+			// is read whole; zero bytes mean the server closed the connection.
+			do
+			{
+				receivedSize=socket.Receive(bufferSize);
+				received=received+Encoding.ASCII.GetString(bufferSize,0,receivedSize);
+			}
+			while(receivedSize>0 && !received.EndsWith("\n"));
+			return received;
 		}
 
 		#endregion

@@ -183,7 +183,7 @@ namespace ZalbeRen.Smtp.Tests
 		[InlineData("-ERR denied", false)]
 		public void Pop3BeforeSmtpChecksPassword(string passwordReply, bool accepted)
 		{
-			using (Responder server = new Responder("GREETING=+OK pop", "USER=+OK", "PASS=" + passwordReply, "QUIT=+OK bye"))
+			using (Responder server = new Responder("GREETING=+OK p|op", "USER=+OK", "PASS=" + passwordReply, "QUIT=+OK bye"))
 			{
 				POP3Auth pop3 = new POP3Auth("127.0.0.1", "bob", "secret") { Port = server.Port };
 
