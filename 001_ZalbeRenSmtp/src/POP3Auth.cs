@@ -161,7 +161,7 @@ namespace ZalbeRen.Smtp
 			}
 			catch(Exception)
 			{
-				if(socket!= null && socket.Connected)
+				if(socket!= null)
 					socket.Close();
 				throw new UnableToConnectException();
 			}
@@ -187,7 +187,7 @@ namespace ZalbeRen.Smtp
 					return true;
 				}
 			}
-			catch(ApplicationException)
+			catch(Exception)
 			{
 				socket.Close();
 				throw new AuthFailedException();

@@ -738,7 +738,7 @@ namespace ZalbeRen.Smtp
 			}
 			catch (Exception) 
 			{
-				if (socket != null && socket.Connected)
+				if (socket != null)
 				{
 					socket.Close();
 				}
