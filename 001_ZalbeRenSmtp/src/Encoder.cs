@@ -155,10 +155,10 @@ namespace ZalbeRen.Smtp
 				c = input[i];
 				if (c == crlf[0])
 				{
-					if (output[ilen - 1] == ' ')
-						qp.Append("=20");
-					if (output[ilen - 1] == '\t')
-						qp.Append("=90");
+					if (qp.Length > 0 && qp[qp.Length - 1] == ' ')
+						qp.Remove(qp.Length - 1, 1).Append("=20");
+					if (qp.Length > 0 && qp[qp.Length - 1] == '\t')
+						qp.Remove(qp.Length - 1, 1).Append("=09");
 					qp.Append("\r\n");
 					i += (crlf.Length - 1);
 					lastop = ilen;
