@@ -29,11 +29,11 @@ namespace ZalbeRen.Smtp
 				name = fileIn.Name;
 				size = (int)fileIn.Length;
 				string tempFile = Path.GetTempFileName();
-				Encoder.ConvertToBase64(filePath, tempFile);
 				encodedFilePath = tempFile;
+				Encoder.ConvertToBase64(filePath, tempFile);
 			}
 			else
-				throw new FileNotFoundException("Attachment not found: " + filePath, "filePath");
+				throw new FileNotFoundException("Attachment not found: " + filePath, filePath);
 		}
 
 		/// <summary>
@@ -137,6 +137,7 @@ namespace ZalbeRen.Smtp
 			{
 				RegistryKey extensionKey = Registry.ClassesRoot.OpenSubKey(fileExtension);
 				string contentType = (string)extensionKey.GetValue("Content Type");
+				extensionKey.Close();
 				if (contentType.ToString()!=null)
                     return contentType.ToString();
 				return "application/octet-stream";

@@ -29,8 +29,8 @@ namespace ZalbeRen.Smtp
 				name =  fileIn.Name;
 				size = (int)fileIn.Length;
 				string tempFile=	Path.GetTempFileName();
-				Encoder.ConvertToBase64(filePath,tempFile);
 				encodedFilePath=tempFile;
+				Encoder.ConvertToBase64(filePath,tempFile);
 			}
 			else
 				throw new FileNotFoundException("Image not found: " + filePath);		
@@ -149,6 +149,7 @@ namespace ZalbeRen.Smtp
 			{
 				RegistryKey extensionKey=Registry.ClassesRoot.OpenSubKey(fileExtension);
 				string contentType=(string)extensionKey.GetValue("Content Type");
+				extensionKey.Close();
 				if (contentType.ToString()!=null) 
                     return contentType.ToString();
 				return "application/octet-stream";
