@@ -674,8 +674,8 @@ namespace ZalbeRen.Smtp
 		/// </summary>
 		private void Execute()
 		{
-			// Execute runs on a worker thread; reply and exit are the only results SendMail reads
-			// back from it.
+			// Execute runs on a worker thread; reply, exception and exit are the only results
+			// SendMail reads back from it.
 			reply = false;
 
 			try
