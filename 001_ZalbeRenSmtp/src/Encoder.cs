@@ -67,7 +67,7 @@ namespace ZalbeRen.Smtp
 			{
 				case "quoted-printable":
 				{
-					encodedSubject = "=?" + charset.ToString() + "?Q?" + ConvertToQP(s) + "?=";
+					encodedSubject = "=?" + charset.ToString() + "?Q?" + ConvertToQ(s, charset) + "?=";
 					break;
 				}
 				case "base64":
@@ -101,7 +101,7 @@ namespace ZalbeRen.Smtp
 			{
 				case "quoted-printable":
 				{
-					encodedSubject = "=?" + charset.ToString() + "?Q?" + ConvertToQP(s) + "?=";
+					encodedSubject = "=?" + charset.ToString() + "?Q?" + ConvertToQ(s, charset) + "?=";
 					break;
 				}
 				case "base64":
@@ -117,6 +117,19 @@ namespace ZalbeRen.Smtp
 			}
 
 			return encodedSubject;
+		}
+
+		/// <summary>
+		/// Encodes a string to the Q encoding of a header's encoded word
+		/// </summary>
+		/// <param name="s">Text to be encoded</param>
+		/// <param name="charset">Encoding type</param>
+		/// <returns>Encoded string</returns>
+		internal static string ConvertToQ(string s, MailCharset charset)
+		{
+			// '_' stands for a space in a word, and white space or '?' would end it; a soft line
+			// break ends the word and folds the header into a new one.
+			return ConvertToQP(s).Replace("_", "=5F").Replace("?", "=3F").Replace(" ", "_").Replace("\t", "=09").Replace("=\r\n", "?=\r\n =?" + charset.ToString() + "?Q?");
 		}
 
 		/// <summary>
@@ -142,10 +155,10 @@ namespace ZalbeRen.Smtp
 				c = input[i];
 				if (c == crlf[0])
 				{
-					if (output[ilen - 1] == ' ')
-						qp.Append("=20");
-					if (output[ilen - 1] == '\t')
-						qp.Append("=90");
+					if (qp.Length > 0 && qp[qp.Length - 1] == ' ')
+						qp.Remove(qp.Length - 1, 1).Append("=20");
+					if (qp.Length > 0 && qp[qp.Length - 1] == '\t')
+						qp.Remove(qp.Length - 1, 1).Append("=09");
 					qp.Append("\r\n");
 					i += (crlf.Length - 1);
 					lastop = ilen;

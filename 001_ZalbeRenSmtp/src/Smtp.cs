@@ -111,21 +111,38 @@ namespace ZalbeRen.Smtp
 		}
 
 		/// <summary>
+		/// Doubles a dot that begins a line, so that no line of the body ends the DATA text.
+		/// </summary>
+		/// <param name="value">Body text that starts on a new line.</param>
+		/// <returns>Body text with each line-starting dot doubled.</returns>
+		private static string StuffDots(string value)
+		{
+			return ("\n" + value).Replace("\n.", "\n..").Substring(1);
+		}
+
+		/// <summary>
 		/// Receives a reply from server socket.
 		/// </summary>
 		/// <returns>Reply sent by server.</returns>
 		private string GetReply() 
 		{
-			// One Receive call returns whatever bytes have arrived, up to 1024; a longer or split
-			// reply is read in pieces by later calls.
-			receivedSize = socket.Receive(bufferSize);
+			string received = string.Empty;
+			// Receive is called until the reply's last line, the one without '-' after the code,
+			// has ended; so a multi-line or split reply is read whole. Zero bytes mean the server
+			// closed the connection.
+			do
+			{
+				receivedSize = socket.Receive(bufferSize);
+				received = received + System.Text.ASCIIEncoding.ASCII.GetString(bufferSize, 0, receivedSize);
+			}
+			while (receivedSize > 0 && !System.Text.RegularExpressions.Regex.IsMatch(received, "(^|\n)[0-9]{3}([^-\n][^\n]*)?\n$"));
 			if (config.Logging)
 			{
-				logger.Add("SERVER:  " + System.Text.ASCIIEncoding.ASCII.GetString(bufferSize, 0, receivedSize));
+				logger.Add("SERVER:  " + received);
 			}
 			// Callers take the first three characters as the reply code, so an empty reply of zero
 			// bytes makes Substring throw.
-			return(System.Text.ASCIIEncoding.ASCII.GetString(bufferSize, 0, receivedSize));
+			return(received);
 		}
 
 		/// <summary>
@@ -223,8 +240,8 @@ namespace ZalbeRen.Smtp
 		private bool AUTH() 
 		{
 			string response;
-			// The second column tells how credentials are sent: "1" base64-encodes them, "0" sends
-			// them as typed.
+			// The second column tells how credentials are sent: "1" base64-encodes them one by one,
+			// "0" sends both in one base64 string, each after a NUL, as PLAIN takes them.
 			string[,] authMethod = new string[,]
 				{
 					{"AUTH LOGIN", "1"}, 
@@ -242,15 +259,13 @@ namespace ZalbeRen.Smtp
 				{
 					if (authMethod[i,1] == "0") 
 					{
-						SendToServer(config.Username + "\r\n", true);
-						// The reply to the username is read only to keep replies in step; its code
-						// is not checked.
-						response = GetReply().Substring(0,3);
-						SendToServer(config.Password + "\r\n", true);
+						SendToServer(Encoder.ConvertToBase64("\0" + config.Username + "\0" + config.Password) + "\r\n", true);
 					}
 					else
 					{
 						SendToServer(Encoder.ConvertToBase64(config.Username) + "\r\n", true);
+						// The reply to the username is read only to keep replies in step; its code
+						// is not checked.
 						response = GetReply().Substring(0,3);
 						SendToServer(Encoder.ConvertToBase64(config.Password) + "\r\n", true);
 					}
@@ -277,7 +292,7 @@ namespace ZalbeRen.Smtp
 		/// <returns>True if send is succeeded.</returns>
 		private bool MAIL_FROM() 
 		{
-			SendToServer("MAIL FROM:" + StripLineBreaks(message.From.Address) + "\r\n", false);
+			SendToServer("MAIL FROM:<" + StripLineBreaks(message.From.Address) + ">\r\n", false);
 			if (GetReply().Substring(0,3) == "250") 
 			{
 				return true;
@@ -300,7 +315,7 @@ namespace ZalbeRen.Smtp
 
 			foreach (Email email in message.To)
 			{
-				SendToServer("RCPT TO:" + StripLineBreaks(email.Address) + "\r\n", false);
+				SendToServer("RCPT TO:<" + StripLineBreaks(email.Address) + ">\r\n", false);
 				if (GetReply().Substring(0,3) == "250") 
 				{
 					acceptedOne = true;
@@ -313,13 +328,13 @@ namespace ZalbeRen.Smtp
 				// codes do not affect the result.
 				foreach (Email email in message.CC)
 				{
-					SendToServer("RCPT TO:" + StripLineBreaks(email.Address) + "\r\n", false);
+					SendToServer("RCPT TO:<" + StripLineBreaks(email.Address) + ">\r\n", false);
 					response = GetReply().Substring(0,3);
 				}
     
 				foreach (Email email in message.BCC)
 				{
-					SendToServer("RCPT TO:" + StripLineBreaks(email.Address) + "\r\n", false);
+					SendToServer("RCPT TO:<" + StripLineBreaks(email.Address) + ">\r\n", false);
 					response = GetReply().Substring(0,3);
 				}
 				return acceptedOne;
@@ -524,7 +539,7 @@ namespace ZalbeRen.Smtp
 				//Message body convert to QP if necessary and then send
 				if (message.Charset.GetEncoding() == "quoted-printable")
 				{
-					SendToServer(Encoder.ConvertToQP(bodyText) + "\r\n\r\n", false);
+					SendToServer(StuffDots(Encoder.ConvertToQP(bodyText)) + "\r\n\r\n", false);
 				}
 				else if (message.Charset.GetEncoding() == "base64")
 				{
@@ -559,7 +574,7 @@ namespace ZalbeRen.Smtp
 				}
 				else if (message.Charset.GetEncoding() == "")
 				{
-					SendToServer("\r\n" + bodyText + "\r\n\r\n", false);
+					SendToServer("\r\n" + StuffDots(bodyText) + "\r\n\r\n", false);
 				}
 
 				//Attachments
@@ -659,24 +674,32 @@ namespace ZalbeRen.Smtp
 		/// </summary>
 		private void Execute()
 		{
-			// Execute runs on a worker thread; reply and exit are the only results SendMail reads
-			// back from it.
+			// Execute runs on a worker thread; reply, exception and exit are the only results
+			// SendMail reads back from it.
 			reply = false;
 
-			if (HELO()) 
+			try
 			{
-				bool doSend = true;
-				// AUTH runs only when a username is set; a null username also counts as set and
-				// goes through AUTH.
-				if (config.Username != string.Empty)
+				if (HELO()) 
 				{
-					doSend = AUTH();
-				}
+					bool doSend = true;
+					// AUTH runs only when a username is set; a null username also counts as set and
+					// goes through AUTH.
+					if (config.Username != string.Empty)
+					{
+						doSend = AUTH();
+					}
     
-				if (doSend && MAIL_FROM() && RCPT_TO() && DATA() && QUIT()) 
-				{
-					reply = true;
+					if (doSend && MAIL_FROM() && RCPT_TO() && DATA() && QUIT()) 
+					{
+						reply = true;
+					}
 				}
+			}
+			catch (Exception)
+			{
+				// The server closed the connection or the socket failed during the dialogue.
+				exception = new Exceptions.UnableToConnectException();
 			}
 			// The socket is closed on every path, whether a step failed or all succeeded.
 			socket.Close();
@@ -715,7 +738,7 @@ namespace ZalbeRen.Smtp
 			}
 			catch (Exception) 
 			{
-				if (socket != null && socket.Connected)
+				if (socket != null)
 				{
 					socket.Close();
 				}

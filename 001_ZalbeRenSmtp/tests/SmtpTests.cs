@@ -53,25 +53,29 @@ namespace ZalbeRen.Smtp.Tests
 			using (Responder server = new Responder(Responder.SmtpRules))
 			{
 				Smtp smtp = Client(server.Port, "");
-				smtp.Message.To.Add(new Email("second@example.org", "Zweiter"));
+				smtp.Message.To.Add(new Email("second@example.org", "Anna Zweiter"));
+				smtp.Message.Subject = "Grüße? Ja_gern " + new string('x', 70);
 				smtp.Message.CC.Add(new Email("cc@example.org", ""));
 				smtp.Message.BCC.Add(new Email("bcc@example.org"));
 				smtp.Message.Priority = Message.MailPriority.High;
 				smtp.Message.AddHeader("X-Test", "eins\r\nzwei");
-				smtp.Message.Body = "Grüße aus Köln, a = b " + new string('x', 100);
+				smtp.Message.Body = "Grüße aus Köln, a = b " + new string('x', 100) + Environment.NewLine + ".";
 
 				Assert.True(smtp.SendMail());
 				string received = server.Received;
 				string headers = Headers(received);
-				Assert.Contains("MAIL FROM:from@example.org\r\nRCPT TO:to@example.org\r\nRCPT TO:second@example.org\r\nRCPT TO:cc@example.org\r\nRCPT TO:bcc@example.org\r\nDATA\r\n", received);
-				Assert.Matches("\r\nTo: .*<to@example.org>, \"=\\?iso-8859-1\\?Q\\?Zweiter\\?=\" <second@example.org>\r\n", headers);
+				Assert.Contains("MAIL FROM:<from@example.org>\r\nRCPT TO:<to@example.org>\r\nRCPT TO:<second@example.org>\r\nRCPT TO:<cc@example.org>\r\nRCPT TO:<bcc@example.org>\r\nDATA\r\n", received);
+				Assert.Matches("\r\nTo: .*<to@example.org>, \"=\\?iso-8859-1\\?Q\\?Anna_Zweiter\\?=\" <second@example.org>\r\n", headers);
 				Assert.Contains("\r\nCC: cc@example.org\r\n", headers);
 				Assert.DoesNotContain("bcc@", headers);
 				Assert.Contains("\r\nX-Priority: 2\r\nX-Mailer: ZalbeRen.Smtp\r\nX-Test: einszwei\r\n", headers);
-				Assert.Contains("\r\nSubject: =?iso-8859-1?Q?Gr=FC=DFe?=\r\n", headers);
+				// A long subject is folded into a second encoded word.
+				Assert.Matches("\r\nSubject: =\\?iso-8859-1\\?Q\\?Gr=FC=DFe=3F_Ja=5Fgern_x+\\?=\r\n =\\?iso-8859-1\\?Q\\?x+\\?=\r\n", headers);
 				Assert.Contains("Content-Type: text/plain; charset=\"iso-8859-1\"\r\nContent-Transfer-Encoding: quoted-printable\r\n\r\nGr=FC=DFe aus K=F6ln, a =3D b xxx", received);
 				// Quoted-printable lines end with a soft break before 76 characters.
 				Assert.All(Part(received, "quoted-printable"), line => Assert.True(line.Length <= 76, line));
+				// A line of the body that begins with a dot gets a second dot.
+				Assert.Equal("..", Part(received, "quoted-printable").Last());
 				Assert.EndsWith("\r\n.\r\nQUIT\r\n", received);
 			}
 		}
@@ -79,8 +83,9 @@ namespace ZalbeRen.Smtp.Tests
 		[Fact]
 		public void SendsUtf8BodyAsBase64AfterEhlo()
 		{
-			// This server only knows EHLO, so the library falls back from HELO.
-			using (Responder server = new Responder(SmtpWith("HELO=502 no", "EHLO=250 hello")))
+			// This server only knows EHLO, so the library falls back from HELO; the EHLO reply has
+			// two lines that arrive apart.
+			using (Responder server = new Responder(SmtpWith("HELO=502 no", "EHLO=250-hello\r\n|250 SIZE 1000")))
 			{
 				Smtp smtp = Client(server.Port, "");
 				smtp.Message.Charset = new MailCharset(Charset.utf_8);
@@ -105,7 +110,7 @@ namespace ZalbeRen.Smtp.Tests
 				Smtp smtp = Client(server.Port, "");
 				smtp.Message.Charset = new MailCharset(Charset.us_ascii);
 				smtp.Message.HTMLBody = true;
-				smtp.Message.Body = "<p><img src=\"" + imagePath + "\"></p>";
+				smtp.Message.Body = "<p><img src=\"" + imagePath + "\"></p>\r\n.";
 				smtp.Message.Attachments.Add(new Attachment(attachmentPath));
 				smtp.Message.Images.Add(new Image(imagePath));
 
@@ -114,24 +119,26 @@ namespace ZalbeRen.Smtp.Tests
 				Assert.Contains("\r\nContent-Type: multipart/related; boundary=", Headers(received));
 				string id = Regex.Match(received, "\r\nContent-ID: <(.+)>\r\n\r\n" + Convert.ToBase64String(Encoding.UTF8.GetBytes("kein echtes Bild")) + "\r\n").Groups[1].Value;
 				Assert.NotEmpty(id);
-				Assert.Contains("Content-Type: text/html; charset=\"us-ascii\"\r\n\r\n<p><img src=\"cid:" + id + "\"></p>\r\n", received);
+				Assert.Contains("Content-Type: text/html; charset=\"us-ascii\"\r\n\r\n<p><img src=\"cid:" + id + "\"></p>\r\n..\r\n", received);
 				Assert.Contains("Content-Disposition: attachment; filename=\"Bericht.txt\"\r\n\r\n" + Convert.ToBase64String(Encoding.UTF8.GetBytes("Werte der Woche")) + "\r\n", received);
 			}
 		}
 
 		[Theory]
 		[InlineData("AUTH LOGIN=334 VXNlcm5hbWU6", "Ym9i=334 UGFzc3dvcmQ6", "c2VjcmV0=235 ok")]
-		[InlineData("AUTH PLAIN=334", "bob=334", "secret=235 ok")]
-		public void LogsInAndHidesCredentialsInLog(string method, string username, string password)
+		[InlineData("AUTH PLAIN=334", "AGJvYgBzZWNyZXQ==235 ok")]
+		public void LogsInAndHidesCredentialsInLog(params string[] rules)
 		{
-			using (Responder server = new Responder(SmtpWith(method, username, password)))
+			using (Responder server = new Responder(SmtpWith(rules)))
 			{
 				Smtp smtp = Client(server.Port, "bob");
+				// The credential lines are the keys of the rules after the AUTH command.
+				string credentials = string.Concat(rules.Skip(1).Select(rule => "\r\n" + rule.Substring(0, rule.LastIndexOf('='))));
 
 				Assert.True(smtp.SendMail());
-				Assert.Contains("\r\n" + username.Split('=')[0] + "\r\n" + password.Split('=')[0] + "\r\nMAIL FROM:", server.Received);
-				Assert.Equal(2, Regex.Matches(smtp.Log, "CLIENT:  <hidden>SERVER:  ").Count);
-				Assert.All(new[] { "bob", "Ym9i", "secret", "c2VjcmV0" }, secret => Assert.DoesNotContain(secret, smtp.Log));
+				Assert.Contains(credentials + "\r\nMAIL FROM:", server.Received);
+				Assert.Equal(rules.Length - 1, Regex.Matches(smtp.Log, "CLIENT:  <hidden>SERVER:  ").Count);
+				Assert.All(new[] { "bob", "Ym9i", "secret", "c2VjcmV0", "AGJvYgBzZWNyZXQ" }, secret => Assert.DoesNotContain(secret, smtp.Log));
 			}
 		}
 
@@ -141,6 +148,7 @@ namespace ZalbeRen.Smtp.Tests
 		[InlineData("HELO=500 no", typeof(UnableToConnectException))]
 		[InlineData("AUTH LOGIN=334 VXNlcm5hbWU6", typeof(AuthFailedException))]
 		[InlineData("MAIL=550 no", typeof(MailfromErrorException))]
+		[InlineData("MAIL=close", typeof(UnableToConnectException))]
 		[InlineData("RCPT=550 no", typeof(RcptErrorException))]
 		[InlineData("DATA=554 no", typeof(DataErrorException))]
 		[InlineData(".=554 rejected", typeof(DataErrorException))]
@@ -175,7 +183,7 @@ namespace ZalbeRen.Smtp.Tests
 		[InlineData("-ERR denied", false)]
 		public void Pop3BeforeSmtpChecksPassword(string passwordReply, bool accepted)
 		{
-			using (Responder server = new Responder("GREETING=+OK pop", "USER=+OK", "PASS=" + passwordReply, "QUIT=+OK bye"))
+			using (Responder server = new Responder("GREETING=+OK p|op", "USER=+OK", "PASS=" + passwordReply, "QUIT=+OK bye"))
 			{
 				POP3Auth pop3 = new POP3Auth("127.0.0.1", "bob", "secret") { Port = server.Port };
 
