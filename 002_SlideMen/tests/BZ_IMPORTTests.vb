@@ -100,6 +100,14 @@ Public Class BZ_IMPORTTests
         Dim Anschlüsse As RadioButton() = {f.RadioButton1, f.RadioButton2, f.RadioButton3, f.RadioButton4, f.RadioButton5, f.RadioButton6, f.RadioButton7, f.RadioButton8}
         Assert.Equal({"COM2", "COM6"}, Anschlüsse.Where(Function(r) r.Visible).Select(Function(r) r.Text))
         Assert.Equal("Bitte wählen Sie einen COM Anschluss für Ihr Messgerät aus!", f.Label1.Text)
+
+        ' Ist der Anschluss fort, meldet das Senden den Fehler und gibt die Wahl von Anschluss und Gerät wieder frei.
+        File.Delete(Path.Combine(Environment.CurrentDirectory, "COM6"))
+        f.RadioButton6.Checked = True
+        f.TabControl1.SelectedTab = f.TabPage3
+        f.Button6.PerformClick()
+        Assert.NotEmpty(Meldungen)
+        Assert.True(f.TabControl1.Enabled And f.Panel1.Enabled And f.Panel2.Enabled)
     End Sub
 
     ''' <summary>Startet die Attrappe als Messgerät Art an COMPort mit den Messwerten (eine Zeile je Messwert).</summary>
