@@ -5,7 +5,7 @@ using Microsoft.Win32;
 namespace ZalbeRen.Smtp
 {
 	/// <summary>
-	/// Summary description for Attachment.
+	/// A file attached to an email
 	/// </summary>
 	public class Attachment:System.IComparable
 	{
@@ -28,9 +28,8 @@ namespace ZalbeRen.Smtp
 				mimeType = GetMimeType(fileIn.Extension);
 				name = fileIn.Name;
 				size = (int)fileIn.Length;
-				string tempFile = Path.GetTempFileName();
-				encodedFilePath = tempFile;
-				Encoder.ConvertToBase64(filePath, tempFile);
+				encodedFilePath = Path.GetTempFileName();
+				Encoder.ConvertToBase64(filePath, encodedFilePath);
 			}
 			else
 				throw new FileNotFoundException("Attachment not found: " + filePath, filePath);
@@ -138,8 +137,8 @@ namespace ZalbeRen.Smtp
 				RegistryKey extensionKey = Registry.ClassesRoot.OpenSubKey(fileExtension);
 				string contentType = (string)extensionKey.GetValue("Content Type");
 				extensionKey.Close();
-				if (contentType.ToString()!=null)
-                    return contentType.ToString();
+				if (contentType!=null)
+                    return contentType;
 				return "application/octet-stream";
 			}
 			catch

@@ -21,13 +21,13 @@ namespace ZalbeRen.Smtp
 			FileStream inFile = new FileStream(inputFilePath, FileMode.OpenOrCreate, FileAccess.Read);
 			FileStream outFile = new FileStream(outputFilePath, FileMode.Create, FileAccess.Write);
 			outFile.SetLength(0);
-			ToBase64Transform s = new ToBase64Transform();
+			ToBase64Transform transform = new ToBase64Transform();
 			Byte[] bytearrayinput = new Byte[inFile.Length];
 			long rdlen = 0;
-			long totlen = (long)inFile.Length;
+			long totlen = inFile.Length;
 			int len;
 
-			CryptoStream encStream=new CryptoStream(outFile,s,CryptoStreamMode.Write);
+			CryptoStream encStream=new CryptoStream(outFile,transform,CryptoStreamMode.Write);
 			while(rdlen < totlen) 
 			{
 				len = inFile.Read(bytearrayinput,0,(int)inFile.Length);
@@ -96,27 +96,27 @@ namespace ZalbeRen.Smtp
 			if(s == string.Empty || s==null)
 				return string.Empty;
 			
-			string encodedSubject=string.Empty;
+			string encodedHeader=string.Empty;
 			switch (charset.GetEncoding())
 			{
 				case "quoted-printable":
 				{
-					encodedSubject = "=?" + charset.ToString() + "?Q?" + ConvertToQ(s, charset) + "?=";
+					encodedHeader = "=?" + charset.ToString() + "?Q?" + ConvertToQ(s, charset) + "?=";
 					break;
 				}
 				case "base64":
 				{
-					encodedSubject = "=?" + charset.ToString() + "?B?" + ConvertToBase64(s) + "?=";
+					encodedHeader = "=?" + charset.ToString() + "?B?" + ConvertToBase64(s) + "?=";
 					break;
 				}
 				case "":
 				{
-					encodedSubject = s;
+					encodedHeader = s;
 					break;
 				}
 			}
 
-			return encodedSubject;
+			return encodedHeader;
 		}
 
 		/// <summary>
@@ -144,10 +144,9 @@ namespace ZalbeRen.Smtp
 
 			char[] crlf = Environment.NewLine.ToCharArray();
 			char[] input = s.ToCharArray();
-			char[] output = new char[s.Length * 3 + 1];
 			char c;
-			int ilen = 1;
-			int lastop = 0;
+			int position = 1;
+			int lineStart = 0;
 			StringBuilder qp = new StringBuilder();
             
 			for (int i = 0; i < s.Length; i++)
@@ -161,24 +160,24 @@ namespace ZalbeRen.Smtp
 						qp.Remove(qp.Length - 1, 1).Append("=09");
 					qp.Append("\r\n");
 					i += (crlf.Length - 1);
-					lastop = ilen;
+					lineStart = position;
                     continue;
                 }
 
 				if (c > 126 || (c < 32 && c != '\t') || c == '=')
 				{
 					qp.Append("=" + ((byte)c).ToString("X2"));
-					ilen += 3;
+					position += 3;
 				}
 				else
 				{
 					qp.Append(c);
-					ilen++;
+					position++;
 				}
-				if (ilen > lastop + 70)
+				if (position > lineStart + 70)
 				{
 					qp.Append("=\r\n");
-					lastop = ilen;
+					lineStart = position;
 				}   
 			}
 			

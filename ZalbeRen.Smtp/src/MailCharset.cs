@@ -32,7 +32,6 @@ namespace ZalbeRen.Smtp
 			charsets=new string[,]{{"iso-8859-1","quoted-printable"},
 				{"utf-8","base64"},
 				{"us-ascii",""}};
-			this.charset=Charset.iso_8859_1;
 			this.charset=charset;
 		}
 

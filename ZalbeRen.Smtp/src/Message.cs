@@ -304,7 +304,7 @@ namespace ZalbeRen.Smtp
 					}
 					if(imgy>imgi)
 					{
-						images.RemoveAt(images.LastIndexOf((Image)images[imgi]));
+						images.RemoveAt(images.LastIndexOf(images[imgi]));
 						duplicateFound=true;
 					}
 				}
@@ -336,7 +336,7 @@ namespace ZalbeRen.Smtp
 					}
 					if(atty>atti)
 					{
-						attachments.RemoveAt(attachments.LastIndexOf((Attachment)attachments[atti]));
+						attachments.RemoveAt(attachments.LastIndexOf(attachments[atti]));
 						duplicateFound=true;
 					}
 				}

@@ -16,7 +16,7 @@ namespace ZalbeRen.Smtp
 		private int port=110; 
 		private string username;
 		private string password;
-		private byte[] bufferSize=new byte[1024];
+		private byte[] buffer=new byte[1024];
 		private Socket socket;
 		private  int receivedSize;
  
@@ -127,8 +127,8 @@ namespace ZalbeRen.Smtp
 			// is read whole; zero bytes mean the server closed the connection.
 			do
 			{
-				receivedSize=socket.Receive(bufferSize);
-				received=received+Encoding.ASCII.GetString(bufferSize,0,receivedSize);
+				receivedSize=socket.Receive(buffer);
+				received=received+Encoding.ASCII.GetString(buffer,0,receivedSize);
 			}
 			while(receivedSize>0 && !received.EndsWith("\n"));
 			return received;

@@ -18,7 +18,7 @@ namespace ZalbeRen.Smtp
 
 		// RECEIVER
 		private Socket socket;
-		private byte[] bufferSize = new byte[1024];
+		private byte[] buffer = new byte[1024];
 		private int receivedSize;
 
 		// STATUS
@@ -72,7 +72,7 @@ namespace ZalbeRen.Smtp
 		/// <param name="hide">True if the log must be hidden.</param>
 		private void SendToServer(string s, bool hide) 
 		{
-			byte[] bSend = System.Text.ASCIIEncoding.ASCII.GetBytes(s);
+			byte[] bSend = System.Text.Encoding.ASCII.GetBytes(s);
 			// The string is encoded as ASCII, so any character outside ASCII reaches the server as
 			// '?'; non-ASCII text must already be encoded by the caller.
 			socket.Send(bSend);
@@ -132,8 +132,8 @@ namespace ZalbeRen.Smtp
 			// closed the connection.
 			do
 			{
-				receivedSize = socket.Receive(bufferSize);
-				received = received + System.Text.ASCIIEncoding.ASCII.GetString(bufferSize, 0, receivedSize);
+				receivedSize = socket.Receive(buffer);
+				received = received + System.Text.Encoding.ASCII.GetString(buffer, 0, receivedSize);
 			}
 			while (receivedSize > 0 && !System.Text.RegularExpressions.Regex.IsMatch(received, "(^|\n)[0-9]{3}([^-\n][^\n]*)?\n$"));
 			if (config.Logging)
@@ -544,24 +544,24 @@ namespace ZalbeRen.Smtp
 				else if (message.Charset.GetEncoding() == "base64")
 				{
 					Queue queue = new Queue();
-					string builder = Encoder.ConvertToBase64(bodyText); 
-					if (builder != string.Empty)
+					string encodedBody = Encoder.ConvertToBase64(bodyText); 
+					if (encodedBody != string.Empty)
 					{
 						// The base64 text is split into lines of 500 characters; 1200 characters
 						// give two full lines and a last line of 200.
-						int packageCount = builder.Length/500;
-						for (int i=0;i<packageCount+1;i++)
+						int lineCount = encodedBody.Length/500;
+						for (int i=0;i<lineCount+1;i++)
 						{
-							if (builder.Length < 500)
+							if (encodedBody.Length < 500)
 							{
-								if (builder != string.Empty)
+								if (encodedBody != string.Empty)
 								{
-									queue.Enqueue(builder);
+									queue.Enqueue(encodedBody);
 								}
 								break;
 							}
-							queue.Enqueue(builder.Substring(0,500));
-							builder = builder.Substring(500);
+							queue.Enqueue(encodedBody.Substring(0,500));
+							encodedBody = encodedBody.Substring(500);
 						}
 
 						while (queue.Count > 0)
@@ -595,7 +595,7 @@ namespace ZalbeRen.Smtp
 						{
 							byte[] buffer = new byte[76];
 							int count = iFile.Read(buffer, 0 ,76);
-							queue.Enqueue(System.Text.ASCIIEncoding.UTF8.GetString(buffer, 0, count));
+							queue.Enqueue(System.Text.Encoding.UTF8.GetString(buffer, 0, count));
 						}
 						iFile.Close();
 
@@ -624,7 +624,7 @@ namespace ZalbeRen.Smtp
 						{
 							byte[] buffer = new byte[76];
 							int count = iFile.Read(buffer, 0 ,76);
-							queue.Enqueue(System.Text.ASCIIEncoding.UTF8.GetString(buffer, 0, count));
+							queue.Enqueue(System.Text.Encoding.UTF8.GetString(buffer, 0, count));
 						}
 						iFile.Close();
 
