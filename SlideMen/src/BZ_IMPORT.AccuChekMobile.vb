@@ -16,7 +16,7 @@ Inherits System.Windows.Forms.Form
 
    Friend WithEvents Button23 As System.Windows.Forms.Button
 
-   Function Accuckek_prüfung() As String
+   Function AccuChek_prüfung() As String
        Dim str_DrivesProtokolliert As String
        Dim strDrives() As String
        Dim strDriveLetter As String
@@ -50,13 +50,13 @@ Inherits System.Windows.Forms.Form
            ' Returns the first matching drive root, "Leer" if none matched, or "Fehler" on an
            ' exception.
            If str_LaufwerkLeer <> "" Then
-               Accuckek_prüfung = str_LaufwerkLeer
+               AccuChek_prüfung = str_LaufwerkLeer
            Else
-               Accuckek_prüfung = "Leer"
+               AccuChek_prüfung = "Leer"
            End If
 
        Catch ex As Exception
-           Accuckek_prüfung = "Fehler"
+           AccuChek_prüfung = "Fehler"
        End Try
    End Function
 
@@ -66,7 +66,7 @@ Private Sub Button23_Click(ByVal sender As System.Object, ByVal e As System.Even
 	Dim strAccuCheck_Mobile As String
 	
 	' The drive root already ends in a backslash, so the folder name is appended directly.
-	strAccuCheck_Mobile = Accuckek_prüfung & "ACCU-CHEK Mobile\Reports" 'Quellverzeichnis festlegen
+	strAccuCheck_Mobile = AccuChek_prüfung & "ACCU-CHEK Mobile\Reports" 'Quellverzeichnis festlegen
 	
 	If System.IO.Directory.Exists(strAccuCheck_Mobile) Then
            Dim myDir As New System.IO.DirectoryInfo(strAccuCheck_Mobile)
@@ -99,8 +99,6 @@ Sub Datenimport_AccuChekMobile(ByVal strDateiPfad As String)
        Cursor.Current = Cursors.WaitCursor
        Call System.Threading.Thread.Sleep(3000)
 
-	Dim fs As System.IO.FileStream
-	
 	Dim sr As New StreamReader(strDateiPfad, System.Text.Encoding.UTF8)
 	strTempWerte = sr.ReadToEnd()
 	strTempWerte = strTempWerte.Trim
@@ -117,7 +115,6 @@ Sub Datenimport_AccuChekMobile(ByVal strDateiPfad As String)
        End If
 
 	sr.Close()
-	fs = Nothing
 	' Drops the header and everything before it, up to and including "Kontrolle" (9
 	' characters), so the text starts at the first data row.
 	strTempWerte = strTempWerte.Remove(0, strTempWerte.IndexOf("Kontrolle") + 9)
@@ -133,49 +130,49 @@ Sub Datenimport_AccuChekMobile(ByVal strDateiPfad As String)
 		Masseinheit_mmol = False
 	End If
 	
-	Dim strTestDaten() As String
-	Dim strTestDatenLayer() As String
+	Dim strDatenzeilen() As String
+	Dim strDatenfelder() As String
 	Dim intTempIndex As Integer
 	Dim Datensatz As Integer
 	
 	' Rows are split on CR only. The LF of a CRLF pair stays at the start of the next row and
 	' is removed by the Trim below.
-	strTestDaten = strTempWerte.Split(Chr(13))
+	strDatenzeilen = strTempWerte.Split(Chr(13))
 	
-	ReDim EndDatum(strTestDaten.Length - 1)
-       ReDim EndBZWert(strTestDaten.Length - 1)
-       ReDim EndUhrzeit(strTestDaten.Length - 1)
-       ReDim EndAktivitäten(strTestDaten.Length - 1)
-       ReDim EndTemperatur(strTestDaten.Length - 1)
+	ReDim EndDatum(strDatenzeilen.Length - 1)
+       ReDim EndBZWert(strDatenzeilen.Length - 1)
+       ReDim EndUhrzeit(strDatenzeilen.Length - 1)
+       ReDim EndAktivitäten(strDatenzeilen.Length - 1)
+       ReDim EndTemperatur(strDatenzeilen.Length - 1)
 	
-	For Datensatz = 1 To strTestDaten.Length
+	For Datensatz = 1 To strDatenzeilen.Length
 		
            ' Every row must have at least 10 semicolon-separated fields, because index 9
            ' (Kontrolle) is read.
-           strTestDatenLayer = strTestDaten(Datensatz - 1).Trim.Split(";")
+           strDatenfelder = strDatenzeilen(Datensatz - 1).Trim.Split(";")
 		
 		For intTempIndex = 1 To 10
 			
-			EndDatum(Datensatz - 1) = strTestDatenLayer(0).Trim
+			EndDatum(Datensatz - 1) = strDatenfelder(0).Trim
 			
-               EndUhrzeit(Datensatz - 1) = strTestDatenLayer(1).Trim
+               EndUhrzeit(Datensatz - 1) = strDatenfelder(1).Trim
 
                ' Control-solution readings are stored as 0 instead of their measured value.
-               If strTestDatenLayer(9).Trim <> "X" Then
-                   EndBZWert(Datensatz - 1) = strTestDatenLayer(2).Trim
+               If strDatenfelder(9).Trim <> "X" Then
+                   EndBZWert(Datensatz - 1) = strDatenfelder(2).Trim
                Else
                    EndBZWert(Datensatz - 1) = 0
                End If
 
                ' Only one activity is kept per row, in the priority Sonstiges, before meal, after
                ' meal, control.
-               If strTestDatenLayer(6).Trim = "X" Then
+               If strDatenfelder(6).Trim = "X" Then
                    EndAktivitäten(Datensatz - 1) = "Sonstiges"
-               ElseIf strTestDatenLayer(7).Trim = "X" Then
+               ElseIf strDatenfelder(7).Trim = "X" Then
                    EndAktivitäten(Datensatz - 1) = "Vor der Mahlzeit"
-               ElseIf strTestDatenLayer(8).Trim = "X" Then
+               ElseIf strDatenfelder(8).Trim = "X" Then
                    EndAktivitäten(Datensatz - 1) = "Nach der Mahlzeit"
-               ElseIf strTestDatenLayer(9).Trim = "X" Then
+               ElseIf strDatenfelder(9).Trim = "X" Then
                    EndAktivitäten(Datensatz - 1) = "Kontrollösung"
                Else
                    EndAktivitäten(Datensatz - 1) = ""
@@ -183,10 +180,10 @@ Sub Datenimport_AccuChekMobile(ByVal strDateiPfad As String)
 		Next
        Next
 	
-       ProgressBar1.Maximum = strTestDaten.Length
+       ProgressBar1.Maximum = strDatenzeilen.Length
 	ProgressBar1.Value = 0
-       prozentwert = strTestDaten.Length
-       Datenbank_Durchlauf = strTestDaten.Length - 1
+       prozentwert = strDatenzeilen.Length
+       Datenbank_Durchlauf = strDatenzeilen.Length - 1
 
 	Cursor.Current = Cursors.WaitCursor
 	Datenbankverbindung_aufbauen(False)

@@ -3,7 +3,7 @@ Imports System.Windows
 Imports Microsoft.Office.Interop
 Imports Outlook = Microsoft.Office.Interop.Outlook
 Imports ZalbeRen.Smtp
-Imports ChartFX.Lite
+Imports SoftwareFX.ChartFX.Lite
 Imports System.Net.Mail
 Imports System.Threading
 
@@ -12,7 +12,7 @@ Partial Public Class BZ_IMPORT
     ''' <summary>
     ''' Counts CheckedChanged events of the port buttons.
     ''' </summary>
-    Dim intTest As Integer
+    Dim intPortwechsel As Integer
     Dim comports As Boolean
 
     Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
@@ -37,17 +37,17 @@ Partial Public Class BZ_IMPORT
 
     Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton1.CheckedChanged, RadioButton2.CheckedChanged, RadioButton3.CheckedChanged, RadioButton4.CheckedChanged, RadioButton5.CheckedChanged, RadioButton6.CheckedChanged, RadioButton7.CheckedChanged, RadioButton8.CheckedChanged
         'Je nach ausgewählten COM-Port wird der ausgewählt RadioButton ihn verwenden 
-        intTest = intTest + 1
+        intPortwechsel = intPortwechsel + 1
         If RadioButton1.Checked Then
             iCommPort = 1
             ' Setting Checked to the value it already has raises no further CheckedChanged event.
             RadioButton1.Checked = True
             Panel2.Enabled = True
             Label1.Text = "Messgerät mit dem PC verbinden, nicht einschalten und per Mausklick auswählen!"
-            ' intTest counts every CheckedChanged event, and the first one never connects. Focus()
+            ' intPortwechsel counts every CheckedChanged event, and the first one never connects. Focus()
             ' asks the page for input focus and returns whether it got it. Because And does not
             ' short-circuit, Focus runs on every event.
-            If intTest > 1 And TabPage1.Focus Then
+            If intPortwechsel > 1 And TabPage1.Focus Then
                 COM_verbinden()
             End If
         ElseIf RadioButton2.Checked Then
@@ -55,7 +55,7 @@ Partial Public Class BZ_IMPORT
             RadioButton2.Checked = True
             Panel2.Enabled = True
             Label1.Text = "Messgerät mit dem PC verbinden, nicht einschalten und per Mausklick auswählen!"
-            If intTest > 1 And TabPage1.Focus Then
+            If intPortwechsel > 1 And TabPage1.Focus Then
                 COM_verbinden()
             End If
         ElseIf RadioButton3.Checked Then
@@ -63,7 +63,7 @@ Partial Public Class BZ_IMPORT
             RadioButton3.Checked = True
             Panel2.Enabled = True
             Label1.Text = "Messgerät mit dem PC verbinden, nicht einschalten und per Mausklick auswählen!"
-            If intTest > 1 And TabPage1.Focus Then
+            If intPortwechsel > 1 And TabPage1.Focus Then
                 COM_verbinden()
             End If
         ElseIf RadioButton4.Checked Then
@@ -71,7 +71,7 @@ Partial Public Class BZ_IMPORT
             RadioButton4.Checked = True
             Panel2.Enabled = True
             Label1.Text = "Messgerät mit dem PC verbinden, nicht einschalten und per Mausklick auswählen!"
-            If intTest > 1 And TabPage1.Focus Then
+            If intPortwechsel > 1 And TabPage1.Focus Then
                 COM_verbinden()
             End If
         ElseIf RadioButton5.Checked Then
@@ -79,7 +79,7 @@ Partial Public Class BZ_IMPORT
             RadioButton5.Checked = True
             Panel2.Enabled = True
             Label1.Text = "Messgerät mit dem PC verbinden, nicht einschalten und per Mausklick auswählen!"
-            If intTest > 1 And TabPage1.Focus Then
+            If intPortwechsel > 1 And TabPage1.Focus Then
                 COM_verbinden()
             End If
         ElseIf RadioButton6.Checked Then
@@ -87,7 +87,7 @@ Partial Public Class BZ_IMPORT
             RadioButton6.Checked = True
             Panel2.Enabled = True
             Label1.Text = "Messgerät mit dem PC verbinden, nicht einschalten und per Mausklick auswählen!"
-            If intTest > 1 And TabPage1.Focus Then
+            If intPortwechsel > 1 And TabPage1.Focus Then
                 COM_verbinden()
             End If
         ElseIf RadioButton7.Checked Then
@@ -95,7 +95,7 @@ Partial Public Class BZ_IMPORT
             RadioButton7.Checked = True
             Panel2.Enabled = True
             Label1.Text = "Messgerät mit dem PC verbinden, nicht einschalten und per Mausklick auswählen!"
-            If intTest > 1 And TabPage1.Focus Then
+            If intPortwechsel > 1 And TabPage1.Focus Then
                 COM_verbinden()
             End If
         ElseIf RadioButton8.Checked Then
@@ -103,7 +103,7 @@ Partial Public Class BZ_IMPORT
             RadioButton8.Checked = True
             Panel2.Enabled = True
             Label1.Text = "Messgerät mit dem PC verbinden, nicht einschalten und per Mausklick auswählen!"
-            If intTest > 1 And TabPage1.Focus Then
+            If intPortwechsel > 1 And TabPage1.Focus Then
                 COM_verbinden()
             End If
         End If
@@ -178,8 +178,7 @@ Partial Public Class BZ_IMPORT
             Try
                 ' The request is the ASCII text "mem" followed by a carriage return. Timer1 is
                 ' started only after the write succeeds.
-                Dim outputData As Byte() = System.Text.Encoding.ASCII.GetBytes("mem" & vbCr)
-                m_CommPort.Write(outputData)
+                m_CommPort.Write(System.Text.Encoding.ASCII.GetBytes("mem" & vbCr))
                 Label1.Text = "Datenimport aus dem " & strNameBlutzuckergerät & " wird in wenigen Sekunden gestartet..."
                 Label1.Refresh()
                 Cursor.Current = Cursors.WaitCursor
@@ -217,8 +216,7 @@ Partial Public Class BZ_IMPORT
             COM_verbinden()
             ' Senden
             Try
-                Dim outputData As Byte() = System.Text.Encoding.ASCII.GetBytes("mem" & vbCr)
-                m_CommPort.Write(outputData)
+                m_CommPort.Write(System.Text.Encoding.ASCII.GetBytes("mem" & vbCr))
                 Label1.Text = "Datenimport aus dem " & strNameBlutzuckergerät & " wird in wenigen Sekunden gestartet..."
                 Label1.Refresh()
                 Cursor.Current = Cursors.WaitCursor
@@ -255,8 +253,7 @@ Partial Public Class BZ_IMPORT
             COM_verbinden()
             ' Senden
             Try
-                Dim outputData As Byte() = System.Text.Encoding.ASCII.GetBytes("mem" & vbCr)
-                m_CommPort.Write(outputData)
+                m_CommPort.Write(System.Text.Encoding.ASCII.GetBytes("mem" & vbCr))
                 Label1.Text = "Datenimport aus dem " & strNameBlutzuckergerät & " wird in wenigen Sekunden gestartet..."
                 Label1.Refresh()
                 Cursor.Current = Cursors.WaitCursor
@@ -299,8 +296,7 @@ Partial Public Class BZ_IMPORT
             COM_verbinden()
             ' Senden
             Try
-                Dim outputData As Byte() = System.Text.Encoding.ASCII.GetBytes("mem" & vbCr)
-                m_CommPort.Write(outputData)
+                m_CommPort.Write(System.Text.Encoding.ASCII.GetBytes("mem" & vbCr))
                 Label1.Text = "Datenimport aus dem " & strNameBlutzuckergerät & " wird in wenigen Sekunden gestartet..."
                 Label1.Refresh()
                 Cursor.Current = Cursors.WaitCursor
@@ -337,8 +333,7 @@ Partial Public Class BZ_IMPORT
             COM_verbinden()
             ' Senden
             Try
-                Dim outputData As Byte() = System.Text.Encoding.ASCII.GetBytes("mem" & vbCr)
-                m_CommPort.Write(outputData)
+                m_CommPort.Write(System.Text.Encoding.ASCII.GetBytes("mem" & vbCr))
                 Label1.Text = "Datenimport aus dem " & strNameBlutzuckergerät & " wird in wenigen Sekunden gestartet..."
                 Label1.Refresh()
                 Cursor.Current = Cursors.WaitCursor
@@ -375,17 +370,16 @@ Partial Public Class BZ_IMPORT
         End If
 
         Dim strTempWerte_temp As String
-        Dim endIndex As String
+        Dim strDatum As String
         Dim startIndex As Integer
         Dim splitted() As String
         Dim strTempCatch As String
         Dim Treffer As Integer
-        Dim Que_Datum() As String
+        Dim Que_Monat() As String
         Dim Que_BZWert() As String
-        Dim Que_UhrZeit() As String
-        Dim Que_Masseinheit() As String
-        Dim Que_Temperatur() As String
-        Dim temp As String
+        Dim Que_Tag() As String
+        Dim Que_Jahr() As String
+        Dim Que_Uhrzeit() As String
         Dim BzZahl As Integer
         Dim intWert As Integer
         Dim intIndex As Integer
@@ -428,10 +422,10 @@ Partial Public Class BZ_IMPORT
             ' ReDim with upper bound BzZahl gives BzZahl + 1 elements. The loop below fills only
             ' indices 0 to BzZahl - 1.
             ReDim Que_BZWert(BzZahl)
-            ReDim Que_UhrZeit(BzZahl)
-            ReDim Que_Datum(BzZahl)
-            ReDim Que_Masseinheit(BzZahl)
-            ReDim Que_Temperatur(BzZahl)
+            ReDim Que_Tag(BzZahl)
+            ReDim Que_Monat(BzZahl)
+            ReDim Que_Jahr(BzZahl)
+            ReDim Que_Uhrzeit(BzZahl)
             ' Splitting der Daten mit Leerzeichen als Trennzeichen
             splitted = strTempWerte_temp.Split(" ")
             Treffer = 0
@@ -440,16 +434,11 @@ Partial Public Class BZ_IMPORT
             ' reading. Fewer tokens than the count promises raise IndexOutOfRangeException,
             ' handled by the Catch below.
             For intWert = 0 To BzZahl - 1
-                temp = splitted(Treffer)
-                Que_BZWert(intWert) = temp.Trim
-                temp = splitted(Treffer + 1)
-                Que_Datum(intWert) = temp.Trim
-                temp = splitted(Treffer + 2)
-                Que_UhrZeit(intWert) = temp.Trim
-                temp = splitted(Treffer + 3)
-                Que_Masseinheit(intWert) = temp.Trim
-                temp = splitted(Treffer + 4)
-                Que_Temperatur(intWert) = temp.Trim
+                Que_BZWert(intWert) = splitted(Treffer).Trim
+                Que_Monat(intWert) = splitted(Treffer + 1).Trim
+                Que_Tag(intWert) = splitted(Treffer + 2).Trim
+                Que_Jahr(intWert) = splitted(Treffer + 3).Trim
+                Que_Uhrzeit(intWert) = splitted(Treffer + 4).Trim
                 Treffer = Treffer + 6
             Next
 
@@ -465,16 +454,16 @@ Partial Public Class BZ_IMPORT
                 ' Going by the indices, the date is built from the third, second and fourth token
                 ' of a reading, e.g. "14", "05" and "2010" give "14.05.2010". CDate parses it with
                 ' the current culture, and a string it cannot parse throws into the Catch below.
-                endIndex = Que_UhrZeit(intIndex) & "." & Que_Datum(intIndex) & "." & Que_Masseinheit(intIndex)
+                strDatum = Que_Tag(intIndex) & "." & Que_Monat(intIndex) & "." & Que_Jahr(intIndex)
                 ' One line per reading is collected here as date, fifth token and value joined by
                 ' "-". Trim drops the final line break when the result is stored.
-                strTempCatch = strTempCatch & CDate(endIndex).ToShortDateString & "-" & Que_Temperatur(intIndex) & "-" & Que_BZWert(intIndex) & vbNewLine
+                strTempCatch = strTempCatch & CDate(strDatum).ToShortDateString & "-" & Que_Uhrzeit(intIndex) & "-" & Que_BZWert(intIndex) & vbNewLine
                 ' Only the date part of the parsed value is kept.
-                EndDatum(intIndex) = CDate(endIndex).ToShortDateString
+                EndDatum(intIndex) = CDate(strDatum).ToShortDateString
                 EndBZWert(intIndex) = Que_BZWert(intIndex)
-                ' The fifth token of each reading, held in Que_Temperatur, is what ends up in
+                ' The fifth token of each reading, held in Que_Uhrzeit, is what ends up in
                 ' EndUhrzeit. EndTemperatur stays empty for these meters.
-                EndUhrzeit(intIndex) = Que_Temperatur(intIndex)
+                EndUhrzeit(intIndex) = Que_Uhrzeit(intIndex)
                 EndTemperatur(intIndex) = ""
             Next
 
@@ -510,7 +499,7 @@ Partial Public Class BZ_IMPORT
     Sub Datenformatieren_OneTouch_Ultra()
         'Die seriellen Daten aus dem Messgerät werden formatiert.
         'Je Zeile werden Datum, Uhrzeit und Blutzuckerwert durch Kommas getrennt gesendet.
-        Dim BloodZahlZahl As Integer
+        Dim BzZahl As Integer
         Dim splittedText As String
         Dim splittedText_final As String()
         Dim Treffer As Integer
@@ -552,8 +541,8 @@ Partial Public Class BZ_IMPORT
             ' The count is the text before the first comma, converted to Integer implicitly. With
             ' the comma at index 3, e.g. "150,..." of length L, Remove(3, L - 3) leaves "150". A
             ' comma further right makes Remove throw, which the Catch below reports.
-            BloodZahlZahl = strText.Remove(Treffer, (strText.Length - 3))
-            Label3.Text = CStr(BloodZahlZahl)
+            BzZahl = strText.Remove(Treffer, (strText.Length - 3))
+            Label3.Text = CStr(BzZahl)
             ' Slashes become dots so the date field can be split on "." below.
             strText = strText.Replace("/", ".")
             'Aufspalten, kompletten Datumstring erzeugen, fertig formieren
@@ -571,10 +560,10 @@ Partial Public Class BZ_IMPORT
             End If
 
             splittedText_final = splittedText.Split("#")
-            ReDim EndDatum(BloodZahlZahl - 1)
-            ReDim EndBZWert(BloodZahlZahl - 1)
-            ReDim EndUhrzeit(BloodZahlZahl - 1)
-            ReDim EndTemperatur(BloodZahlZahl - 1)
+            ReDim EndDatum(BzZahl - 1)
+            ReDim EndBZWert(BzZahl - 1)
+            ReDim EndUhrzeit(BzZahl - 1)
+            ReDim EndTemperatur(BzZahl - 1)
             ' The loop runs over the received lines, not over the count. More lines than the count
             ' overrun the arrays and throw into the Catch below.
             For intWert = 1 To splittedText_final.Length
@@ -595,7 +584,7 @@ Partial Public Class BZ_IMPORT
             Durchlauf = 0
             prozentwert = 500
             ' Last array index, not the count.
-            Datenbank_Durchlauf = BloodZahlZahl - 1
+            Datenbank_Durchlauf = BzZahl - 1
             Datenbankverbindung_aufbauen(False)
 
         Catch ex As Exception

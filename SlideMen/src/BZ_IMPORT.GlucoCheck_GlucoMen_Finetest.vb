@@ -17,7 +17,7 @@ Partial Public Class BZ_IMPORT
 
     Public Sub Datenformatieren_GlucoCheckPlus()
 
-        Dim int_LoeschenHauptdurchlauf As Integer
+        Dim intÜbernommen As Integer
         Dim intZählerLöschen As Integer
 
         If strTempWerte.Length < 5 Then
@@ -37,7 +37,7 @@ Partial Public Class BZ_IMPORT
                 strTempWerte = strTempWerte.Remove(0, strTempWerte.IndexOf("AZ") + 3)
                 ' The first space-separated token after the header is the record count; "12 3 15
                 ' ..." gives 12.
-                Dim dblAnzahlWerteImportDividierer As Integer = CInt(strTempWerte.Remove(strTempWerte.IndexOf(" "), strTempWerte.Length - strTempWerte.IndexOf(" ")))
+                Dim intAnzahlWerte As Integer = CInt(strTempWerte.Remove(strTempWerte.IndexOf(" "), strTempWerte.Length - strTempWerte.IndexOf(" ")))
                 strTempWerte = strTempWerte.Remove(0, strTempWerte.IndexOf(" ") + 1)
                 ' Text after the last " 0 " is cut off before splitting, so the last kept token is
                 ' that 0.
@@ -49,47 +49,47 @@ Partial Public Class BZ_IMPORT
                 Dim strImportArray() As String = strTempWerte.Split(CChar(" "))
 
 
-                Dim strMonat((dblAnzahlWerteImportDividierer - 1)) As String
-                Dim strTag((dblAnzahlWerteImportDividierer - 1)) As String
-                Dim strJahr((dblAnzahlWerteImportDividierer - 1)) As String
-                Dim strStunde((dblAnzahlWerteImportDividierer - 1)) As String
-                Dim strMinute((dblAnzahlWerteImportDividierer - 1)) As String
-                Dim strWert((dblAnzahlWerteImportDividierer - 1)) As String
-                Dim strEinheit((dblAnzahlWerteImportDividierer - 1)) As String
+                Dim strMonat((intAnzahlWerte - 1)) As String
+                Dim strTag((intAnzahlWerte - 1)) As String
+                Dim strJahr((intAnzahlWerte - 1)) As String
+                Dim strStunde((intAnzahlWerte - 1)) As String
+                Dim strMinute((intAnzahlWerte - 1)) As String
+                Dim strWert((intAnzahlWerte - 1)) As String
+                Dim strTyp((intAnzahlWerte - 1)) As String
 
                 Dim intSpring As Integer = 0
-                For i As Integer = 1 To dblAnzahlWerteImportDividierer
+                For i As Integer = 1 To intAnzahlWerte
                     strMonat(i - 1) = strImportArray(intSpring)
                     strTag(i - 1) = strImportArray(intSpring + 1)
                     strJahr(i - 1) = strImportArray(intSpring + 2)
                     strStunde(i - 1) = strImportArray(intSpring + 3)
                     strMinute(i - 1) = strImportArray(intSpring + 4)
                     strWert(i - 1) = strImportArray(intSpring + 5)
-                    strEinheit(i - 1) = strImportArray(intSpring + 6)
+                    strTyp(i - 1) = strImportArray(intSpring + 6)
                     intSpring += 7
                 Next
 
-                For z As Integer = 1 To dblAnzahlWerteImportDividierer
-                    If CDbl(strEinheit(z - 1)) = 3 Then
+                For z As Integer = 1 To intAnzahlWerte
+                    If CDbl(strTyp(z - 1)) = 3 Then
                         intZählerLöschen += 1
                     End If
                 Next
                 ' Slots equal the count minus type-3 records: 10 records with 2 of type 3 give
                 ' upper bound 7, eight slots. Only type 0 fills them, so a record of any other
                 ' type leaves a trailing slot empty.
-                ReDim EndDatum(dblAnzahlWerteImportDividierer - (intZählerLöschen + 1))
-                ReDim EndBZWert(dblAnzahlWerteImportDividierer - (intZählerLöschen + 1))
-                ReDim EndUhrzeit(dblAnzahlWerteImportDividierer - (intZählerLöschen + 1))
-                ReDim EndTemperatur(dblAnzahlWerteImportDividierer - (intZählerLöschen + 1))
+                ReDim EndDatum(intAnzahlWerte - (intZählerLöschen + 1))
+                ReDim EndBZWert(intAnzahlWerte - (intZählerLöschen + 1))
+                ReDim EndUhrzeit(intAnzahlWerte - (intZählerLöschen + 1))
+                ReDim EndTemperatur(intAnzahlWerte - (intZählerLöschen + 1))
 
-                For y As Integer = 1 To dblAnzahlWerteImportDividierer
-                    If CDbl(strEinheit(y - 1)) = 0 Then
+                For y As Integer = 1 To intAnzahlWerte
+                    If CDbl(strTyp(y - 1)) = 0 Then
 
                         Dim strBZdate As String = strTag(y - 1) & "." & strMonat(y - 1) & "." & strJahr(y - 1)
                         ' CDate reads the day.month.year string with the current culture; the
                         ' result is stored as a short date string.
-                        EndDatum(int_LoeschenHauptdurchlauf) = CDate(strBZdate).ToShortDateString
-                        EndBZWert(int_LoeschenHauptdurchlauf) = strWert(y - 1)
+                        EndDatum(intÜbernommen) = CDate(strBZdate).ToShortDateString
+                        EndBZWert(intÜbernommen) = strWert(y - 1)
 
                         Dim strStunden As String
                         Dim strMinuten As String
@@ -107,10 +107,10 @@ Partial Public Class BZ_IMPORT
                             strMinuten = strMinute(y - 1)
                         End If
 
-                        EndUhrzeit(int_LoeschenHauptdurchlauf) = strStunden & ":" & strMinuten
-                        EndTemperatur(int_LoeschenHauptdurchlauf) = ""
+                        EndUhrzeit(intÜbernommen) = strStunden & ":" & strMinuten
+                        EndTemperatur(intÜbernommen) = ""
 
-                        int_LoeschenHauptdurchlauf += 1
+                        intÜbernommen += 1
                     End If
                 Next
 
@@ -127,7 +127,7 @@ Partial Public Class BZ_IMPORT
                 End If
 
                 ' Again the last index, not a count: eight kept records give 7.
-                Datenbank_Durchlauf = dblAnzahlWerteImportDividierer - (intZählerLöschen + 1)
+                Datenbank_Durchlauf = intAnzahlWerte - (intZählerLöschen + 1)
                 Datenbankverbindung_aufbauen(False)
 
             Catch ex As Exception
@@ -250,7 +250,7 @@ Partial Public Class BZ_IMPORT
 
     Public Sub Datenformatieren_GlucoMenLX()
 
-        Dim int_LoeschenHauptdurchlauf As Integer
+        Dim intÜbernommen As Integer
         Dim intZählerLöschen As Integer
 
         ' Unlike the GlucoCheckPlus path, a reply that is too short also closes the form.
@@ -265,7 +265,7 @@ Partial Public Class BZ_IMPORT
 
             Try
                 Dim strDatumImport As String
-                Dim msgEinheit As String
+                Dim strMonat As String
 
                 Label1.Text = "Daten aus dem Messgerät " & strNameBlutzuckergerät & " werden jetzt formatiert..."
                 Thread.Sleep(1000)
@@ -283,8 +283,8 @@ Partial Public Class BZ_IMPORT
                 ' One reading per LF-separated line: field 0 the type tag, 1 the value, 4 the date
                 ' as YYMMDD, 5 the time as HHMM. A line with fewer than six fields throws into the
                 ' Catch.
-                Dim strAnzahlArray() As String = strTempWerte.Split(CChar(vbLf))
-                Dim dblAnzahlZeilen As Integer = strAnzahlArray.Length
+                Dim strZeilenArray() As String = strTempWerte.Split(CChar(vbLf))
+                Dim intAnzahlZeilen As Integer = strZeilenArray.Length
 
                 ' A single "mmol/L" anywhere marks every value of this import as mmol/L.
                 If strTempWerte.IndexOf("mmol/L") > 0 Then
@@ -293,49 +293,49 @@ Partial Public Class BZ_IMPORT
                     Masseinheit_mmol = False
                 End If
 
-                Dim strMin(dblAnzahlZeilen) As String
-                Dim strStun(dblAnzahlZeilen) As String
-                Dim strM(dblAnzahlZeilen) As String
-                Dim strJahr(dblAnzahlZeilen) As String
-                Dim strTag(dblAnzahlZeilen) As String
-                Dim strWert(dblAnzahlZeilen) As String
-                Dim strEinheit(dblAnzahlZeilen) As String
+                Dim strMin(intAnzahlZeilen) As String
+                Dim strStun(intAnzahlZeilen) As String
+                Dim strM(intAnzahlZeilen) As String
+                Dim strJahr(intAnzahlZeilen) As String
+                Dim strTag(intAnzahlZeilen) As String
+                Dim strWert(intAnzahlZeilen) As String
+                Dim strTyp(intAnzahlZeilen) As String
 
-                For z As Integer = 1 To dblAnzahlZeilen
-                    Dim strImportArray() As String = strAnzahlArray(z - 1).Split(CChar(","))
+                For z As Integer = 1 To intAnzahlZeilen
+                    Dim strImportArray() As String = strZeilenArray(z - 1).Split(CChar(","))
                     ' Of field 4, characters 1-2 are the year, 3-4 the month and 5-6 the day.
-                    msgEinheit = strImportArray(4).Remove(0, 2)
-                    msgEinheit = msgEinheit.Remove(2, 2)
-                    strM(z - 1) = msgEinheit
+                    strMonat = strImportArray(4).Remove(0, 2)
+                    strMonat = strMonat.Remove(2, 2)
+                    strM(z - 1) = strMonat
                     strTag(z - 1) = strImportArray(4).Remove(0, 4)
                     strJahr(z - 1) = strImportArray(4).Remove(2, 4)
                     strStun(z - 1) = strImportArray(5).Remove(2, 2)
                     strMin(z - 1) = strImportArray(5).Remove(0, 2)
                     strWert(z - 1) = strImportArray(1)
-                    strEinheit(z - 1) = strImportArray(0)
+                    strTyp(z - 1) = strImportArray(0)
                 Next
 
-                For b As Integer = 1 To dblAnzahlZeilen
+                For b As Integer = 1 To intAnzahlZeilen
                     ' Control readings ("Ctl" with a numeric value) are counted so they take no
                     ' slot below.
-                    If strEinheit(b - 1) = "Ctl" And (IsNumeric(strWert(b - 1))) Then
+                    If strTyp(b - 1) = "Ctl" And (IsNumeric(strWert(b - 1))) Then
                         intZählerLöschen = intZählerLöschen + 1
                     End If
                 Next
 
                 ' Slots equal the lines minus the control readings; only numeric "Glu" lines fill
                 ' them, so lines of any other kind leave empty trailing slots.
-                ReDim EndDatum(dblAnzahlZeilen - (intZählerLöschen + 1))
-                ReDim EndBZWert(dblAnzahlZeilen - (intZählerLöschen + 1))
-                ReDim EndUhrzeit(dblAnzahlZeilen - (intZählerLöschen + 1))
-                ReDim EndTemperatur(dblAnzahlZeilen - (intZählerLöschen + 1))
+                ReDim EndDatum(intAnzahlZeilen - (intZählerLöschen + 1))
+                ReDim EndBZWert(intAnzahlZeilen - (intZählerLöschen + 1))
+                ReDim EndUhrzeit(intAnzahlZeilen - (intZählerLöschen + 1))
+                ReDim EndTemperatur(intAnzahlZeilen - (intZählerLöschen + 1))
 
-                For b As Integer = 1 To dblAnzahlZeilen
-                    If strEinheit(b - 1) = "Glu" And (IsNumeric(strWert(b - 1))) Then
+                For b As Integer = 1 To intAnzahlZeilen
+                    If strTyp(b - 1) = "Glu" And (IsNumeric(strWert(b - 1))) Then
                         strDatumImport = strTag(b - 1) & "." & strM(b - 1) & "." & strJahr(b - 1)
                         ' The two-digit year is left to CDate and the current culture.
-                        EndDatum(int_LoeschenHauptdurchlauf) = CDate(strDatumImport).ToShortDateString
-                        EndBZWert(int_LoeschenHauptdurchlauf) = strWert(b - 1).Trim
+                        EndDatum(intÜbernommen) = CDate(strDatumImport).ToShortDateString
+                        EndBZWert(intÜbernommen) = strWert(b - 1).Trim
 
                         Dim strStunden As String
                         Dim strMinuten As String
@@ -352,10 +352,10 @@ Partial Public Class BZ_IMPORT
                             strMinuten = strMin(b - 1)
                         End If
 
-                        EndUhrzeit(int_LoeschenHauptdurchlauf) = strStunden.Trim & ":" & strMinuten.Trim
-                        EndTemperatur(int_LoeschenHauptdurchlauf) = ""
+                        EndUhrzeit(intÜbernommen) = strStunden.Trim & ":" & strMinuten.Trim
+                        EndTemperatur(intÜbernommen) = ""
 
-                        int_LoeschenHauptdurchlauf += 1
+                        intÜbernommen += 1
                     End If
                 Next
 
@@ -371,7 +371,7 @@ Partial Public Class BZ_IMPORT
                 End If
 
                 ' The last index, not a count.
-                Datenbank_Durchlauf = dblAnzahlZeilen - (intZählerLöschen + 1)
+                Datenbank_Durchlauf = intAnzahlZeilen - (intZählerLöschen + 1)
                 Datenbankverbindung_aufbauen(False)
 
             Catch ex As Exception
@@ -574,24 +574,24 @@ Partial Public Class BZ_IMPORT
                 ' The record count sits in the first four characters; "S" and CRLF are stripped
                 ' from them first, so "S123" yields 123. A reply under four characters or a
                 ' non-numeric count throws here.
-                Dim strDualwertImportPatientenAnzahl As String = strTempWerte.Remove(4, strTempWerte.Length - 4)
-                strDualwertImportPatientenAnzahl = strDualwertImportPatientenAnzahl.Replace("S", "")
-                strDualwertImportPatientenAnzahl = strDualwertImportPatientenAnzahl.Replace(vbNewLine, "")
-                Dim lngAnzahlZeilen As Integer = CInt(strDualwertImportPatientenAnzahl)
+                Dim strAnzahl As String = strTempWerte.Remove(4, strTempWerte.Length - 4)
+                strAnzahl = strAnzahl.Replace("S", "")
+                strAnzahl = strAnzahl.Replace(vbNewLine, "")
+                Dim intAnzahlZeilen As Integer = CInt(strAnzahl)
                 strTempWerte = strTempWerte.Remove(0, 4)
                 strTempWerte = strTempWerte.Replace(vbNewLine, "")
 
                 ' The arrays are sized from the device count before the 365 cap, so a count of 400
                 ' gives 400 slots of which at most 365 are filled.
-                ReDim EndDatum((lngAnzahlZeilen - 1))
-                ReDim EndBZWert((lngAnzahlZeilen - 1))
-                ReDim EndUhrzeit((lngAnzahlZeilen - 1))
-                ReDim EndTemperatur((lngAnzahlZeilen - 1))
+                ReDim EndDatum((intAnzahlZeilen - 1))
+                ReDim EndBZWert((intAnzahlZeilen - 1))
+                ReDim EndUhrzeit((intAnzahlZeilen - 1))
+                ReDim EndTemperatur((intAnzahlZeilen - 1))
                 Dim i As Integer = 0
 
                 ' At most 365 records are read.
-                If lngAnzahlZeilen > 365 Then
-                    lngAnzahlZeilen = 365
+                If intAnzahlZeilen > 365 Then
+                    intAnzahlZeilen = 365
                 End If
 
                 Label1.Text = "Daten aus dem Messgerät " & strNameBlutzuckergerät & " werden jetzt formatiert..."
@@ -600,7 +600,7 @@ Partial Public Class BZ_IMPORT
 
                 Thread.Sleep(3000)
 
-                For c As Integer = 1 To lngAnzahlZeilen
+                For c As Integer = 1 To intAnzahlZeilen
                     ' Each record is 22 fixed characters: 0-3 a prefix, 4-9 year, month and day,
                     ' 10-13 hour and minute, 14-16 the value, 17-18 the temperature, 19-21 unused
                     ' here. A shorter tail makes Remove throw, and this method has no Try to catch
@@ -687,13 +687,12 @@ Partial Public Class BZ_IMPORT
     End Sub
 
     ''' <summary>
-    ''' Laufwerwerk is the WMI DeviceID of a logical disk, such as "E:". Returns True only when free
+    ''' Laufwerk is the WMI DeviceID of a logical disk, such as "E:". Returns True only when free
     ''' space is reported and the volume label is exactly "ACCU-CHEK".
     ''' </summary>
-    Public Function Laufwerksinfo_liefern(ByVal Laufwerwerk As String) As Boolean
+    Public Function Laufwerksinfo_liefern(ByVal Laufwerk As String) As Boolean
         Dim diskInfo As ROOT.CIMV2.LogicalDisk
-        Dim strName As String = Laufwerwerk
-        diskInfo = New ROOT.CIMV2.LogicalDisk(strName)
+        diskInfo = New ROOT.CIMV2.LogicalDisk(Laufwerk)
         ' When FreeSpace is null the function ends without assignment and returns False.
         If diskInfo.IsFreeSpaceNull = False Then
 

@@ -87,7 +87,6 @@ Partial Public Class BZ_IMPORT
                         Panel1.Enabled = False
                         Panel2.Enabled = False
                         Button14.Enabled = False
-                        Button14.Enabled = False
                         Label1.Text = "Datenimport vom Messgerät " & strNameBlutzuckergerät & " wird in ca. 1 Sekunde gestartet..."
                         ' The label is repainted before the blocking pause so that the message is
                         ' visible during it.
@@ -227,9 +226,7 @@ Partial Public Class BZ_IMPORT
             line = ""
             strTempWerte_Final = ""
             Dim Durchlauf_for As Integer
-            Dim BoolBemerkungen As Boolean
             Dim Integer_For_Datenübernahme As Integer
-            BoolBemerkungen = False
             ' Reset here; only the first line carrying one of the known model tags sets the name,
             ' and later lines do not change it.
             strNameBlutzuckergerät = "Unbekannt"
@@ -255,11 +252,11 @@ Partial Public Class BZ_IMPORT
                 ' counts them.
                 If line.IndexOf("^B|||||||") <> -1 Or line.IndexOf("^P|||||||") <> -1 Or line.IndexOf("^B|||A||||") <> -1 Or line.IndexOf("^B|||B||||") <> -1 Or line.IndexOf("^P|||A||||") <> -1 Or line.IndexOf("^P|||B||||") <> -1 Then
                     Durchlauf_for = Durchlauf_for + 1
-                    Dim trim As String
+                    Dim ergebnis As String
                     ' A marked line without "^^^Glucose" makes IndexOf return -1, so Remove
                     ' throws. The catch below then shows the message and nothing is imported.
-                    trim = line.Remove(0, line.IndexOf("^^^Glucose"))
-                    strTempWerte_Final = strTempWerte_Final & trim & "|" & vbCrLf
+                    ergebnis = line.Remove(0, line.IndexOf("^^^Glucose"))
+                    strTempWerte_Final = strTempWerte_Final & ergebnis & "|" & vbCrLf
                 End If
             End While
             sr.Close()
@@ -274,7 +271,7 @@ Partial Public Class BZ_IMPORT
             ' The VB upper bound is Durchlauf_for, so each array has one spare slot; only indices
             ' 0 to Durchlauf_for - 1 are filled.
             Dim time(Durchlauf_for) As String
-            Dim monat_temp(Durchlauf_for) As String
+            Dim monat(Durchlauf_for) As String
             Dim tag(Durchlauf_for) As String
             Dim jahr(Durchlauf_for) As String
             Dim BZ_Wert(Durchlauf_for) As String
@@ -305,38 +302,36 @@ Partial Public Class BZ_IMPORT
             ' and the timestamp at 3k+2. The "|" plus CRLF appended per record leaves the line
             ' break in front of the next value, and Trim removes it.
             Dim Teile_insgesamt() As String = strTempWerte_Final.Split(New Char() {"|"c})
-            Dim Teile_Posotion As Integer
-            Teile_Posotion = 0
+            Dim Teile_Position As Integer
+            Teile_Position = 0
 
             'Werte in die Arrays überspielen, Teil Blutzuckerwert:
             For Durchlauf_for = 0 To Integer_For_Datenübernahme
-                Dim helpi As String
-                helpi = Teile_insgesamt(Teile_Posotion)
-                BZ_Wert(Durchlauf_for) = helpi.Trim '<---DIE BZ WERTE
-                Teile_Posotion = Teile_Posotion + 3
+                BZ_Wert(Durchlauf_for) = Teile_insgesamt(Teile_Position).Trim '<---DIE BZ WERTE
+                Teile_Position = Teile_Position + 3
             Next Durchlauf_for
             'Werte in die Arrays überspielen, Teil Datum und Uhrzeit:
-            Teile_Posotion = 2
+            Teile_Position = 2
             For Durchlauf_for = 0 To Integer_For_Datenübernahme
-                Dim help, helpi As String
-                helpi = Teile_insgesamt(Teile_Posotion)
+                Dim help, zeitstempel As String
+                zeitstempel = Teile_insgesamt(Teile_Position)
                 ' Expects the timestamp as yyyyMMddHHmm: year at 0-3, month at 4-5, day at 6-7,
                 ' hour at 8-9, and minutes as everything from position 10 on. A timestamp shorter
                 ' than 10 characters throws and ends the whole parse.
-                jahr(Durchlauf_for) = helpi.Remove(4, helpi.Length - 4).Trim '<------Das Jahr (yyyy)
-                help = helpi.Remove(0, 6).Trim
+                jahr(Durchlauf_for) = zeitstempel.Remove(4, zeitstempel.Length - 4).Trim '<------Das Jahr (yyyy)
+                help = zeitstempel.Remove(0, 6).Trim
                 tag(Durchlauf_for) = help.Remove(2, help.Length - 2).Trim '<--Der TAG (dd)
-                help = helpi.Remove(0, 4).Trim
-                monat_temp(Durchlauf_for) = help.Remove(2, help.Length - 2).Trim '<-----Der Monat (MM)
+                help = zeitstempel.Remove(0, 4).Trim
+                monat(Durchlauf_for) = help.Remove(2, help.Length - 2).Trim '<-----Der Monat (MM)
 
-                Dim help2, help1 As String
-                help2 = helpi.Remove(0, 8).Trim
-                help1 = help2.Remove(2, help2.Length - 2).Trim
+                Dim help2, stunde As String
+                help2 = zeitstempel.Remove(0, 8).Trim
+                stunde = help2.Remove(2, help2.Length - 2).Trim
 
-                Dim help_1 As String
-                help_1 = helpi.Remove(0, 10).Trim
-                time(Durchlauf_for) = help1 & ":" & help_1 '<------Die Uhrzeit
-                Teile_Posotion = Teile_Posotion + 3
+                Dim minuten As String
+                minuten = zeitstempel.Remove(0, 10).Trim
+                time(Durchlauf_for) = stunde & ":" & minuten '<------Die Uhrzeit
+                Teile_Position = Teile_Position + 3
             Next Durchlauf_for
 
             ReDim EndDatum(Durchlauf_for - 1)
@@ -344,15 +339,15 @@ Partial Public Class BZ_IMPORT
             ReDim EndUhrzeit(Durchlauf_for - 1)
             ReDim EndTemperatur(Durchlauf_for - 1)
             For Durchlauf_for = 0 To Integer_For_Datenübernahme
-                Dim pointer(4) As String
-                pointer(0) = tag(Durchlauf_for)
-                pointer(1) = "."
-                pointer(2) = monat_temp(Durchlauf_for)
-                pointer(3) = "."
-                pointer(4) = jahr(Durchlauf_for)
+                Dim datumsteile(4) As String
+                datumsteile(0) = tag(Durchlauf_for)
+                datumsteile(1) = "."
+                datumsteile(2) = monat(Durchlauf_for)
+                datumsteile(3) = "."
+                datumsteile(4) = jahr(Durchlauf_for)
                 ' The date is built as dd.MM.yyyy and checked with the current culture. An invalid
                 ' date takes the previous record's date, or today's date for the first record.
-                If IsDate(String.Concat(pointer)) = False Then
+                If IsDate(String.Concat(datumsteile)) = False Then
                     If Durchlauf_for > 0 Then
                         EndDatum(Durchlauf_for) = EndDatum(Durchlauf_for - 1)
                     Else
@@ -360,7 +355,7 @@ Partial Public Class BZ_IMPORT
                     End If
                 Else
 
-                    EndDatum(Durchlauf_for) = CDate(String.Concat(tag(Durchlauf_for), ".", monat_temp(Durchlauf_for), ".", jahr(Durchlauf_for))).ToShortDateString
+                    EndDatum(Durchlauf_for) = CDate(String.Concat(tag(Durchlauf_for), ".", monat(Durchlauf_for), ".", jahr(Durchlauf_for))).ToShortDateString
                 End If
 
                 ' Readings of four or more characters lose one character. With a dot at position 1
@@ -407,7 +402,7 @@ Partial Public Class BZ_IMPORT
             ProgressBar1.Value = Durchlauf
             ' The database phase continues from 480 out of 960. For example, 48 new records reach
             ' 528, which shows 55 %.
-            Label1.Text = "Datenbankimport läuft und ist zu " & CInt((CDbl(Durchlauf) / CDbl(prozentwert) * 100)) & " Prozent erledigt"
+            Label1.Text = "Datenbankimport läuft und ist zu " & CInt(Durchlauf / prozentwert * 100) & " Prozent erledigt"
             ProgressBar1.Refresh()
             Label1.Refresh()
             ProgressBar1.Refresh()
@@ -427,7 +422,7 @@ Partial Public Class BZ_IMPORT
             cmd.Parameters.Add("@p0", OleDbType.Date).Value = CDate(EndDatum(Durchlauf_for))
             cmd.Parameters.Add("@p1", OleDbType.VarChar, 10).Value = EndUhrzeit(Durchlauf_for)
             If Masseinheit_mmol = True Then
-                cmd.Parameters.Add("@p2", OleDbType.Double).Value = Maßeinheit_Wert_mmol_umwandeln(CDbl(BZ_Wert_mmol_gewandelt))
+                cmd.Parameters.Add("@p2", OleDbType.Double).Value = Maßeinheit_Wert_mmol_umwandeln(BZ_Wert_mmol_gewandelt)
             Else
                 cmd.Parameters.Add("@p2", OleDbType.Double).Value = EndBZWert(Durchlauf_for)
             End If
@@ -457,7 +452,7 @@ Partial Public Class BZ_IMPORT
                     If Masseinheit_mmol = True Then
                         Dim field_3 As OleDb.OleDbParameter
                         field_3 = cmd.Parameters.Add("@p3", OleDbType.Integer, 8, "Blutzucker")
-                        field_3.Value = Maßeinheit_Wert_mmol_umwandeln(CDbl(BZ_Wert_mmol_gewandelt))
+                        field_3.Value = Maßeinheit_Wert_mmol_umwandeln(BZ_Wert_mmol_gewandelt)
                     Else
                         Dim field_3 As OleDb.OleDbParameter
                         field_3 = cmd.Parameters.Add("@p3", OleDbType.Integer, 8, "Blutzucker")
@@ -509,8 +504,6 @@ Partial Public Class BZ_IMPORT
                     If Form1.Mainform.conn.State = ConnectionState.Open Then
                         Form1.Mainform.conn.Close()
                     End If
-                Else
-                    Gesammelt_BZ_Eintrag = Gesammelt_BZ_Eintrag
                 End If
             Catch ex As Exception
                 Cursor.Current = Cursors.Default
@@ -553,7 +546,7 @@ Partial Public Class BZ_IMPORT
         System.Threading.Thread.Sleep(500)
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub BZ_IMPORT_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         iCommPort = 1
         Baud = 9600
         abrunden(Me, 0, 0, Me.Width, Me.Height, 20)
