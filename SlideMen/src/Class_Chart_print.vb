@@ -2,27 +2,25 @@ Imports System.Data.OleDb
 Imports System.Drawing.Printing
 Imports System.Runtime.InteropServices
 Public Class Class_Chart_print
-    Private memImage As Image
-
     Public Shared formImage As Bitmap
     Public Shared Landscape_print As Boolean
 
     ''' <summary>
-    ''' ChartName is late-bound, so any control with CreateGraphics, Width, Height,
+    ''' Diagramm is late-bound, so any control with CreateGraphics, Width, Height,
     ''' ClientRectangle and DrawToBitmap is accepted.
     ''' </summary>
-    Public Shared Sub PrintForm(ByVal ChartName)
+    Public Shared Sub PrintForm(ByVal Diagramm)
         Dim doc As New PrintDocument()
         AddHandler doc.PrintPage, New PrintPageEventHandler(AddressOf PrintDocument1_PrintPage)
 
         Try
             'Make a bitmap of the chart
-            Dim gr As Graphics = ChartName.CreateGraphics()
+            Dim gr As Graphics = Diagramm.CreateGraphics()
             ' The snapshot goes into the shared formImage, because the PrintPage handler reads it
             ' from there. It must be set before Print is called.
             If formImage IsNot Nothing Then formImage.Dispose()
-            formImage = New Bitmap(ChartName.Width, ChartName.Height, gr)
-            ChartName.DrawToBitmap(formImage, ChartName.ClientRectangle)
+            formImage = New Bitmap(Diagramm.Width, Diagramm.Height, gr)
+            Diagramm.DrawToBitmap(formImage, Diagramm.ClientRectangle)
             gr.Dispose()
 
             doc.DocumentName = "SugarBook3-Diagramm"
@@ -34,8 +32,6 @@ Public Class Class_Chart_print
                 doc.DefaultPageSettings.Landscape = False
             End If
             doc.Print()
-
-            gr.Dispose()
         Catch ex As System.Exception
             MessageBox.Show(ex.ToString)
         End Try

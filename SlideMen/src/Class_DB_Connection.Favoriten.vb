@@ -245,9 +245,7 @@ Partial Public Class Class_DB_Connection
         'Tab 4
         If TabNummer = 3 Then
 
-            ' Same mapping as the first slot, but it writes to Tab_6_Button4 for TabNummer 3. The
-            ' labels here are not all identical to the other slots, so compare text when changing
-            ' one block.
+            ' Same mapping as the first slot, but it writes to Tab_6_Button4 for TabNummer 3.
             Select Case AuswahlName
 
                 Case "Blutzucker hinzufügen"

@@ -32,17 +32,17 @@ Partial Public Class Class_DB_Connection
                     If Form1.Mainform.CmbGesamtauswahl.Text.StartsWith("Erste") Then
                         ' The literal is in day.month.year order, so CDate must parse it under a
                         ' culture that reads dd.MM.yyyy.
-                        DatumQ = CDate("01.01." & CStr((myYear + yearvalue)))
+                        DatumQ = CDate("01.01." & CStr(myYear + yearvalue))
                         ' The backslash keeps "/" as a literal slash instead of the culture's date
                         ' separator, because the #…# date literal in the query is read as
                         ' month/day/year.
                         Datum = "#" & Format(DatumQ, "MM\/dd\/yyyy") & "#"
-                        DatumQ = CDate("30.06." & CStr((myYear + yearvalue)))
+                        DatumQ = CDate("30.06." & CStr(myYear + yearvalue))
                         Datum2 = "#" & Format(DatumQ, "MM\/dd\/yyyy") & "#"
                     Else
-                        DatumQ = CDate("01.07." & CStr((myYear + yearvalue)))
+                        DatumQ = CDate("01.07." & CStr(myYear + yearvalue))
                         Datum = "#" & Format(DatumQ, "MM\/dd\/yyyy") & "#"
-                        DatumQ = CDate("31.12." & CStr((myYear + yearvalue)))
+                        DatumQ = CDate("31.12." & CStr(myYear + yearvalue))
                         Datum2 = "#" & Format(DatumQ, "MM\/dd\/yyyy") & "#"
                     End If
                 End If
@@ -73,8 +73,7 @@ Partial Public Class Class_DB_Connection
             ' half year has readings.
             If ds.Tables(0).Rows.Count > 0 Then
                 Form1.Mainform.Label7.Visible = True
-                Dim tabellek As New DataTable
-                tabellek = ds.Tables(0)
+                Dim tabellek As DataTable = ds.Tables(0)
                 ' This is the mean of the weekly averages, not of the single readings, so a week
                 ' with few readings weighs as much as a full one. CInt rounds it to a whole number
                 ' before Maßeinheit_prüfen.
@@ -95,15 +94,15 @@ Partial Public Class Class_DB_Connection
                 .Series(0).Color = Color.Red ' Farben 
                 .Border = False
                 .Chart3D = False ' 3DGrafik
-                .OpenData(SoftwareFX.ChartFX.Lite.COD.Values, 1, CInt(ds.Tables(0).Rows.Count)) ' Anzahl der Werte
+                .OpenData(SoftwareFX.ChartFX.Lite.COD.Values, 1, ds.Tables(0).Rows.Count) ' Anzahl der Werte
                 ' mg/dl labels are whole numbers, and the other unit gets one decimal place.
                 If Class_Daten.strMaßeinheit = "mg/dl" Then
                     .AxisY.LabelsFormat.CustomFormat = "#,##0;"
                 Else
                     .AxisY.LabelsFormat.CustomFormat = "#,###.0;"
                 End If
-                For intRow As Integer = 0 To CInt(ds.Tables(0).Rows.Count) - 1
-                    .Value(0, intRow) = CDbl(Class_Daten.Maßeinheit_prüfen(CInt(ds.Tables(0).Rows(intRow).Item("Blutzucker")))) ' Einträge der Datenbank werden übernommen
+                For intRow As Integer = 0 To ds.Tables(0).Rows.Count - 1
+                    .Value(0, intRow) = Class_Daten.Maßeinheit_prüfen(CInt(ds.Tables(0).Rows(intRow).Item("Blutzucker"))) ' Einträge der Datenbank werden übernommen
                 Next
                 .Series(0).Gallery = SoftwareFX.ChartFX.Lite.Gallery.Lines
                 .LineWidth = 2
@@ -116,29 +115,27 @@ Partial Public Class Class_DB_Connection
                 .Grid = SoftwareFX.ChartFX.Lite.ChartGrid.Horizontal
                 .PointLabels = True
                 .Font = MyFont
-                .TopGap = 20
-                Dim tabelle As New DataTable
-                tabelle = ds.Tables(0)
+                Dim tabelle As DataTable = ds.Tables(0)
                 If tabelle.Rows.Count > 0 Then
                     ' The axis gets headroom above the highest value: 20 in mg/dl, 2 in the other
                     ' unit. A weekly maximum of 187 mg/dl gives an axis from 20 to 207.
                     Dim Höchstwert As Integer = CInt(Class_Daten.Maßeinheit_prüfen(CInt(tabelle.Compute("MAX(Blutzucker)", ""))))
                     If Class_Daten.strMaßeinheit = "mg/dl" Then
-                        .AxisY.Max = CDbl(Höchstwert + 20)
-                        .AxisY.Min = CDbl(20)
+                        .AxisY.Max = Höchstwert + 20
+                        .AxisY.Min = 20
                     Else
-                        .AxisY.Max = CDbl(Höchstwert + 2)
-                        .AxisY.Min = CDbl(2)
+                        .AxisY.Max = Höchstwert + 2
+                        .AxisY.Min = 2
                     End If
                 Else
                     ' With no rows the axis collapses to 0..0.
-                    .AxisY.Max = CDbl(0)
-                    .AxisY.Min = CDbl(0)
+                    .AxisY.Max = 0
+                    .AxisY.Min = 0
                 End If
-                For intYear As Integer = 0 To CInt(ds.Tables(0).Rows.Count) - 1
+                For intRow As Integer = 0 To ds.Tables(0).Rows.Count - 1
                     ' The x labels are the week numbers from the grouped rows, in the row order
                     ' the query returned.
-                    .Legend(intYear) = CStr(ds.Tables(0).Rows(intYear).Item("Wochenzahl"))
+                    .Legend(intRow) = CStr(ds.Tables(0).Rows(intRow).Item("Wochenzahl"))
                 Next
                 .AxisY.Title.Text = "Durchschnittswerte" 'Vertikale Achsenbezeichnung
                 .AxisX.Title.Text = "Blutzucker-Wochendurchschnitte für den Zeitraum: " & Form1.Mainform.CmbGesamtauswahl.Text 'Horizontale Achsenbezeichnung
@@ -285,8 +282,7 @@ Partial Public Class Class_DB_Connection
             Dim myFont As New System.Drawing.Font(FontFamily.GenericSansSerif, 12, FontStyle.Bold, GraphicsUnit.Pixel)
             If ds.Tables(0).Rows.Count > 0 Then
                 Form1.Mainform.Label6.Visible = True
-                Dim tabellek As New DataTable
-                tabellek = ds.Tables(0)
+                Dim tabellek As DataTable = ds.Tables(0)
                 Form1.Mainform.Label6.Text = "Durchschnittswert : " & CStr(Class_Daten.Maßeinheit_prüfen(CInt(tabellek.Compute("AVG(Blutzucker)", "")))) & " " & Class_Daten.strMaßeinheit
                 Form1.Mainform.Btn_MonatsChart_ausdrucken.Visible = True
             Else
@@ -328,24 +324,24 @@ Partial Public Class Class_DB_Connection
                 .PointLabels = False ' Anzeigen der Benutzer
                 .Chart3D = False ' 3DGrafik
                 .Border = False
-                .OpenData(SoftwareFX.ChartFX.Lite.COD.Values, If(Auswahl > 1, 1, 4), CInt(ds.Tables(0).Rows.Count)) ' Anzahl der Werte
+                .OpenData(SoftwareFX.ChartFX.Lite.COD.Values, If(Auswahl > 1, 1, 4), ds.Tables(0).Rows.Count) ' Anzahl der Werte
 
-                For intRow As Integer = 0 To CInt(ds.Tables(0).Rows.Count) - 1
+                For intRow As Integer = 0 To ds.Tables(0).Rows.Count - 1
                     If Auswahl > 1 Then
-                        .Value(0, intRow) = CDbl(Class_Daten.Maßeinheit_prüfen(CInt(ds.Tables(0).Rows(intRow).Item("Blutzucker"))))
+                        .Value(0, intRow) = Class_Daten.Maßeinheit_prüfen(CInt(ds.Tables(0).Rows(intRow).Item("Blutzucker")))
                     Else
                         ' Each reading fills exactly one series at its point. Lower is tested
                         ' first, then upper, then middle. Where the ranges overlap, a reading at
                         ' or below Zielwert(0) is blue even if it lies inside the middle band.
                         If ds.Tables(0).Rows(intRow).Item("Blutzucker") <= Class_Daten.intZielwert(0) Then
-                            .Value(2, intRow) = CDbl(Class_Daten.Maßeinheit_prüfen(CInt(ds.Tables(0).Rows(intRow).Item("Blutzucker"))))
+                            .Value(2, intRow) = Class_Daten.Maßeinheit_prüfen(CInt(ds.Tables(0).Rows(intRow).Item("Blutzucker")))
                         ElseIf ds.Tables(0).Rows(intRow).Item("Blutzucker") >= Class_Daten.intZielwert(2) Then
-                            .Value(0, intRow) = CDbl(Class_Daten.Maßeinheit_prüfen(CInt(ds.Tables(0).Rows(intRow).Item("Blutzucker"))))
+                            .Value(0, intRow) = Class_Daten.Maßeinheit_prüfen(CInt(ds.Tables(0).Rows(intRow).Item("Blutzucker")))
                         ElseIf ds.Tables(0).Rows(intRow).Item("Blutzucker") >= CInt(Class_Daten.intZielwert(1) / 1.15) _
                             And ds.Tables(0).Rows(intRow).Item("Blutzucker") <= CInt(Class_Daten.intZielwert(1) * 1.15) Then
-                            .Value(1, intRow) = CDbl(Class_Daten.Maßeinheit_prüfen(CInt(ds.Tables(0).Rows(intRow).Item("Blutzucker"))))
+                            .Value(1, intRow) = Class_Daten.Maßeinheit_prüfen(CInt(ds.Tables(0).Rows(intRow).Item("Blutzucker")))
                         Else
-                            .Value(3, intRow) = CDbl(Class_Daten.Maßeinheit_prüfen(CInt(ds.Tables(0).Rows(intRow).Item("Blutzucker"))))
+                            .Value(3, intRow) = Class_Daten.Maßeinheit_prüfen(CInt(ds.Tables(0).Rows(intRow).Item("Blutzucker")))
                         End If
                     End If
                 Next ' wenn der blutzucker stimmt dann wird er angezeigt
@@ -359,28 +355,26 @@ Partial Public Class Class_DB_Connection
                 .TopGap = 20
                 .Grid = SoftwareFX.ChartFX.Lite.ChartGrid.Horizontal
                 .Font = myFont
-                .TopGap = 20
-                Dim tabelle As New DataTable
-                tabelle = ds.Tables(0)
+                Dim tabelle As DataTable = ds.Tables(0)
                 If tabelle.Rows.Count > 0 Then
                     ' Same headroom rule as the weekly chart: highest reading + 20 in mg/dl, + 2
                     ' otherwise.
                     Dim Höchstwert As Integer = CInt(Class_Daten.Maßeinheit_prüfen(CInt(tabelle.Compute("MAX(Blutzucker)", ""))))
                     If Class_Daten.strMaßeinheit = "mg/dl" Then
-                        .AxisY.Max = CDbl(Höchstwert + 20)
-                        .AxisY.Min = CDbl(20)
+                        .AxisY.Max = Höchstwert + 20
+                        .AxisY.Min = 20
                     Else
-                        .AxisY.Max = CDbl(Höchstwert + 2)
-                        .AxisY.Min = CDbl(2)
+                        .AxisY.Max = Höchstwert + 2
+                        .AxisY.Min = 2
                     End If
                 Else
-                    .AxisY.Max = CDbl(0)
-                    .AxisY.Min = CDbl(0)
+                    .AxisY.Max = 0
+                    .AxisY.Min = 0
                 End If
-                For intYear As Integer = 0 To CInt(ds.Tables(0).Rows.Count) - 1
+                For intRow As Integer = 0 To ds.Tables(0).Rows.Count - 1
                     ' Each reading is labelled with its week number, so readings from one week
                     ' repeat the label in Datum, Uhrzeit order.
-                    .Legend(intYear) = CStr(ds.Tables(0).Rows(intYear).Item("Wochenzahl"))
+                    .Legend(intRow) = CStr(ds.Tables(0).Rows(intRow).Item("Wochenzahl"))
                 Next
                 .AxisY.Title.Text = "Blutzuckerwerte" 'Vertikale Achsenbezeichnung
                 .AxisX.Title.Text = "Zeitraum der Messung gruppiert nach Woche" 'Horizontale Achsenbezeichnung

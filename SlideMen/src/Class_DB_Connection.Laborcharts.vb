@@ -26,7 +26,7 @@ Partial Public Class Class_DB_Connection
             ' With no rows the chart is cleared and left empty instead of showing the previous
             ' user's points.
             If ds.Tables(0).Rows.Count > 0 Then
-                Dim i, j, start As Integer
+                Dim i, start As Integer
 
                 Cursor.Current = Cursors.WaitCursor
                 Form1.Mainform.Chart_Körpergewicht.ClearData(Lite.ClearDataFlag.AllData)
@@ -63,10 +63,8 @@ Partial Public Class Class_DB_Connection
 
                     .PointLabels = True
                     .Font = ChartFont
-                    .TopGap = 20
-                    Dim dt_temp As New DataTable
+                    Dim dt_temp As DataTable = ds.Tables(0)
                     Dim MaximumValue, MinimumValue As Integer
-                    dt_temp = ds.Tables(0)
                     ' The axis range uses every row of the user, not only the drawn five. Integer
                     ' conversion rounds, so 85.6 becomes 86, and with the 5 padding the axis top
                     ' becomes 91.
@@ -107,7 +105,7 @@ Partial Public Class Class_DB_Connection
             da.Fill(ds)
             Form1.Mainform.ds_temp_Triglyceride = ds
             If ds.Tables(0).Rows.Count > 0 Then
-                Dim i, j, start As Integer
+                Dim i, start As Integer
 
                 Cursor.Current = Cursors.WaitCursor
                 Form1.Mainform.Chart_Triglyceride.ClearData(Lite.ClearDataFlag.AllData)
@@ -140,10 +138,8 @@ Partial Public Class Class_DB_Connection
 
                     .PointLabels = True
                     .Font = ChartFont
-                    .TopGap = 20
-                    Dim dt_temp As New DataTable
+                    Dim dt_temp As DataTable = ds.Tables(0)
                     Dim MaximumValue, MinimumValue As Integer
-                    dt_temp = ds.Tables(0)
                     MaximumValue = dt_temp.Compute("MAX(Triglyceride)", "")
                     MinimumValue = dt_temp.Compute("MIN(Triglyceride)", "")
                     .AxisY.Max = MaximumValue + 20
@@ -178,7 +174,7 @@ Partial Public Class Class_DB_Connection
             da.Fill(ds)
             Form1.Mainform.ds_temp_Kreatinin = ds
             If ds.Tables(0).Rows.Count > 0 Then
-                Dim i, j, start As Integer
+                Dim i, start As Integer
 
                 Cursor.Current = Cursors.WaitCursor
                 Form1.Mainform.Chart_Kreatinin.ClearData(Lite.ClearDataFlag.AllData)
@@ -194,7 +190,7 @@ Partial Public Class Class_DB_Connection
                     .Chart3D = False
                     .OpenData(Lite.COD.Values, 1, ds.Tables(0).Rows.Count - start)
                     ' The custom format shows two decimals on the axis labels, for example 1.05.
-                    .AxisY.LabelsFormat.CustomFormat = ("#0.00;")
+                    .AxisY.LabelsFormat.CustomFormat = "#0.00;"
                     .AxisY.LabelsFormat.Decimals = 1
                     For i = start To ds.Tables(0).Rows.Count - 1
                         .Value(0, i - start) = ds.Tables(0).Rows(i).Item("Kreatinin")
@@ -213,10 +209,8 @@ Partial Public Class Class_DB_Connection
 
                     .PointLabels = True
                     .Font = ChartFont
-                    .TopGap = 20
-                    Dim dt_temp As New DataTable
+                    Dim dt_temp As DataTable = ds.Tables(0)
                     Dim MaximumValue, MinimumValue As Integer
-                    dt_temp = ds.Tables(0)
                     MaximumValue = dt_temp.Compute("MAX(Kreatinin)", "")
                     MinimumValue = dt_temp.Compute("MIN(Kreatinin)", "")
                     .AxisY.Max = MaximumValue + 1
@@ -241,7 +235,7 @@ Partial Public Class Class_DB_Connection
     ''' <summary>
     ''' The ratio is computed in the query as LDL/HDL and read back under the alias Faktor.
     ''' </summary>
-    Public Shared Sub LDH_HDL_Faktor_Datenchart_laden()
+    Public Shared Sub LDL_HDL_Faktor_Datenchart_laden()
         Try
             ' Plotting, axis range and legend all refer to the Faktor alias, so it must stay in
             ' step with this column name.
@@ -253,7 +247,7 @@ Partial Public Class Class_DB_Connection
             da.Fill(ds)
             Form1.Mainform.ds_temp_LDL_HDL_Faktor = ds
             If ds.Tables(0).Rows.Count > 0 Then
-                Dim i, j, start As Integer
+                Dim i, start As Integer
 
                 Cursor.Current = Cursors.WaitCursor
                 Form1.Mainform.Chart_LDL_HDL.ClearData(Lite.ClearDataFlag.AllData)
@@ -268,7 +262,7 @@ Partial Public Class Class_DB_Connection
                     .BorderColor = Color.Red
                     .Chart3D = False
                     .OpenData(Lite.COD.Values, 1, ds.Tables(0).Rows.Count - start)
-                    .AxisY.LabelsFormat.CustomFormat = ("#0.00;")
+                    .AxisY.LabelsFormat.CustomFormat = "#0.00;"
                     .AxisY.LabelsFormat.Decimals = 1
                     For i = start To ds.Tables(0).Rows.Count - 1
                         .Value(0, i - start) = ds.Tables(0).Rows(i).Item("Faktor")
@@ -287,10 +281,8 @@ Partial Public Class Class_DB_Connection
 
                     .PointLabels = True
                     .Font = ChartFont
-                    .TopGap = 20
-                    Dim dt_temp As New DataTable
+                    Dim dt_temp As DataTable = ds.Tables(0)
                     Dim MaximumValue, MinimumValue As Integer
-                    dt_temp = ds.Tables(0)
                     MaximumValue = dt_temp.Compute("MAX(Faktor)", "")
                     MinimumValue = dt_temp.Compute("MIN(Faktor)", "")
                     .AxisY.Max = MaximumValue + 1

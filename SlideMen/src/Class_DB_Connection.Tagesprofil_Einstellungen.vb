@@ -24,7 +24,7 @@ Partial Public Class Class_DB_Connection
             Dim strsql As String
             Dim strDatum As String
             Dim i As Integer
-            Dim Schriftgroesse As Font
+            Dim ChartFont As Font
 
             System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
             Form1.Mainform.Chart1.ClearData(67108864)
@@ -53,7 +53,7 @@ Partial Public Class Class_DB_Connection
                 Class_DB_Connection.da.Fill(Class_DB_Connection.ds)
                 ' The chart font is a 12-pixel bold sans-serif, sized in pixels so it does not
                 ' change with the display's DPI setting.
-                Schriftgroesse = New Font(FontFamily.GenericSansSerif, 12, FontStyle.Bold, GraphicsUnit.Pixel)
+                ChartFont = New Font(FontFamily.GenericSansSerif, 12, FontStyle.Bold, GraphicsUnit.Pixel)
 
                 If Class_DB_Connection.ds.Tables(0).Rows.Count > 0 Then
                     Form1.Mainform.Panel13.Enabled = True
@@ -62,9 +62,7 @@ Partial Public Class Class_DB_Connection
                         Form1.Mainform.Label23.Visible = True
                         Form1.Mainform.Btn_TagesChart_ausdrucken.Visible = True
                         Form1.Mainform.btn_Tabellenformat.Enabled = True
-                        Dim dt As DataTable = New DataTable
-
-                        dt = ds.Tables(0)
+                        Dim dt As DataTable = ds.Tables(0)
 
                         ' Only modes 1 and 3 select Wert_0, so the average exists only there.
                         ' Compute's AVG skips DBNull rows.
@@ -176,42 +174,41 @@ Partial Public Class Class_DB_Connection
                     .BackColor = System.Drawing.Color.WhiteSmoke
                     .PointLabelColor = Color.Black
                     .Grid = ChartGrid.Horz
-                    .Font = Schriftgroesse
+                    .Font = ChartFont
                     .TopGap = 20
-                    Dim dt1 As DataTable = New DataTable
-                    dt1 = ds.Tables(0)
+                    Dim dt1 As DataTable = ds.Tables(0)
 
                     'Fensteranpassung und Beschriftung der Hochachse
                     If dt1.Rows.Count > 0 Then
                         ' Modes 2 and 3 may leave any column of a row empty; it counts as 0.
                         Dim Zahl = Function(Wert As Object) If(IsDBNull(Wert), 0, CDbl(Wert))
                         If Class_Daten.Tagesprofil_Anzeige = 3 Then
-                            Dim result1 As Integer
+                            Dim intMaxStapel As Integer
                             ' In mode 3 the insulin bars are stacked on top of the reading, so the
                             ' highest stack of a row sets the limit.
                             For Each Zeile As DataRow In dt1.Rows
-                                result1 = Math.Max(result1, Class_Daten.Maßeinheit_prüfen(Zahl(Zeile("Wert_0"))) + Zahl(Zeile("Wert_1")) + Zahl(Zeile("Wert_2")) + Zahl(Zeile("Wert_3")))
+                                intMaxStapel = Math.Max(intMaxStapel, Class_Daten.Maßeinheit_prüfen(Zahl(Zeile("Wert_0"))) + Zahl(Zeile("Wert_1")) + Zahl(Zeile("Wert_2")) + Zahl(Zeile("Wert_3")))
                             Next
-                            .AxisY.Max = result1 + 20
+                            .AxisY.Max = intMaxStapel + 20
                         ElseIf Class_Daten.Tagesprofil_Anzeige = 2 Then
-                            Dim result2 As Integer
+                            Dim intMaxDosis As Integer
                             ' In mode 2 the highest of the three doses sets the limit, and no unit
                             ' conversion applies because these are insulin units.
                             For Each Zeile As DataRow In dt1.Rows
-                                result2 = Math.Max(result2, Math.Max(Zahl(Zeile("Wert_1")), Math.Max(Zahl(Zeile("Wert_2")), Zahl(Zeile("Wert_3")))))
+                                intMaxDosis = Math.Max(intMaxDosis, Math.Max(Zahl(Zeile("Wert_1")), Math.Max(Zahl(Zeile("Wert_2")), Zahl(Zeile("Wert_3")))))
                             Next
-                            .AxisY.Max = result2 + 20
+                            .AxisY.Max = intMaxDosis + 20
                         ElseIf Class_Daten.Tagesprofil_Anzeige = 1 Then
-                            Dim result3 As Integer
-                            result3 = Class_Daten.Maßeinheit_prüfen(dt1.Compute("MAX(Wert_0)", ""))
+                            Dim intMaxWert As Integer
+                            intMaxWert = Class_Daten.Maßeinheit_prüfen(dt1.Compute("MAX(Wert_0)", ""))
                             If Class_Daten.strMaßeinheit = "mg/dl" Then
-                                .AxisY.Max = result3 + 20
+                                .AxisY.Max = intMaxWert + 20
                                 ' The lower bound of 20 matches the "Blutzucker >= 20" filter in
                                 ' the query. The other unit uses 2 as its bound and as its
                                 ' headroom.
                                 .AxisY.Min = 20
                             Else
-                                .AxisY.Max = result3 + 2
+                                .AxisY.Max = intMaxWert + 2
                                 .AxisY.Min = 2
                             End If
                         End If

@@ -31,11 +31,11 @@ Partial Public Class Class_DB_Connection
             ' at midnight today and AddDays moves in whole calendar days.
             Dim Datum_von As DateTime = CDate(DateTime.Now().ToShortDateString())
             Dim Datum_bis As DateTime = CDate(DateTime.Now().ToShortDateString())
-            ' t and p become Jet date literals such as #03/07/2024#. The backslash keeps "/"
+            ' strDatum_von and strDatum_bis become Jet date literals such as #03/07/2024#. The backslash keeps "/"
             ' literal, so the current culture's date separator is not used, and Jet reads the text
             ' inside # as month/day/year.
-            Dim t As String
-            Dim p As String
+            Dim strDatum_von As String
+            Dim strDatum_bis As String
 
             ' Zeitraum je nach Auswahl festlegen
             If Form1.Mainform.CmbWochenauswahl.Text = "" Or Form1.Mainform.CmbWochenauswahl.Text = "1 Woche zurück" Then
@@ -51,98 +51,98 @@ Partial Public Class Class_DB_Connection
                 ' to -78.
                 Datum_bis = Datum_bis.AddDays(0)
                 '...Datum von
-                t = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
+                strDatum_von = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
                 '...Datum bis
-                p = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
+                strDatum_bis = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
 
             ElseIf Form1.Mainform.CmbWochenauswahl.Text = "2 Wochen zurück" Then
                 ' Day -8 sits directly before the -7 start of the one-week window.
                 Datum_von = Datum_von.AddDays(-14)
                 '...Datum von
-                t = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
+                strDatum_von = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
                 Datum_bis = Datum_bis.AddDays(-8)
                 '...Datum bis
-                p = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
+                strDatum_bis = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
 
             ElseIf Form1.Mainform.CmbWochenauswahl.Text = "3 Wochen zurück" Then
                 Datum_von = Datum_von.AddDays(-21)
                 '...Datum von
-                t = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
+                strDatum_von = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
                 Datum_bis = Datum_bis.AddDays(-15)
                 '...Datum bis
-                p = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
+                strDatum_bis = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
 
             ElseIf Form1.Mainform.CmbWochenauswahl.Text = "4 Wochen zurück" Then
                 Datum_von = Datum_von.AddDays(-28)
                 '...Datum von
-                t = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
+                strDatum_von = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
                 Datum_bis = Datum_bis.AddDays(-22)
                 '...Datum bis
-                p = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
+                strDatum_bis = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
 
             ElseIf Form1.Mainform.CmbWochenauswahl.Text = "5 Wochen zurück" Then
                 Datum_von = Datum_von.AddDays(-35)
                 '...Datum von
-                t = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
+                strDatum_von = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
                 Datum_bis = Datum_bis.AddDays(-29)
                 '...Datum bis
-                p = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
+                strDatum_bis = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
 
             ElseIf Form1.Mainform.CmbWochenauswahl.Text = "6 Wochen zurück" Then
                 Datum_von = Datum_von.AddDays(-42)
                 '...Datum von
-                t = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
+                strDatum_von = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
                 Datum_bis = Datum_bis.AddDays(-36)
                 '...Datum bis
-                p = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
+                strDatum_bis = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
 
             ElseIf Form1.Mainform.CmbWochenauswahl.Text = "7 Wochen zurück" Then
                 Datum_von = Datum_von.AddDays(-49)
                 '...Datum von
-                t = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
+                strDatum_von = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
                 Datum_bis = Datum_bis.AddDays(-43)
                 '...Datum bis
-                p = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
+                strDatum_bis = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
 
             ElseIf Form1.Mainform.CmbWochenauswahl.Text = "8 Wochen zurück" Then
                 Datum_von = Datum_von.AddDays(-56)
                 '...Datum von
-                t = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
+                strDatum_von = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
                 Datum_bis = Datum_bis.AddDays(-50)
                 '...Datum bis
-                p = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
+                strDatum_bis = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
 
             ElseIf Form1.Mainform.CmbWochenauswahl.Text = "9 Wochen zurück" Then
                 Datum_von = Datum_von.AddDays(-63)
                 '...Datum von
-                t = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
+                strDatum_von = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
                 Datum_bis = Datum_bis.AddDays(-57)
                 '...Datum bis
-                p = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
+                strDatum_bis = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
 
             ElseIf Form1.Mainform.CmbWochenauswahl.Text = "10 Wochen zurück" Then
                 Datum_von = Datum_von.AddDays(-70)
                 '...Datum von
-                t = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
+                strDatum_von = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
                 Datum_bis = Datum_bis.AddDays(-64)
                 '...Datum bis
-                p = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
+                strDatum_bis = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
 
             ElseIf Form1.Mainform.CmbWochenauswahl.Text = "11 Wochen zurück" Then
                 Datum_von = Datum_von.AddDays(-77)
                 '...Datum von
-                t = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
+                strDatum_von = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
                 Datum_bis = Datum_bis.AddDays(-71)
                 '...Datum bis
-                p = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
+                strDatum_bis = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
 
             ElseIf Form1.Mainform.CmbWochenauswahl.Text = "12 Wochen zurück" Then
                 Datum_von = Datum_von.AddDays(-84)
                 '...Datum von
-                t = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
+                strDatum_von = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
                 Datum_bis = Datum_bis.AddDays(-78)
                 '...Datum bis
-                p = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
+                strDatum_bis = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
 
             Else
                 'nichts machen
@@ -153,7 +153,7 @@ Partial Public Class Class_DB_Connection
                 'OleDb-Objekt anlegegn, Befehlstring einsetzen
                 cmd = New OleDbCommand("Select Blutzucker, Datum " & _
                "from Diabetes_Werte_Tabelle " & _
-               "where Blutzucker >= 20 and Uhrzeit >= ? and Uhrzeit <= ? and BenutzerLoginName = ? and Datum >= " & t & " and Datum <= " & p & " ORDER BY Datum, Uhrzeit", Form1.Mainform.conn)
+               "where Blutzucker >= 20 and Uhrzeit >= ? and Uhrzeit <= ? and BenutzerLoginName = ? and Datum >= " & strDatum_von & " and Datum <= " & strDatum_bis & " ORDER BY Datum, Uhrzeit", Form1.Mainform.conn)
                 ' OleDb binds "?" placeholders by position, not by name, so these three Add calls
                 ' must stay in the same order as Uhrzeit >=, Uhrzeit <= and BenutzerLoginName in
                 ' the SQL text. Appending "" turns a Nothing value into an empty string.
@@ -173,8 +173,7 @@ Partial Public Class Class_DB_Connection
                     ' The Else branch hides them again, so results from an earlier call do not
                     ' linger.
                     Form1.Mainform.Label5.Visible = True
-                    Dim dt As New DataTable
-                    dt = ds.Tables(0)
+                    Dim dt As DataTable = ds.Tables(0)
 
                     'Berechnung Durchschnittswerte
                     Form1.Mainform.Label5.Text = "Durchschnittswert : " & Class_Daten.Maßeinheit_prüfen(dt.Compute("AVG(Blutzucker)", "")) & " " & Class_Daten.strMaßeinheit
@@ -216,7 +215,7 @@ Partial Public Class Class_DB_Connection
                         ' CInt rounds the stored reading to a whole number, with .5 going to the
                         ' even neighbour, before it goes to Maßeinheit_prüfen. The monthly chart
                         ' passes its daily averages without this rounding.
-                        .Value(0, count) = CDbl(Class_Daten.Maßeinheit_prüfen(CInt(ds.Tables(0).Rows(count).Item("Blutzucker"))))
+                        .Value(0, count) = Class_Daten.Maßeinheit_prüfen(CInt(ds.Tables(0).Rows(count).Item("Blutzucker")))
 
                     Next
 
@@ -234,11 +233,9 @@ Partial Public Class Class_DB_Connection
                     .Grid = ChartGrid.Horizontal                ' Gitternetzlinien anzeigen
                     .PointLabels = True                         ' Messwerte anzeigen
                     .Font = font                                ' Neue Schriftart
-                    .TopGap = 20                                ' Abstand bis Deckenanfang
 
                     'Berechnung Maximalwert
-                    Dim dt_Max As New DataTable
-                    dt_Max = ds.Tables(0)
+                    Dim dt_Max As DataTable = ds.Tables(0)
 
                     If dt_Max.Rows.Count > 0 Then
                         ' Assigning to an Integer rounds any fractional result. For example, 8.6
@@ -274,10 +271,9 @@ Partial Public Class Class_DB_Connection
                     .AxisY.Title.Text = "Blutzuckerwerte"
 
                     'Werte-Titel X-Achse eintragen
-                    Dim AchsenTitle As Title = .AxisX.Title
                     ' The title repeats the time-of-day bounds used as query parameters, so the
                     ' chart states which readings it includes.
-                    AchsenTitle.Text = "Datum der Messergebnisse für den Zeitraum zwischen " & Form1.Mainform.strUhrzeit_von & " Uhr und " & Form1.Mainform.strUhrzeit_bis & " Uhr"
+                    .AxisX.Title.Text = "Datum der Messergebnisse für den Zeitraum zwischen " & Form1.Mainform.strUhrzeit_von & " Uhr und " & Form1.Mainform.strUhrzeit_bis & " Uhr"
                     .ToolBar = True
                 End With
 
@@ -317,8 +313,8 @@ Partial Public Class Class_DB_Connection
             Form1.Mainform.Chart3.ClearData(SoftwareFX.ChartFX.Lite.ClearDataFlag.DataOnly)
             Dim Datum_von As DateTime = CDate(DateTime.Now().ToShortDateString())
             Dim Datum_bis As DateTime = CDate(DateTime.Now().ToShortDateString())
-            Dim t As String
-            Dim p As String
+            Dim strDatum_von As String
+            Dim strDatum_bis As String
 
             ' Zeitraum je nach Auswahl festlegen
             If Form1.Mainform.CmbMonatsauswahl.Text = "" Or Form1.Mainform.CmbMonatsauswahl.Text = "1 Monat zurück" Then
@@ -328,100 +324,100 @@ Partial Public Class Class_DB_Connection
                 'Datum als Variable festlegen
                 Datum_von = Datum_von.AddDays(-30)
                 '...Datum von
-                t = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
+                strDatum_von = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
                 Datum_bis = Datum_bis.AddDays(-0)
                 '...Datum bis
-                p = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
+                strDatum_bis = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
 
             ElseIf Form1.Mainform.CmbMonatsauswahl.Text = "2 Monate zurück" Then
                 ' A month is counted as 30 days. With inclusive ends, "2 Monate" covers -60 to -30
                 ' and "12 Monate" reaches back 360 days.
                 Datum_von = Datum_von.AddDays(-60)
                 '...Datum von
-                t = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
+                strDatum_von = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
                 Datum_bis = Datum_bis.AddDays(-30)
                 '...Datum bis
-                p = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
+                strDatum_bis = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
 
             ElseIf Form1.Mainform.CmbMonatsauswahl.Text = "3 Monate zurück" Then
                 Datum_von = Datum_von.AddDays(-90)
                 '...Datum von
-                t = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
+                strDatum_von = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
                 Datum_bis = Datum_bis.AddDays(-60)
                 '...Datum bis
-                p = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
+                strDatum_bis = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
 
             ElseIf Form1.Mainform.CmbMonatsauswahl.Text = "4 Monate zurück" Then
                 Datum_von = Datum_von.AddDays(-120)
                 '...Datum von
-                t = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
+                strDatum_von = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
                 Datum_bis = Datum_bis.AddDays(-90)
                 '...Datum bis
-                p = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
+                strDatum_bis = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
 
             ElseIf Form1.Mainform.CmbMonatsauswahl.Text = "5 Monate zurück" Then
                 Datum_von = Datum_von.AddDays(-150)
                 '...Datum von
-                t = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
+                strDatum_von = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
                 Datum_bis = Datum_bis.AddDays(-120)
                 '...Datum bis
-                p = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
+                strDatum_bis = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
 
             ElseIf Form1.Mainform.CmbMonatsauswahl.Text = "6 Monate zurück" Then
                 Datum_von = Datum_von.AddDays(-180)
                 '...Datum von
-                t = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
+                strDatum_von = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
                 Datum_bis = Datum_bis.AddDays(-150)
                 '...Datum bis
-                p = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
+                strDatum_bis = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
 
             ElseIf Form1.Mainform.CmbMonatsauswahl.Text = "7 Monate zurück" Then
                 Datum_von = Datum_von.AddDays(-210)
                 '...Datum von
-                t = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
+                strDatum_von = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
                 Datum_bis = Datum_bis.AddDays(-180)
                 '...Datum bis
-                p = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
+                strDatum_bis = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
 
             ElseIf Form1.Mainform.CmbMonatsauswahl.Text = "8 Monate zurück" Then
                 Datum_von = Datum_von.AddDays(-240)
                 '...Datum von
-                t = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
+                strDatum_von = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
                 Datum_bis = Datum_bis.AddDays(-210)
                 '...Datum bis
-                p = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
+                strDatum_bis = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
 
             ElseIf Form1.Mainform.CmbMonatsauswahl.Text = "9 Monate zurück" Then
                 Datum_von = Datum_von.AddDays(-270)
                 '...Datum von
-                t = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
+                strDatum_von = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
                 Datum_bis = Datum_bis.AddDays(-240)
                 '...Datum bis
-                p = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
+                strDatum_bis = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
 
             ElseIf Form1.Mainform.CmbMonatsauswahl.Text = "10 Monate zurück" Then
                 Datum_von = Datum_von.AddDays(-300)
                 '...Datum von
-                t = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
+                strDatum_von = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
                 Datum_bis = Datum_bis.AddDays(-270)
                 '...Datum bis
-                p = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
+                strDatum_bis = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
 
             ElseIf Form1.Mainform.CmbMonatsauswahl.Text = "11 Monate zurück" Then
                 Datum_von = Datum_von.AddDays(-330)
                 '...Datum von
-                t = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
+                strDatum_von = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
                 Datum_bis = Datum_bis.AddDays(-300)
                 '...Datum bis
-                p = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
+                strDatum_bis = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
 
             ElseIf Form1.Mainform.CmbMonatsauswahl.Text = "12 Monate zurück" Then
                 Datum_von = Datum_von.AddDays(-360)
                 '...Datum von
-                t = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
+                strDatum_von = "#" & Format(Datum_von, "MM\/dd\/yyyy") & "#"
                 Datum_bis = Datum_bis.AddDays(-330)
                 '...Datum bis
-                p = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
+                strDatum_bis = "#" & Format(Datum_bis, "MM\/dd\/yyyy") & "#"
             Else
                 'nichts machen
                 Exit Sub
@@ -433,7 +429,7 @@ Partial Public Class Class_DB_Connection
                 ' is no time-of-day filter here and any reading above 0 counts.
                 Dim strSql As String = "Select Datum, avg(Blutzucker) as Blutzucker " & _
                 "from Diabetes_Werte_Tabelle " & _
-                "where Blutzucker > 0 and BenutzerLoginName = ? and Datum >= " & t & " and Datum <= " & p & " GROUP BY Datum ORDER BY Datum"
+                "where Blutzucker > 0 and BenutzerLoginName = ? and Datum >= " & strDatum_von & " and Datum <= " & strDatum_bis & " GROUP BY Datum ORDER BY Datum"
 
                 'OleDb-Objekt anlegegn, Befehlstring einsetzen
                 cmd = New OleDbCommand(strSql, Form1.Mainform.conn)
@@ -448,12 +444,11 @@ Partial Public Class Class_DB_Connection
                 If ds.Tables(0).Rows.Count > 0 Then
 
                     Form1.Mainform.Label6.Visible = True
-                    Dim dt As New DataTable
                     ' dt holds one row per day that is already an average, so this label is an
                     ' average of daily averages and each day counts equally however many readings
                     ' it has. Example: one day with 100 and 200 (average 150) and one day with 90
                     ' gives 120, not the 130 of all three readings.
-                    dt = ds.Tables(0)
+                    Dim dt As DataTable = ds.Tables(0)
 
                     'Berechnung Durchschnittswerte
                     Form1.Mainform.Label6.Text = "Durchschnittswert : " & Class_Daten.Maßeinheit_prüfen(dt.Compute("AVG(Blutzucker)", "")) & " " & Class_Daten.strMaßeinheit
@@ -509,11 +504,9 @@ Partial Public Class Class_DB_Connection
                     .Grid = ChartGrid.Horizontal            ' Gitternetzlinien anzeigen
                     .PointLabels = True                     ' Messwerte anzeigen
                     .Font = font                            ' Neue Schriftart
-                    .TopGap = 20                            ' Abstand bis Deckenanfang
 
                     'Berechnung Maximalwert
-                    Dim dt_Max As New DataTable
-                    dt_Max = ds.Tables(0)
+                    Dim dt_Max As DataTable = ds.Tables(0)
 
                     If dt_Max.Rows.Count > 0 Then
                         Dim Blutzucker_max As Integer = Class_Daten.Maßeinheit_prüfen(dt_Max.Compute("MAX(Blutzucker)", ""))

@@ -27,8 +27,8 @@ Partial Public Class Class_DB_Connection
             ' OLE DB binds parameters by position to the "?" marks, and the name given here is not
             ' used for matching. The order of Add calls must follow the order of "?" in the SQL.
             cmd.Parameters.Add(New OleDb.OleDbParameter("@BenutzerLoginName", UserName))
-            Dim da2 As New OleDb.OleDbDataAdapter(cmd)
-            da2.Fill(ds)
+            Dim daPers As New OleDb.OleDbDataAdapter(cmd)
+            daPers.Fill(ds)
 
             '### Werte unterhalb LOGIN einblenden ##########################################################
             If Not IsDBNull(ds.Tables(0).Rows(0).Item("BenutzerLoginName")) Then
@@ -88,7 +88,7 @@ Partial Public Class Class_DB_Connection
             Dim decGröße As Decimal = 0
             ' A height of zero or none leaves decGröße at 0, which turns off the BMI below.
             If Not IsDBNull(ds.Tables(0).Rows(0).Item("Groesse")) AndAlso ds.Tables(0).Rows(0).Item("Groesse") > 0 Then
-                Class_Labels_erstellen.lbl_Persönliche_Werte(8).Text = CStr((ds.Tables(0).Rows(0).Item("Groesse") & " cm"))
+                Class_Labels_erstellen.lbl_Persönliche_Werte(8).Text = ds.Tables(0).Rows(0).Item("Groesse") & " cm"
                 ' The height in cm becomes metres squared for the BMI. For example, 180 cm gives
                 ' 1.80 m and 3.24.
                 decGröße = ds.Tables(0).Rows(0).Item("Groesse") / 100 ' Größe für die Berechnung des BMI Wert
@@ -193,12 +193,12 @@ Partial Public Class Class_DB_Connection
 
             cmd = New OleDb.OleDbCommand(sqlGew, Form1.Mainform.conn)
             cmd.Parameters.Add(New OleDb.OleDbParameter("@BenutzerLoginName", UserName))
-            Dim da1 As New OleDb.OleDbDataAdapter(cmd)
+            Dim daGew As New OleDb.OleDbDataAdapter(cmd)
 
             ' From here on, ds holds the weight rows, not the personal row. Every personal column
             ' must be read before this line.
             ds = New DataSet
-            da1.Fill(ds)
+            daGew.Fill(ds)
 
             If ds.Tables(0).Rows.Count > 0 Then
                 Class_Labels_erstellen.lbl_Persönliche_Werte(7).Text = ds.Tables(0).Rows(0).Item("Gewicht") & " kg"
@@ -387,10 +387,10 @@ Partial Public Class Class_DB_Connection
         Try
             Cursor.Current = Cursors.WaitCursor
 
-            Dim sqlTriglyceride As String
-            sqlTriglyceride = "Select Kreatinin from Diabetes_Kreatinin_Tabelle where BenutzerLoginName = ? order by Datum desc"
+            Dim sqlKreatinin As String
+            sqlKreatinin = "Select Kreatinin from Diabetes_Kreatinin_Tabelle where BenutzerLoginName = ? order by Datum desc"
 
-            cmd = New OleDb.OleDbCommand(sqlTriglyceride, Form1.Mainform.conn)
+            cmd = New OleDb.OleDbCommand(sqlKreatinin, Form1.Mainform.conn)
             cmd.Parameters.Add(New OleDb.OleDbParameter("@BenutzerLoginName", UserName))
             da = New OleDb.OleDbDataAdapter(cmd)
 
@@ -432,8 +432,8 @@ Partial Public Class Class_DB_Connection
             If ds.Tables(0).Rows.Count > 0 Then
                 ' The ratio is LDL divided by HDL from the newest row. For example, LDL 130 and
                 ' HDL 50 give 2.60. A zero or null HDL throws into the Catch.
-                Dim dblLDL_HDL As Decimal = ds.Tables(0).Rows(0).Item("LDL") / ds.Tables(0).Rows(0).Item("HDL")
-                Class_Labels_erstellen.lbl_Laborwerte_Werte(8).Text = Format(dblLDL_HDL, "0.00")
+                Dim decLDL_HDL As Decimal = ds.Tables(0).Rows(0).Item("LDL") / ds.Tables(0).Rows(0).Item("HDL")
+                Class_Labels_erstellen.lbl_Laborwerte_Werte(8).Text = Format(decLDL_HDL, "0.00")
             Else
                 Class_Labels_erstellen.lbl_Laborwerte_Werte(8).Text = ""
             End If

@@ -8,16 +8,16 @@ Public Shared strDruckString As String
 
 Public Shared Sub printDocument1_print(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
 ' Offset of characters already printed; Static so it survives between PrintPage calls of one job.
-Static strPrintString As Integer
+Static intDruckPosition As Integer
 
 Dim f As Font
 Dim rectPrintRect As RectangleF
 Dim strFormat As StringFormat
-Dim tmpA As Integer
+Dim tmpX As Integer
 Dim tmpH, tmpW As Integer
 Dim tmpY As Integer
 Dim i As Integer
-Dim rLineCount, rLineHeight As Integer
+Dim rLinesFilled As Integer
 
 
  Try
@@ -31,7 +31,7 @@ Dim rLineCount, rLineHeight As Integer
 
     tmpH = .PaperSize.Height - .Margins.Top - .Margins.Bottom
 tmpW = .PaperSize.Width - .Margins.Left - .Margins.Right
-     tmpA = .Margins.Left
+     tmpX = .Margins.Left
      tmpY = .Margins.Top
 
    End With
@@ -41,7 +41,7 @@ tmpW = .PaperSize.Width - .Margins.Left - .Margins.Right
 tmpW = 600
 
 
-    tmpA = 4
+    tmpX = 4
     tmpY = 4
 
    End With
@@ -58,30 +58,28 @@ tmpW = 600
      tmpW = i
   End If
 
-   rLineCount = CInt(tmpH / f.Height)
-
       ‘druckbaren Bereich festlegen:
-      rectPrintRect = New Drawing.RectangleF(tmpA, tmpY, tmpW, tmpH)
+      rectPrintRect = New Drawing.RectangleF(tmpX, tmpY, tmpW, tmpH)
 
        ‘Neues Stringformat:
       strFormat = New StringFormat(StringFormatFlags.NoClip)
 
         ‘Aufgrund der vorgenommenen Randzuweisung kann ggf. ein negativer Wert hier vorliegen:
 
-   e.Graphics.MeasureString(Mid$(strDruckString, strPrintString + 1), f, New SizeF(tmpW, tmpH), strFormat, i, rLineHeight)
+   e.Graphics.MeasureString(Mid$(strDruckString, intDruckPosition + 1), f, New SizeF(tmpW, tmpH), strFormat, i, rLinesFilled)
 
            ‘Text ausgeben (entspricht nach Vorlauf einer Abdruckmethode):
-    e.Graphics.DrawString(Mid$(strDruckString, strPrintString + 1), f, Brushes.Black, rectPrintRect, strFormat)
+    e.Graphics.DrawString(Mid$(strDruckString, intDruckPosition + 1), f, Brushes.Black, rectPrintRect, strFormat)
 
 
       ' i now holds the characters MeasureString fitted on this page, so the next page starts
       ' after them; Mid$ is 1-based, hence the +1.
-      strPrintString += i
+      intDruckPosition += i
 
 
         ' The offset returns to 0 only once all text is out, so the next job starts at the
         ' beginning.
-        IF strPrintString < strDruckString.Length THEN e.HasMorePages = True Else e.HasMorePages = False : strPrintString=0
+        IF intDruckPosition < strDruckString.Length THEN e.HasMorePages = True Else e.HasMorePages = False : intDruckPosition=0
         f.Dispose()
         strFormat.Dispose()
 

@@ -10,7 +10,6 @@ Public Class Class_Terminüberwachung
 
     End Sub
 
-    Const SND_ASYNC = 1
     Public Shared strZeitwert() As String = {"0", "5", "10", "30", "60", "120", "240", "480", "1", "2", "3", "4", "5", "6", "7", "14", "21", "28", "56", "84", "112", "140", "168"}
     'welche termine haben wir unterschreten?
     Public Shared Function strFälligeIDs_Prüfung() As String
@@ -67,7 +66,7 @@ Public Class Class_Terminüberwachung
                     Dim Datum_Termin As Date = CType(Class_Daten.Termine_zum_Überwachen(Y - 1, 1), Date)
                     Dim diffTimeSpan As TimeSpan = Datum_Termin.Subtract(Datum_Now)
 
-                    If diffTimeSpan.Days <= Stunde_Erinnerung(Class_Daten.Termine_zum_Überwachen(Y - 1, 3)) Then
+                    If diffTimeSpan.Days <= Tage_Erinnerung(Class_Daten.Termine_zum_Überwachen(Y - 1, 3)) Then
                         value += Class_Daten.Termine_zum_Überwachen(Y - 1, 0) & "-"
                     End If
                 End If
@@ -102,7 +101,7 @@ Public Class Class_Terminüberwachung
     ''' Indices 8 to 22 map to days. Any other index returns 0, so a row on a later date never
     ''' fires.
     ''' </summary>
-    Public Shared Function Stunde_Erinnerung(ByVal indexwert As Integer) As Integer
+    Public Shared Function Tage_Erinnerung(ByVal indexwert As Integer) As Integer
         Dim zahl As Integer
 
         Select Case indexwert

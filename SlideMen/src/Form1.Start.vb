@@ -118,7 +118,7 @@ Partial Public Class Form1
         Class_DB_Connection.Gewicht_Datenchart_laden()
         Class_DB_Connection.Blutdruck_Datenchart_laden()
         Class_DB_Connection.Cholesterin_Datenchart_laden()
-        Class_DB_Connection.LDH_HDL_Faktor_Datenchart_laden()
+        Class_DB_Connection.LDL_HDL_Faktor_Datenchart_laden()
         Class_DB_Connection.Triglyceride_Datenchart_laden()
         Class_DB_Connection.Kreatinin_Datenchart_laden()
         Class_DB_Connection.HBA1C_Datenchart_laden()

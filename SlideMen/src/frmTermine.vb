@@ -15,10 +15,10 @@ Public Class frmTermine
         Termine_anzeigen()
     End Sub
 
-    ''' <summary>Text einer Erinnerungsstufe, aus Minuten_Erinnerung und Stunde_Erinnerung.</summary>
+    ''' <summary>Text einer Erinnerungsstufe, aus Minuten_Erinnerung und Tage_Erinnerung.</summary>
     Public Shared Function Erinnerung_Text(ByVal Index As Integer) As String
         Dim Minuten As Integer = Class_Terminüberwachung.Minuten_Erinnerung(Index)
-        Dim Tage As Integer = Class_Terminüberwachung.Stunde_Erinnerung(Index)
+        Dim Tage As Integer = Class_Terminüberwachung.Tage_Erinnerung(Index)
         If Minuten >= 60 Then Return Minuten \ 60 & If(Minuten = 60, " Stunde", " Stunden") & " vorher"
         If Minuten > 0 Then Return Minuten & " Minuten vorher"
         If Tage > 0 Then Return Tage & If(Tage = 1, " Tag", " Tage") & " vorher"
