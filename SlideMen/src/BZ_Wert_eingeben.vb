@@ -5,9 +5,6 @@ Imports System.Data.OleDb
 ''' tablet doses, bread units, a note, an activity and a temperature.
 ''' </summary>
 Public Class BZ_Wert_eingeben
-    Dim cmd As System.Data.OleDb.OleDbCommand
-    Dim da As System.Data.OleDb.OleDbDataAdapter
-    Dim ds As System.Data.DataSet
     Dim Stundenangabe As String
     Dim Minutenangabe As String
     ''' <summary>Änderungsmodus: die ID des Eintrags, den das Formular lädt und mit UPDATE speichert; 0 legt einen neuen an.</summary>
@@ -76,7 +73,7 @@ Public Class BZ_Wert_eingeben
         'Wenn ESC gedrückt wurde, Form schließen
         If e.KeyChar = ChrW(Keys.Escape) Then Close()
         'Wenn ENTER gedrückt wurde, dann den Wert weiterleiten
-        If e.KeyChar = ChrW(13) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             'Nur versuchen zu übertragen, wenn ein echter Wert im Blutzuckerwert-Textfeld steht
             If txtBzWert.Text <> "" Then Daten_speichern()
         End If
@@ -179,42 +176,42 @@ Public Class BZ_Wert_eingeben
                 'Wochenzahl berechnen
                 int_Wochenzahl = DatePart(DateInterval.WeekOfYear, DateTimePicker1.Value.AddDays(-1), FirstDayOfWeek.Monday, FirstWeekOfYear.FirstFourDays)
                 'SQL-Anweisung zum Einfügen des Datensatzes
-                Dim sql_series As String
+                Dim strSql As String
                 ' OLE DB binds the "?" markers by position only, and the names "@p0" to "@p20" are
                 ' ignored. The Parameters.Add calls below must stay in the same order as this
                 ' column list, or values land in the wrong columns.
-                sql_series = "INSERT INTO Diabetes_Werte_Tabelle " _
+                strSql = "INSERT INTO Diabetes_Werte_Tabelle " _
                     & "(BenutzerLoginName, Datum, Uhrzeit, Blutzucker, IE_1, IE_2, IE_3, BE, Insulinart_1, Insulinart_2, Insulinart_3, " _
                     & "Bemerkung_BE, Besondere_Aktivitäten, Wochenzahl, Tabletten_Dosis, Tabletten_Name, " _
                     & "Tabletten_Dosis_2, Tabletten_Name_2, Temperatur, Tabletten_Dosis_3, Tabletten_Name_3) " _
                     & "VALUES (?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)"
                 ' Im Änderungsmodus dieselben Spalten als "Spalte = ?" und zuletzt die ID.
-                If ID_ändern > 0 Then sql_series = "UPDATE Diabetes_Werte_Tabelle SET " & Split(Split(sql_series, "(")(1), ")")(0).Replace(",", " = ?,") & " = ? WHERE ID = ?"
-                Dim SeriesCommand As New System.Data.OleDb.OleDbCommand(sql_series, Form1.Mainform.conn)
+                If ID_ändern > 0 Then strSql = "UPDATE Diabetes_Werte_Tabelle SET " & Split(Split(strSql, "(")(1), ")")(0).Replace(",", " = ?,") & " = ? WHERE ID = ?"
+                Dim Befehl As New System.Data.OleDb.OleDbCommand(strSql, Form1.Mainform.conn)
                 'OleDbCommand-Parameter erstellen und diskrete Namen verwenden.
-                SeriesCommand.Parameters.Add("@p0", OleDbType.VarChar, 50, "BenutzerLoginName").Value = Class_Daten.UserName
+                Befehl.Parameters.Add("@p0", OleDbType.VarChar, 50, "BenutzerLoginName").Value = Class_Daten.UserName
                 ' The date goes in as day.month.year text, and the time part of the picker is
                 ' dropped.
-                SeriesCommand.Parameters.Add("@p1", OleDbType.DBDate, 10, "Datum").Value = Format(DateTimePicker1.Value, "dd.MM.yyyy")
+                Befehl.Parameters.Add("@p1", OleDbType.DBDate, 10, "Datum").Value = Format(DateTimePicker1.Value, "dd.MM.yyyy")
                 ' The time is stored as "HH:mm" text. Both combos hold only zero-padded items, so
                 ' the value is always five characters.
-                SeriesCommand.Parameters.Add("@p2", OleDbType.VarChar, 10, "Uhrzeit").Value = ComboBox6.Text & ":" & ComboBox7.Text
+                Befehl.Parameters.Add("@p2", OleDbType.VarChar, 10, "Uhrzeit").Value = ComboBox6.Text & ":" & ComboBox7.Text
                 If Class_Daten.strMaßeinheit = "mg/dl" Then 'Maßeinheit mg/dl?
                     If txtBzWert.Text = "" Then
                         ' With no reading entered, a row can still be saved for doses or bread
                         ' units alone, and Blutzucker is then stored as 0.
-                        SeriesCommand.Parameters.Add("@p3", OleDbType.Integer, 8, "Blutzucker").Value = 0
+                        Befehl.Parameters.Add("@p3", OleDbType.Integer, 8, "Blutzucker").Value = 0
                     Else
-                        SeriesCommand.Parameters.Add("@p3", OleDbType.Integer, 8, "Blutzucker").Value = CType(txtBzWert.Text.Trim, Integer)
+                        Befehl.Parameters.Add("@p3", OleDbType.Integer, 8, "Blutzucker").Value = CType(txtBzWert.Text.Trim, Integer)
                     End If
                 Else 'Maßeinheit ist nicht mg/dl, sondern mmol/l!
                     If txtBzWert.Text = "" Then
-                        SeriesCommand.Parameters.Add("@p3", OleDbType.Integer, 8, "Blutzucker").Value = 0
+                        Befehl.Parameters.Add("@p3", OleDbType.Integer, 8, "Blutzucker").Value = 0
                     Else
                         ' The Integer column receives the result of
                         ' Class_Daten.Maßeinheit_Wert_mmol_umwandeln, not the typed mmol/l
                         ' decimal.
-                        SeriesCommand.Parameters.Add("@p3", OleDbType.Integer, 8, "Blutzucker").Value = Class_Daten.Maßeinheit_Wert_mmol_umwandeln(CType(txtBzWert.Text.Trim, Decimal))
+                        Befehl.Parameters.Add("@p3", OleDbType.Integer, 8, "Blutzucker").Value = Class_Daten.Maßeinheit_Wert_mmol_umwandeln(CType(txtBzWert.Text.Trim, Decimal))
                     End If
                 End If
                 ' Each dose is parsed with the current culture and sent as one-decimal text, for
@@ -222,38 +219,38 @@ Public Class BZ_Wert_eingeben
                 ' field was set to "0" above and is stored as "0,0". The combo items and key
                 ' filters use a comma, so parsing relies on a culture where the comma is the
                 ' decimal mark.
-                SeriesCommand.Parameters.Add("@p4", OleDbType.Double, 18, "IE_1").Value = Format(CType(str_Insulinmenge1, Decimal), "####0.0")
-                SeriesCommand.Parameters.Add("@p5", OleDbType.Double, 18, "IE_2").Value = Format(CType(str_Insulinmenge2, Decimal), "####0.0")
-                SeriesCommand.Parameters.Add("@p6", OleDbType.Double, 18, "IE_3").Value = Format(CType(str_Insulinmenge3, Decimal), "####0.0")
-                SeriesCommand.Parameters.Add("@p7", OleDbType.Double, 18, "BE").Value = Format(CType(str_Broteinheiten, Decimal), "####0.0")
+                Befehl.Parameters.Add("@p4", OleDbType.Double, 18, "IE_1").Value = Format(CType(str_Insulinmenge1, Decimal), "####0.0")
+                Befehl.Parameters.Add("@p5", OleDbType.Double, 18, "IE_2").Value = Format(CType(str_Insulinmenge2, Decimal), "####0.0")
+                Befehl.Parameters.Add("@p6", OleDbType.Double, 18, "IE_3").Value = Format(CType(str_Insulinmenge3, Decimal), "####0.0")
+                Befehl.Parameters.Add("@p7", OleDbType.Double, 18, "BE").Value = Format(CType(str_Broteinheiten, Decimal), "####0.0")
                 ' Indices 0 to 2 of lbl_Medikamente_Information feed the three insulin names and 3
                 ' to 5 feed the three tablet names below. Each index must stay paired with its
                 ' column.
-                SeriesCommand.Parameters.Add("@p8", OleDbType.VarChar, 50, "Insulinart_1").Value = Class_Labels_erstellen.lbl_Medikamente_Information(0).Text
-                SeriesCommand.Parameters.Add("@p9", OleDbType.VarChar, 50, "Insulinart_2").Value = Class_Labels_erstellen.lbl_Medikamente_Information(1).Text
-                SeriesCommand.Parameters.Add("@p10", OleDbType.VarChar, 50, "Insulinart_3").Value = Class_Labels_erstellen.lbl_Medikamente_Information(2).Text
-                SeriesCommand.Parameters.Add("@p11", OleDbType.VarChar, 200, "Bemerkung_BE").Value = CType(txtBemerkung_BE.Text.Trim, String)
-                SeriesCommand.Parameters.Add("@p12", OleDbType.VarChar, 100, "Besondere_Aktivitäten").Value = ComboBox1.Text
+                Befehl.Parameters.Add("@p8", OleDbType.VarChar, 50, "Insulinart_1").Value = Class_Labels_erstellen.lbl_Medikamente_Information(0).Text
+                Befehl.Parameters.Add("@p9", OleDbType.VarChar, 50, "Insulinart_2").Value = Class_Labels_erstellen.lbl_Medikamente_Information(1).Text
+                Befehl.Parameters.Add("@p10", OleDbType.VarChar, 50, "Insulinart_3").Value = Class_Labels_erstellen.lbl_Medikamente_Information(2).Text
+                Befehl.Parameters.Add("@p11", OleDbType.VarChar, 200, "Bemerkung_BE").Value = txtBemerkung_BE.Text.Trim
+                Befehl.Parameters.Add("@p12", OleDbType.VarChar, 100, "Besondere_Aktivitäten").Value = ComboBox1.Text
                 ' The week number comes from the day before the picked date, with Monday as first
                 ' day and the first four-day week as week 1. A Monday entry therefore gets the
                 ' number of the previous week, so a counted week runs Tuesday to Monday.
-                SeriesCommand.Parameters.Add("@p13", OleDbType.Integer, 8, "Wochenzahl").Value = int_Wochenzahl
-                SeriesCommand.Parameters.Add("@p14", OleDbType.Double, 18, "Tabletten_Dosis").Value = Format(CType(str_TablettenDosis1, Decimal), "####0.0")
-                SeriesCommand.Parameters.Add("@p15", OleDbType.VarChar, 50, "Tabletten_Name").Value = Class_Labels_erstellen.lbl_Medikamente_Information(3).Text
-                SeriesCommand.Parameters.Add("@p16", OleDbType.Double, 18, "Tabletten_Dosis_2").Value = Format(CType(str_TablettenDosis2, Decimal), "####0.0")
-                SeriesCommand.Parameters.Add("@p17", OleDbType.VarChar, 50, "Tabletten_Name_2").Value = Class_Labels_erstellen.lbl_Medikamente_Information(4).Text
+                Befehl.Parameters.Add("@p13", OleDbType.Integer, 8, "Wochenzahl").Value = int_Wochenzahl
+                Befehl.Parameters.Add("@p14", OleDbType.Double, 18, "Tabletten_Dosis").Value = Format(CType(str_TablettenDosis1, Decimal), "####0.0")
+                Befehl.Parameters.Add("@p15", OleDbType.VarChar, 50, "Tabletten_Name").Value = Class_Labels_erstellen.lbl_Medikamente_Information(3).Text
+                Befehl.Parameters.Add("@p16", OleDbType.Double, 18, "Tabletten_Dosis_2").Value = Format(CType(str_TablettenDosis2, Decimal), "####0.0")
+                Befehl.Parameters.Add("@p17", OleDbType.VarChar, 50, "Tabletten_Name_2").Value = Class_Labels_erstellen.lbl_Medikamente_Information(4).Text
                 ' The temperature is sent as the item text. The blank item at index 20 stores an
                 ' empty string.
-                SeriesCommand.Parameters.Add("@p18", OleDbType.VarChar, 5, "Temperatur").Value = ComboBox10.Text.Trim
+                Befehl.Parameters.Add("@p18", OleDbType.VarChar, 5, "Temperatur").Value = ComboBox10.Text.Trim
                 'Feld 3-Tablettendosis
-                SeriesCommand.Parameters.Add("@p19", OleDbType.Double, 18, "Tabletten_Dosis_3").Value = Format(CType(str_TablettenDosis3, Decimal), "####0.0")
-                SeriesCommand.Parameters.Add("@p20", OleDbType.VarChar, 50, "Tabletten_Name_3").Value = Class_Labels_erstellen.lbl_Medikamente_Information(5).Text
-                If ID_ändern > 0 Then SeriesCommand.Parameters.Add(New OleDbParameter("@ID", ID_ändern))
+                Befehl.Parameters.Add("@p19", OleDbType.Double, 18, "Tabletten_Dosis_3").Value = Format(CType(str_TablettenDosis3, Decimal), "####0.0")
+                Befehl.Parameters.Add("@p20", OleDbType.VarChar, 50, "Tabletten_Name_3").Value = Class_Labels_erstellen.lbl_Medikamente_Information(5).Text
+                If ID_ändern > 0 Then Befehl.Parameters.Add(New OleDbParameter("@ID", ID_ändern))
                 ' Form1.Mainform.conn is shared with the main form. It is opened here only if
                 ' closed, and the close further down runs even if it was already open before this
                 ' call.
                 If Form1.Mainform.conn.State = ConnectionState.Closed Then Form1.Mainform.conn.Open()
-                SeriesCommand.ExecuteNonQuery()
+                Befehl.ExecuteNonQuery()
                 'Sanduhr wieder durch normalen Mauszeiger ersetzen
                 Cursor.Current = Cursors.Default
                 'Formulareingaben löschen

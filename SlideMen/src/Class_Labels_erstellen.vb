@@ -15,20 +15,20 @@ Public Class Class_Labels_erstellen
 #Region "Labels erstellen und einfügen in die Panels"
 
     ''' <summary>
-    ''' Ten caption rows on Panel25, 24 pixels apart from y = 36. Y is passed as the horizontal
+    ''' Ten caption rows on Panel25, 24 pixels apart from y = 36. X is passed as the horizontal
     ''' position, rand as the vertical one.
     ''' </summary>
     Public Shared Sub Labels_erstellen_persönliche_Daten()
         'Variable Angabe für das Rand Abstand oben
-        Dim Y As Integer = 8
+        Dim X As Integer = 8
         Dim rand As Integer = 36
-        For i_2 As Integer = 1 To 10
+        For i As Integer = 1 To 10
             ' The shared field is overwritten on each pass, so after the loop it holds only the
             ' last caption; the others are reachable only through the panel's Controls.
             lbl_Datenüberschrift_Maske_1 = New Label
             lbl_Datenüberschrift_Maske_1.BackColor = Color.Transparent
             ' Row 10 uses an 11-point font and needs a height of 20 instead of 16 to fit it.
-            If i_2 = 10 Then
+            If i = 10 Then
                 lbl_Datenüberschrift_Maske_1.Font = New System.Drawing.Font("Arial", 11, FontStyle.Bold, GraphicsUnit.Point)
                 lbl_Datenüberschrift_Maske_1.Size = New System.Drawing.Size(136, 20)
             Else
@@ -36,11 +36,11 @@ Public Class Class_Labels_erstellen
                 lbl_Datenüberschrift_Maske_1.Size = New System.Drawing.Size(136, 16)
             End If
 
-            lbl_Datenüberschrift_Maske_1.Location = New System.Drawing.Point(Y, rand)
+            lbl_Datenüberschrift_Maske_1.Location = New System.Drawing.Point(X, rand)
             ' Every caption gets the same Name, so the name cannot tell the rows apart.
             lbl_Datenüberschrift_Maske_1.Name = "lbl_Datenüberschrift_Maske_1"
             lbl_Datenüberschrift_Maske_1.TabStop = False
-            Select Case i_2
+            Select Case i
                 Case 1
                     lbl_Datenüberschrift_Maske_1.Text = "Benutzername:"
                 Case 2
@@ -78,13 +78,13 @@ Public Class Class_Labels_erstellen
     ''' </summary>
     Public Shared Sub Labels_erstellen_Medikamenten_Daten()
         'Variable Angabe für das Rand Abstand oben
-        Dim Y As Integer = 8
+        Dim X As Integer = 8
         Dim rand As Integer = 36
         For i As Integer = 1 To 12
             lbl_Datenüberschrift_Maske_1 = New Label
             lbl_Datenüberschrift_Maske_1.BackColor = Color.Transparent
             lbl_Datenüberschrift_Maske_1.Font = New System.Drawing.Font("Arial", 9.75, FontStyle.Bold, GraphicsUnit.Point)
-            lbl_Datenüberschrift_Maske_1.Location = New System.Drawing.Point(Y, rand)
+            lbl_Datenüberschrift_Maske_1.Location = New System.Drawing.Point(X, rand)
             lbl_Datenüberschrift_Maske_1.Name = "lbl_Datenüberschrift_Maske_1"
             lbl_Datenüberschrift_Maske_1.Size = New System.Drawing.Size(120, 16)
             lbl_Datenüberschrift_Maske_1.TabStop = False
@@ -108,13 +108,13 @@ Public Class Class_Labels_erstellen
                     lbl_Datenüberschrift_Maske_1.Text = "Ihre persönlichen Insulin Korrekturfaktoren"
                     lbl_Datenüberschrift_Maske_1.ForeColor = Color.Red
                     lbl_Datenüberschrift_Maske_1.Size = New System.Drawing.Size(320, 16)
-                    lbl_Datenüberschrift_Maske_1.Location = New System.Drawing.Point(Y, rand)
+                    lbl_Datenüberschrift_Maske_1.Location = New System.Drawing.Point(X, rand)
                 Case 8
                     ' Row 8 lands at 159 + 20 + 1 = 180, the start used by
                     ' Werte_Labels_erstellen_Korrekturwerte_Daten; rows 8 to 12 then sit at 180,
                     ' 200, 220, 240 and 260.
                     rand = rand + 1
-                    lbl_Datenüberschrift_Maske_1.Location = New System.Drawing.Point(Y, rand)
+                    lbl_Datenüberschrift_Maske_1.Location = New System.Drawing.Point(X, rand)
                     lbl_Datenüberschrift_Maske_1.Size = New System.Drawing.Size(160, 16)
                     lbl_Datenüberschrift_Maske_1.Text = "07:00 Uhr bis 12:00 Uhr:"
                 Case 9
@@ -143,17 +143,17 @@ Public Class Class_Labels_erstellen
     ''' </summary>
     Public Shared Sub Labels_erstellen_Laborwerte_Daten()
         'Variable Angabe für das Rand Abstand oben
-        Dim Y As Integer = 8
+        Dim X As Integer = 8
         Dim rand As Integer = 36
-        For i_2 As Integer = 1 To 9
+        For i As Integer = 1 To 9
             lbl_Datenüberschrift_Maske_1 = New Label
             lbl_Datenüberschrift_Maske_1.BackColor = Color.Transparent
             lbl_Datenüberschrift_Maske_1.Font = New System.Drawing.Font("Arial", 9.75, FontStyle.Bold, GraphicsUnit.Point)
-            lbl_Datenüberschrift_Maske_1.Location = New System.Drawing.Point(Y, rand)
+            lbl_Datenüberschrift_Maske_1.Location = New System.Drawing.Point(X, rand)
             lbl_Datenüberschrift_Maske_1.Name = "lbl_Datenüberschrift_Maske_1"
             lbl_Datenüberschrift_Maske_1.Size = New System.Drawing.Size(144, 16)
             lbl_Datenüberschrift_Maske_1.TabStop = False
-            Select Case i_2
+            Select Case i
                 Case 1
                     lbl_Datenüberschrift_Maske_1.Text = "HbA1c:"
                 Case 2
@@ -184,17 +184,17 @@ Public Class Class_Labels_erstellen
     ''' </summary>
     Public Shared Sub Labels_erstellen_BZ_Durchschnittswerte_Daten()
         'Variable Angabe für das Rand Abstand oben
-        Dim Y As Integer = 8
+        Dim X As Integer = 8
         Dim rand As Integer = 36
-        For i_2 As Integer = 1 To 9
+        For i As Integer = 1 To 9
             lbl_Datenüberschrift_Maske_1 = New Label
             lbl_Datenüberschrift_Maske_1.BackColor = Color.Transparent
             lbl_Datenüberschrift_Maske_1.Font = New System.Drawing.Font("Arial", 9.75, FontStyle.Bold, GraphicsUnit.Point)
-            lbl_Datenüberschrift_Maske_1.Location = New System.Drawing.Point(Y, rand)
+            lbl_Datenüberschrift_Maske_1.Location = New System.Drawing.Point(X, rand)
             lbl_Datenüberschrift_Maske_1.Name = "lbl_Datenüberschrift_Maske_1"
             lbl_Datenüberschrift_Maske_1.Size = New System.Drawing.Size(144, 16)
             lbl_Datenüberschrift_Maske_1.TabStop = False
-            Select Case i_2
+            Select Case i
                 Case 1
                     lbl_Datenüberschrift_Maske_1.Text = "Berechneter HbA1c:"
                 Case 2
@@ -220,7 +220,7 @@ Public Class Class_Labels_erstellen
     End Sub
 
     ''' <summary>
-    ''' Upper bound 8 gives nine slots, one per row at index i_2 - 1. Adding a row to the loop
+    ''' Upper bound 8 gives nine slots, one per row at index i - 1. Adding a row to the loop
     ''' without raising the bound throws IndexOutOfRangeException.
     ''' </summary>
     Public Shared lbl_Durchschnittswerte_Erklärung(8) As Label
@@ -230,39 +230,39 @@ Public Class Class_Labels_erstellen
     ''' </summary>
     Public Shared Sub Labels_erstellen_BZ_Durchschnittswerte_Erklärung()
         'Variable Angabe für das Rand Abstand oben
-        Dim Y As Integer = 240
+        Dim X As Integer = 240
         Dim rand As Integer = 36
-        For i_2 As Integer = 1 To 9
-            lbl_Durchschnittswerte_Erklärung(i_2 - 1) = New Label
-            lbl_Durchschnittswerte_Erklärung(i_2 - 1).BackColor = Color.Transparent
-            lbl_Durchschnittswerte_Erklärung(i_2 - 1).ForeColor = Color.Gray
-            lbl_Durchschnittswerte_Erklärung(i_2 - 1).Font = New System.Drawing.Font("Arial", 8, FontStyle.Bold, GraphicsUnit.Point)
-            lbl_Durchschnittswerte_Erklärung(i_2 - 1).Location = New System.Drawing.Point(Y, rand)
-            lbl_Durchschnittswerte_Erklärung(i_2 - 1).Name = "lbl_Datenüberschrift_Maske_1"
-            lbl_Durchschnittswerte_Erklärung(i_2 - 1).Size = New System.Drawing.Size(190, 16)
-            lbl_Durchschnittswerte_Erklärung(i_2 - 1).TabStop = False
-            Select Case i_2
+        For i As Integer = 1 To 9
+            lbl_Durchschnittswerte_Erklärung(i - 1) = New Label
+            lbl_Durchschnittswerte_Erklärung(i - 1).BackColor = Color.Transparent
+            lbl_Durchschnittswerte_Erklärung(i - 1).ForeColor = Color.Gray
+            lbl_Durchschnittswerte_Erklärung(i - 1).Font = New System.Drawing.Font("Arial", 8, FontStyle.Bold, GraphicsUnit.Point)
+            lbl_Durchschnittswerte_Erklärung(i - 1).Location = New System.Drawing.Point(X, rand)
+            lbl_Durchschnittswerte_Erklärung(i - 1).Name = "lbl_Datenüberschrift_Maske_1"
+            lbl_Durchschnittswerte_Erklärung(i - 1).Size = New System.Drawing.Size(190, 16)
+            lbl_Durchschnittswerte_Erklärung(i - 1).TabStop = False
+            Select Case i
                 Case 1
-                    lbl_Durchschnittswerte_Erklärung(i_2 - 1).Text = "Auf Basis der letzten 90 Tage"
+                    lbl_Durchschnittswerte_Erklärung(i - 1).Text = "Auf Basis der letzten 90 Tage"
                 Case 2
-                    lbl_Durchschnittswerte_Erklärung(i_2 - 1).Text = "Auf Basis der letzten 7 Tage"
+                    lbl_Durchschnittswerte_Erklärung(i - 1).Text = "Auf Basis der letzten 7 Tage"
                 Case 3
-                    lbl_Durchschnittswerte_Erklärung(i_2 - 1).Text = "Auf Basis der letzten 30 Tage"
+                    lbl_Durchschnittswerte_Erklärung(i - 1).Text = "Auf Basis der letzten 30 Tage"
                 Case 4
-                    lbl_Durchschnittswerte_Erklärung(i_2 - 1).Text = "Basis alle vorhandenen Werte"
+                    lbl_Durchschnittswerte_Erklärung(i - 1).Text = "Basis alle vorhandenen Werte"
                 Case 5
-                    lbl_Durchschnittswerte_Erklärung(i_2 - 1).Text = "Auf Basis der letzten 30 Tage"
+                    lbl_Durchschnittswerte_Erklärung(i - 1).Text = "Auf Basis der letzten 30 Tage"
                 Case 6
-                    lbl_Durchschnittswerte_Erklärung(i_2 - 1).Text = "Basis alle vorhandenen Werte"
+                    lbl_Durchschnittswerte_Erklärung(i - 1).Text = "Basis alle vorhandenen Werte"
                 Case 7
-                    lbl_Durchschnittswerte_Erklärung(i_2 - 1).Text = "Auf Basis der letzten 5 Werte"
+                    lbl_Durchschnittswerte_Erklärung(i - 1).Text = "Auf Basis der letzten 5 Werte"
                 Case 8
-                    lbl_Durchschnittswerte_Erklärung(i_2 - 1).Text = "Auf Basis der letzten 5 Werte"
+                    lbl_Durchschnittswerte_Erklärung(i - 1).Text = "Auf Basis der letzten 5 Werte"
                 Case 9
-                    lbl_Durchschnittswerte_Erklärung(i_2 - 1).Text = "Auf Basis der letzten 5 Werte"
+                    lbl_Durchschnittswerte_Erklärung(i - 1).Text = "Auf Basis der letzten 5 Werte"
             End Select
             rand = rand + 18
-            Form1.Mainform.Panel14.Controls.Add(lbl_Durchschnittswerte_Erklärung(i_2 - 1))
+            Form1.Mainform.Panel14.Controls.Add(lbl_Durchschnittswerte_Erklärung(i - 1))
         Next
     End Sub
 
@@ -274,28 +274,28 @@ Public Class Class_Labels_erstellen
     ''' </summary>
     Public Shared Sub Werte_Labels_erstellen_persönliche_Daten()
         'Variable Angabe für das Rand Abstand oben
-        Dim Y As Integer = 152
+        Dim X As Integer = 152
         Dim rand As Integer = 36
-        For i_2 As Integer = 1 To 10
-            lbl_Persönliche_Werte(i_2 - 1) = New Label
-            lbl_Persönliche_Werte(i_2 - 1).BackColor = Color.Transparent
-            lbl_Persönliche_Werte(i_2 - 1).ForeColor = Color.Blue
-            If i_2 = 10 Then
-                lbl_Persönliche_Werte(i_2 - 1).Font = New System.Drawing.Font("Arial", 11, FontStyle.Bold, GraphicsUnit.Point)
-                lbl_Persönliche_Werte(i_2 - 1).Size = New System.Drawing.Size(168, 20)
+        For i As Integer = 1 To 10
+            lbl_Persönliche_Werte(i - 1) = New Label
+            lbl_Persönliche_Werte(i - 1).BackColor = Color.Transparent
+            lbl_Persönliche_Werte(i - 1).ForeColor = Color.Blue
+            If i = 10 Then
+                lbl_Persönliche_Werte(i - 1).Font = New System.Drawing.Font("Arial", 11, FontStyle.Bold, GraphicsUnit.Point)
+                lbl_Persönliche_Werte(i - 1).Size = New System.Drawing.Size(168, 20)
                 ' Added before Location is set, so row 10 lands at 36 + 9 × 24 + 3 = 255, the same
                 ' y as its caption.
                 rand = rand + 3
             Else
-                lbl_Persönliche_Werte(i_2 - 1).Font = New System.Drawing.Font("Arial", 9.75, FontStyle.Bold, GraphicsUnit.Point)
-                lbl_Persönliche_Werte(i_2 - 1).Size = New System.Drawing.Size(168, 16)
+                lbl_Persönliche_Werte(i - 1).Font = New System.Drawing.Font("Arial", 9.75, FontStyle.Bold, GraphicsUnit.Point)
+                lbl_Persönliche_Werte(i - 1).Size = New System.Drawing.Size(168, 16)
             End If
-            lbl_Persönliche_Werte(i_2 - 1).Location = New System.Drawing.Point(Y, rand)
-            lbl_Persönliche_Werte(i_2 - 1).Name = "lbl_Persönliche_Werte"
-            lbl_Persönliche_Werte(i_2 - 1).TabStop = False
-            lbl_Persönliche_Werte(i_2 - 1).Text = ""
+            lbl_Persönliche_Werte(i - 1).Location = New System.Drawing.Point(X, rand)
+            lbl_Persönliche_Werte(i - 1).Name = "lbl_Persönliche_Werte"
+            lbl_Persönliche_Werte(i - 1).TabStop = False
+            lbl_Persönliche_Werte(i - 1).Text = ""
             rand = rand + 24
-            Form1.Mainform.Panel25.Controls.Add(lbl_Persönliche_Werte(i_2 - 1))
+            Form1.Mainform.Panel25.Controls.Add(lbl_Persönliche_Werte(i - 1))
         Next
     End Sub
 
@@ -306,20 +306,20 @@ Public Class Class_Labels_erstellen
     ''' </summary>
     Public Shared Sub Werte_Labels_erstellen_Laborwerte_Daten()
         'Variable Angabe für das Rand Abstand oben
-        Dim Y As Integer = 152
+        Dim X As Integer = 152
         Dim rand As Integer = 36
-        For i_2 As Integer = 1 To 9
-            lbl_Laborwerte_Werte(i_2 - 1) = New Label
-            lbl_Laborwerte_Werte(i_2 - 1).BackColor = Color.Transparent
-            lbl_Laborwerte_Werte(i_2 - 1).ForeColor = Color.Blue
-            lbl_Laborwerte_Werte(i_2 - 1).Font = New System.Drawing.Font("Arial", 9.75, FontStyle.Bold, GraphicsUnit.Point)
-            lbl_Laborwerte_Werte(i_2 - 1).Location = New System.Drawing.Point(Y, rand)
-            lbl_Laborwerte_Werte(i_2 - 1).Name = "lbl_Laborwerte_Werte"
-            lbl_Laborwerte_Werte(i_2 - 1).Size = New System.Drawing.Size(216, 16)
-            lbl_Laborwerte_Werte(i_2 - 1).TabStop = False
-            lbl_Laborwerte_Werte(i_2 - 1).Text = ""
+        For i As Integer = 1 To 9
+            lbl_Laborwerte_Werte(i - 1) = New Label
+            lbl_Laborwerte_Werte(i - 1).BackColor = Color.Transparent
+            lbl_Laborwerte_Werte(i - 1).ForeColor = Color.Blue
+            lbl_Laborwerte_Werte(i - 1).Font = New System.Drawing.Font("Arial", 9.75, FontStyle.Bold, GraphicsUnit.Point)
+            lbl_Laborwerte_Werte(i - 1).Location = New System.Drawing.Point(X, rand)
+            lbl_Laborwerte_Werte(i - 1).Name = "lbl_Laborwerte_Werte"
+            lbl_Laborwerte_Werte(i - 1).Size = New System.Drawing.Size(216, 16)
+            lbl_Laborwerte_Werte(i - 1).TabStop = False
+            lbl_Laborwerte_Werte(i - 1).Text = ""
             rand = rand + 18
-            Form1.Mainform.Panel16.Controls.Add(lbl_Laborwerte_Werte(i_2 - 1))
+            Form1.Mainform.Panel16.Controls.Add(lbl_Laborwerte_Werte(i - 1))
         Next
     End Sub
 
@@ -331,19 +331,19 @@ Public Class Class_Labels_erstellen
     ''' </summary>
     Public Shared Sub Werte_Labels_erstellen_Medikamenten_Daten()
         'Variable Angabe für das Rand Abstand oben
-        Dim Y As Integer = 128
+        Dim X As Integer = 128
         Dim rand As Integer = 36
-        For i_2 As Integer = 1 To 6
-            lbl_Medikamente_Information(i_2 - 1) = New Label
-            lbl_Medikamente_Information(i_2 - 1).BackColor = Color.Transparent
-            lbl_Medikamente_Information(i_2 - 1).ForeColor = Color.Blue
-            lbl_Medikamente_Information(i_2 - 1).Font = New System.Drawing.Font("Arial", 9.75, FontStyle.Bold, GraphicsUnit.Point)
-            lbl_Medikamente_Information(i_2 - 1).Location = New System.Drawing.Point(Y, rand)
-            lbl_Medikamente_Information(i_2 - 1).Name = "lbl_Medikamente_Information"
-            lbl_Medikamente_Information(i_2 - 1).Size = New System.Drawing.Size(320, 16)
-            lbl_Medikamente_Information(i_2 - 1).TabStop = False
+        For i As Integer = 1 To 6
+            lbl_Medikamente_Information(i - 1) = New Label
+            lbl_Medikamente_Information(i - 1).BackColor = Color.Transparent
+            lbl_Medikamente_Information(i - 1).ForeColor = Color.Blue
+            lbl_Medikamente_Information(i - 1).Font = New System.Drawing.Font("Arial", 9.75, FontStyle.Bold, GraphicsUnit.Point)
+            lbl_Medikamente_Information(i - 1).Location = New System.Drawing.Point(X, rand)
+            lbl_Medikamente_Information(i - 1).Name = "lbl_Medikamente_Information"
+            lbl_Medikamente_Information(i - 1).Size = New System.Drawing.Size(320, 16)
+            lbl_Medikamente_Information(i - 1).TabStop = False
             rand = rand + 20
-            Form1.Mainform.Panel28.Controls.Add(lbl_Medikamente_Information(i_2 - 1))
+            Form1.Mainform.Panel28.Controls.Add(lbl_Medikamente_Information(i - 1))
         Next
     End Sub
 
@@ -355,19 +355,19 @@ Public Class Class_Labels_erstellen
     ''' </summary>
     Public Shared Sub Werte_Labels_erstellen_Korrekturwerte_Daten()
         'Variable Angabe für das Rand Abstand oben
-        Dim Y As Integer = 168
+        Dim X As Integer = 168
         Dim rand As Integer = 180
-        For i_2 As Integer = 1 To 5
-            lbl_Korrekturfaktor_Information(i_2 - 1) = New Label
-            lbl_Korrekturfaktor_Information(i_2 - 1).BackColor = Color.Transparent
-            lbl_Korrekturfaktor_Information(i_2 - 1).ForeColor = Color.Blue
-            lbl_Korrekturfaktor_Information(i_2 - 1).Font = New System.Drawing.Font("Arial", 9.75, FontStyle.Bold, GraphicsUnit.Point)
-            lbl_Korrekturfaktor_Information(i_2 - 1).Location = New System.Drawing.Point(Y, rand)
-            lbl_Korrekturfaktor_Information(i_2 - 1).Name = "lbl_Korrekturfaktor_Information"
-            lbl_Korrekturfaktor_Information(i_2 - 1).Size = New System.Drawing.Size(176, 16)
-            lbl_Korrekturfaktor_Information(i_2 - 1).TabStop = False
+        For i As Integer = 1 To 5
+            lbl_Korrekturfaktor_Information(i - 1) = New Label
+            lbl_Korrekturfaktor_Information(i - 1).BackColor = Color.Transparent
+            lbl_Korrekturfaktor_Information(i - 1).ForeColor = Color.Blue
+            lbl_Korrekturfaktor_Information(i - 1).Font = New System.Drawing.Font("Arial", 9.75, FontStyle.Bold, GraphicsUnit.Point)
+            lbl_Korrekturfaktor_Information(i - 1).Location = New System.Drawing.Point(X, rand)
+            lbl_Korrekturfaktor_Information(i - 1).Name = "lbl_Korrekturfaktor_Information"
+            lbl_Korrekturfaktor_Information(i - 1).Size = New System.Drawing.Size(176, 16)
+            lbl_Korrekturfaktor_Information(i - 1).TabStop = False
             rand = rand + 20
-            Form1.Mainform.Panel28.Controls.Add(lbl_Korrekturfaktor_Information(i_2 - 1))
+            Form1.Mainform.Panel28.Controls.Add(lbl_Korrekturfaktor_Information(i - 1))
         Next
     End Sub
 
@@ -377,19 +377,19 @@ Public Class Class_Labels_erstellen
     ''' </summary>
     Public Shared Sub Werte_Labels_erstellen_BZ_Durchschnittswerte_Daten()
         'Variable Angabe für das Rand Abstand oben
-        Dim Y As Integer = 152
+        Dim X As Integer = 152
         Dim rand As Integer = 36
-        For i_2 As Integer = 1 To 9
-            lbl_Durchschnittswerte_Information(i_2 - 1) = New Label
-            lbl_Durchschnittswerte_Information(i_2 - 1).BackColor = Color.Transparent
-            lbl_Durchschnittswerte_Information(i_2 - 1).ForeColor = Color.Blue
-            lbl_Durchschnittswerte_Information(i_2 - 1).Font = New System.Drawing.Font("Arial", 9.75, FontStyle.Bold, GraphicsUnit.Point)
-            lbl_Durchschnittswerte_Information(i_2 - 1).Location = New System.Drawing.Point(Y, rand)
-            lbl_Durchschnittswerte_Information(i_2 - 1).Name = " lbl_Durchschnittswerte_Information"
-            lbl_Durchschnittswerte_Information(i_2 - 1).Size = New System.Drawing.Size(80, 16)
-            lbl_Durchschnittswerte_Information(i_2 - 1).TabStop = False
+        For i As Integer = 1 To 9
+            lbl_Durchschnittswerte_Information(i - 1) = New Label
+            lbl_Durchschnittswerte_Information(i - 1).BackColor = Color.Transparent
+            lbl_Durchschnittswerte_Information(i - 1).ForeColor = Color.Blue
+            lbl_Durchschnittswerte_Information(i - 1).Font = New System.Drawing.Font("Arial", 9.75, FontStyle.Bold, GraphicsUnit.Point)
+            lbl_Durchschnittswerte_Information(i - 1).Location = New System.Drawing.Point(X, rand)
+            lbl_Durchschnittswerte_Information(i - 1).Name = " lbl_Durchschnittswerte_Information"
+            lbl_Durchschnittswerte_Information(i - 1).Size = New System.Drawing.Size(80, 16)
+            lbl_Durchschnittswerte_Information(i - 1).TabStop = False
             rand = rand + 18
-            Form1.Mainform.Panel14.Controls.Add(lbl_Durchschnittswerte_Information(i_2 - 1))
+            Form1.Mainform.Panel14.Controls.Add(lbl_Durchschnittswerte_Information(i - 1))
         Next
     End Sub
 

@@ -235,7 +235,7 @@ Partial Public Class Form1
     ''' <summary>Button1 listet die Einträge des gewählten Tages zum Löschen, Button2 zum Ändern.</summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click, Button2.Click
         Dim Einträge As New frmDatensatz_löschen
-        Einträge.strDatum_löschen = DateTimePicker1.Value.Date
+        Einträge.Datum_löschen = DateTimePicker1.Value.Date
         Einträge.Ändern = sender Is Button2
         Einträge.ShowDialog(Me)
         Einträge.Dispose()
@@ -331,9 +331,9 @@ Partial Public Class Form1
         End If
         graphic = Graphics.FromImage(Image_Laufschrift)
         graphic.Clear(PictureBoxNewsticker.BackColor)
-        douX = CInt(graphic.MeasureString(strLauftext & "", Schriftart).Width)
+        intTextbreite = CInt(graphic.MeasureString(strLauftext & "", Schriftart).Width)
         intPosition -= 2
-        If intPosition < -douX Or intPosition > Image_Laufschrift.Width Then intPosition = Image_Laufschrift.Width
+        If intPosition < -intTextbreite Or intPosition > Image_Laufschrift.Width Then intPosition = Image_Laufschrift.Width
         Position = New Point(intPosition, (Image_Laufschrift.Height - Schriftart.Height) \ 2)
         graphic.DrawString(strLauftext & "", Schriftart, Brush, Position)
         graphic.Dispose()

@@ -171,7 +171,7 @@ Partial Public Class Form1
     Public conn As System.Data.OleDb.OleDbConnection
     ''' <summary>
     ''' Shared, so there is one slot for the whole program however many Form1 instances exist.
-    ''' Nothing here assigns it, and it stays Nothing until some code does.
+    ''' Programm_vorbereiten assigns it.
     ''' </summary>
     Public Shared Mainform As Form1
     Public strUhrzeit_von As String
@@ -229,7 +229,7 @@ Partial Public Class Form1
     '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
     Private Position As Point
 
-    Private douX As Integer
+    Private intTextbreite As Integer
     ''' <summary>
     ''' The size is given in points, so the pixel height of the ticker text follows the screen DPI.
     ''' </summary>

@@ -4,7 +4,6 @@ Imports SoftwareFX.ChartFX.Lite
 
 Public Class PrintChart
     Inherits System.Windows.Forms.Form
-    Private memImage As Image
     Private formImage As Bitmap
 
     ''' <summary>
@@ -53,14 +52,14 @@ Public Class PrintChart
                     If Me.ds.Tables(0).TableName = "Diabetes_Blutdruck_Tabelle" Then
                         .Series(0).Color = Color.Red
                         .Series(1).Color = Color.Blue
-                        .Series(0).Gallery = 1
+                        .Series(0).Gallery = Gallery.Lines
                         .SerLeg(0) = "Systolisch" & vbTab
-                        .Series(1).Gallery = 1
+                        .Series(1).Gallery = Gallery.Lines
                         .SerLeg(1) = "Diastolisch" & vbTab
 
 
                         If bolPuls = True Then
-                            .Series(2).Gallery = 1
+                            .Series(2).Gallery = Gallery.Lines
                             .SerLeg(2) = "Puls" & vbTab
                         End If
 
@@ -68,7 +67,7 @@ Public Class PrintChart
 
                     Else
                         .Series(0).Color = Color.Red
-                        .Series(0).Gallery = 1
+                        .Series(0).Gallery = Gallery.Lines
                         .SerLegBox = False
 
                     End If
@@ -134,11 +133,9 @@ Public Class PrintChart
 
                     .TopGap = 20
 
-                    Dim dt As New DataTable
+                    Dim dt As DataTable
                     Dim Max1 As Integer
-                    Dim Max2 As Integer
                     Dim Min1 As Integer
-                    Dim Min2 As Integer
 
                     dt = Me.ds.Tables(0)
                     If Me.ds.Tables(0).TableName = "Diabetes_HDL_LDL_Tabelle" Then
@@ -233,10 +230,8 @@ Public Class PrintChart
             ' drawn.
             If pdiag.ShowDialog = Windows.Forms.DialogResult.OK Then
                 PrintDocument1.Print()
-                g.Dispose()
 
             Else
-                g.Dispose()
                 Me.Close()
             End If
 

@@ -1,7 +1,7 @@
 Imports System.Data.OleDb
 Public Class frmDatensatz_löschen
     Inherits System.Windows.Forms.Form
-    Public strDatum_löschen As Date
+    Public Datum_löschen As Date
     ''' <summary>True: ein Klick öffnet den Eintrag in BZ_Wert_eingeben zum Ändern statt ihn zu löschen.</summary>
     Public Ändern As Boolean
     Dim cmd As OleDbCommand
@@ -15,20 +15,19 @@ Public Class frmDatensatz_löschen
         Button_laden_und_erstellen()
     End Sub
     Private Sub KeyPress_prüfen(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        ' Chr(27) is Escape. KeyPreview lets the form see it even when a button has focus.
-        If e.KeyChar = Chr(27) Then
+        ' KeyPreview lets the form see Escape even when a button has focus.
+        If e.KeyChar = ChrW(Keys.Escape) Then
             Me.Close()
         End If
     End Sub
     Dim icounter As Integer
-    Dim mincount As Integer
-    Dim maxcount As Integer
+    Dim minID As Integer
+    Dim maxID As Integer
     Private Sub Button_laden_und_erstellen()
-        Dim strUserName As String = Class_Daten.UserName
         ' Access reads a #…# date literal month first, so the date is formatted MM/dd/yyyy. The
         ' escaped slashes keep the current culture's date separator out of the literal.
-        cmd = New OleDbCommand("Select ID, Datum, Uhrzeit, Blutzucker, BE from Diabetes_Werte_Tabelle where Datum = #" & Format(strDatum_löschen, "MM\/dd\/yyyy") & "# and BenutzerLoginName = ? order by Uhrzeit", Form1.Mainform.conn)
-        cmd.Parameters.AddWithValue("BenutzerLoginName", If(strUserName, ""))
+        cmd = New OleDbCommand("Select ID, Datum, Uhrzeit, Blutzucker, BE from Diabetes_Werte_Tabelle where Datum = #" & Format(Datum_löschen, "MM\/dd\/yyyy") & "# and BenutzerLoginName = ? order by Uhrzeit", Form1.Mainform.conn)
+        cmd.Parameters.AddWithValue("BenutzerLoginName", If(Class_Daten.UserName, ""))
 
         da = New OleDbDataAdapter(cmd)
         ds = New DataSet
@@ -50,8 +49,8 @@ Public Class frmDatensatz_löschen
                 Dim yPoint = 8
                 ' The array has icounter + 1 slots and slot 0 stays 0, so after sorting it comes
                 ' first when IDs are positive. Example: IDs 7, 3, 12 sort to {0, 3, 7, 12}, giving
-                ' mincount 3 and maxcount 12.
-                Dim Counter(icounter) As Integer
+                ' minID 3 and maxID 12.
+                Dim IDs(icounter) As Integer
 
                 For i = 1 To icounter
                     Button = New Button
@@ -61,7 +60,7 @@ Public Class frmDatensatz_löschen
                     ' The record ID is kept in the button name so that Button_click can find the
                     ' row to delete.
                     Button.Name = ds.Tables(0).Rows(i - 1).Item("ID")
-                    Counter(i) = ds.Tables(0).Rows(i - 1).Item("ID")
+                    IDs(i) = ds.Tables(0).Rows(i - 1).Item("ID")
                     Button.Size = New System.Drawing.Size(312, 32)
                     Button.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
                     Button.TabIndex = i
@@ -73,9 +72,9 @@ Public Class frmDatensatz_löschen
                     Me.Panel1.Controls.Add(Button)
                     AddHandler Button.Click, New System.EventHandler(AddressOf Me.Button_click)
                 Next i
-                Array.Sort(Counter)
-                mincount = Counter(1)
-                maxcount = Counter(icounter)
+                Array.Sort(IDs)
+                minID = IDs(1)
+                maxID = IDs(icounter)
             End If
 
         Catch ex As Exception
@@ -95,7 +94,7 @@ Public Class frmDatensatz_löschen
         End If
         ' Every number from the lowest to the highest ID is tried until one matches the button's
         ' name, so the loop length follows the ID range, not the row count.
-        For j = mincount To maxcount
+        For j = minID To maxID
             Dim Name As String = CType(sender, Button).Name
             If Name = CType(j, String) Then
                 If MessageBox.Show("Datensatz """ & CType(sender, Button).Text & """ jetzt löschen?", "Datensatz löschen", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then

@@ -3,12 +3,6 @@ Option Explicit On
 Imports System.Data.OleDb
 Public Class frmNeuerBenutzer
 
-    Dim cm As CurrencyManager
-    Dim cmd As OleDbCommand
-    Dim da As OleDbDataAdapter
-    Dim ds As DataSet
-    Dim dt As DataTable
-    Dim dv As DataView
     ''' <summary>Bearbeitungsmodus: Felder aus der Zeile des angemeldeten Benutzers, UPDATE statt INSERT, keine Einstellungen.</summary>
     Public Shared Benutzer_bearbeiten As Boolean
     Dim strPasswort_gespeichert As String = ""
@@ -75,8 +69,7 @@ Public Class frmNeuerBenutzer
 
     Public Sub Insulinsorten_einlesen()
 
-        Dim ds_insulin As New DataSet
-        ds_insulin = Class_DB_Connection.Insulinsorten
+        Dim ds_insulin As DataSet = Class_DB_Connection.Insulinsorten
 
         ComboBoxInsulin1.Items.Clear()
         ComboBoxInsulin2.Items.Clear()
@@ -161,14 +154,14 @@ Public Class frmNeuerBenutzer
 
             System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
-            Dim insert_Cmd = "INSERT INTO Diabetes_Persoenliche_Daten_Tabelle " _
+            Dim benutzer_Cmd = "INSERT INTO Diabetes_Persoenliche_Daten_Tabelle " _
                 & "(BenutzerLoginName, Benutzerpasswort, Benutzer_Vorname, Benutzer_Nachname, Geburtsdatum, Geschlecht, Groesse, Bezeichnung_Normalinsulin, Bezeichnung_Verzoegerunginsulin, " _
                 & "Bezeichnug_weiteres_Insulin, Diabetes_Typ, Tabletten, Zielwert_2, Tabletten_2, Tabletten_3) " _
                 & "VALUES (?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)"
-            If Benutzer_bearbeiten Then insert_Cmd = "UPDATE Diabetes_Persoenliche_Daten_Tabelle SET BenutzerLoginName=?, Benutzerpasswort=?, Benutzer_Vorname=?, Benutzer_Nachname=?, Geburtsdatum=?, Geschlecht=?, Groesse=?, " _
+            If Benutzer_bearbeiten Then benutzer_Cmd = "UPDATE Diabetes_Persoenliche_Daten_Tabelle SET BenutzerLoginName=?, Benutzerpasswort=?, Benutzer_Vorname=?, Benutzer_Nachname=?, Geburtsdatum=?, Geschlecht=?, Groesse=?, " _
                 & "Bezeichnung_Normalinsulin=?, Bezeichnung_Verzoegerunginsulin=?, Bezeichnug_weiteres_Insulin=?, Diabetes_Typ=?, Tabletten=?, Zielwert_2=?, Tabletten_2=?, Tabletten_3=? WHERE BenutzerLoginName = ?"
 
-            cmd = New OleDbCommand(insert_Cmd, Form1.Mainform.conn)
+            cmd = New OleDbCommand(benutzer_Cmd, Form1.Mainform.conn)
 
             cmd.Parameters.Add("@p0", OleDbType.VarChar, 50, "BenutzerLoginName").Value = txtBenutzername.Text.Trim
 
@@ -251,10 +244,10 @@ Public Class frmNeuerBenutzer
                 End If
                 '--------- Insert HbA1c
                 If txthab1c.Text.Trim <> "" Then
-                    Dim blutdruck As String = "INSERT INTO Diabetes_Hba1c_Tabelle " _
+                    Dim hba1c As String = "INSERT INTO Diabetes_Hba1c_Tabelle " _
                     & "(BenutzerLoginName, Datum, Hba1c) " _
                     & "VALUES (?,?,?)"
-                    cmd = New OleDbCommand(blutdruck, Form1.Mainform.conn, Transaktion)
+                    cmd = New OleDbCommand(hba1c, Form1.Mainform.conn, Transaktion)
 
                     cmd.Parameters.Add("@p0", OleDbType.VarChar, 50, "BenutzerLoginName").Value = txtBenutzername.Text.Trim
                     cmd.Parameters.Add("@p1", OleDbType.DBDate, 10, "Datum").Value = System.DateTime.Now.ToShortDateString
@@ -343,7 +336,7 @@ Public Class frmNeuerBenutzer
     End Sub ' ComboBoxGewicht_KeyPress
 
 
-    Private Sub txtBlutdruck_1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtBlutdruck_1.KeyPress, txtBlutdruck_2.KeyPress, txtGesamtCholesterin.KeyPress, txtGesamtCholesterin.KeyPress, txtZielwert.KeyPress, ComboBoxGroesse.KeyPress
+    Private Sub txtBlutdruck_1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtBlutdruck_1.KeyPress, txtBlutdruck_2.KeyPress, txtGesamtCholesterin.KeyPress, txtZielwert.KeyPress, ComboBoxGroesse.KeyPress
 
 
         Select Case Asc(e.KeyChar)
@@ -396,11 +389,7 @@ Public Class frmNeuerBenutzer
     End Sub
 
     Function Username_prüfen(ByVal Name As String) As Boolean
-        Dim found As Integer = -1
-
-        Dim oe As System.Array
-        oe = Class_Daten.arrBenutzer
-        found = Array.IndexOf(oe, Name.ToLower)
+        Dim found As Integer = Array.IndexOf(Class_Daten.arrBenutzer, Name.ToLower)
 
         If found > -1 Then
             Return False

@@ -16,8 +16,8 @@ Public Class frmNeuesLebensmittel
 
     Private Sub KeyPress_überwachen(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         ' KeyPreview is on, so Esc closes and Enter saves from any field.
-        If e.KeyChar = Chr(27) Then Me.Close()
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ChrW(Keys.Escape) Then Me.Close()
+        If e.KeyChar = ChrW(Keys.Enter) Then
             Call neues_lebensmittel_prüfung()
         End If
     End Sub
@@ -113,25 +113,25 @@ Public Class frmNeuesLebensmittel
     Sub neues_lebensmittel_speichern()
 
         Dim Insert_Nährwert As String = "INSERT INTO Diabetes_Nährwerttabelle (Hersteller, Produkt, Fett, Eiweiß, Kohlenhydrate, kcal, kj, Produktart) VALUES (?,?,?,?,?,?,?,?)"
-        Dim daten As New OleDb.OleDbCommand(Insert_Nährwert, Form1.Mainform.conn)
+        Dim cmd As New OleDb.OleDbCommand(Insert_Nährwert, Form1.Mainform.conn)
 
         ' OleDb binds "?" placeholders by position and ignores the names, so the Add order must
         ' match the column list in the SQL.
-        daten.Parameters.Add("@p0", OleDb.OleDbType.VarChar, 255, "Hersteller").Value = txtHerstellernameNeu.Text
-        daten.Parameters.Add("@p1", OleDb.OleDbType.VarChar, 255, "Produkt").Value = txtProduktnameNeu.Text
+        cmd.Parameters.Add("@p0", OleDb.OleDbType.VarChar, 255, "Hersteller").Value = txtHerstellernameNeu.Text
+        cmd.Parameters.Add("@p1", OleDb.OleDbType.VarChar, 255, "Produkt").Value = txtProduktnameNeu.Text
         ' CDec then Format rounds to one decimal and passes a string to a Double parameter.
         ' Example: "12,34" becomes "12,3" under a comma-decimal culture.
-        daten.Parameters.Add("@p2", OleDb.OleDbType.Double, 18, "Fett").Value = Format(CDec(txtFettNeu.Text), "####0.0")
-        daten.Parameters.Add("@p3", OleDb.OleDbType.Double, 18, "Eiweiß").Value = Format(CDec(txtEiweißNeu.Text), "####0.0")
-        daten.Parameters.Add("@p4", OleDb.OleDbType.Double, 18, "Kohlenhydrate").Value = Format(CDec(txtKohlenhydrateNeu.Text), "####0.0")
-        daten.Parameters.Add("@p5", OleDb.OleDbType.Double, 18, "kcal").Value = Format(CDec(txtkcalNeu.Text), "####0.0")
-        daten.Parameters.Add("@p6", OleDb.OleDbType.Double, 18, "kj").Value = Format(CDec(txtkjNeu.Text), "####0.0")
-        daten.Parameters.Add("@p7", OleDb.OleDbType.VarChar, 255, "Produktart").Value = cboProduktartNeu.Text
+        cmd.Parameters.Add("@p2", OleDb.OleDbType.Double, 18, "Fett").Value = Format(CDec(txtFettNeu.Text), "####0.0")
+        cmd.Parameters.Add("@p3", OleDb.OleDbType.Double, 18, "Eiweiß").Value = Format(CDec(txtEiweißNeu.Text), "####0.0")
+        cmd.Parameters.Add("@p4", OleDb.OleDbType.Double, 18, "Kohlenhydrate").Value = Format(CDec(txtKohlenhydrateNeu.Text), "####0.0")
+        cmd.Parameters.Add("@p5", OleDb.OleDbType.Double, 18, "kcal").Value = Format(CDec(txtkcalNeu.Text), "####0.0")
+        cmd.Parameters.Add("@p6", OleDb.OleDbType.Double, 18, "kj").Value = Format(CDec(txtkjNeu.Text), "####0.0")
+        cmd.Parameters.Add("@p7", OleDb.OleDbType.VarChar, 255, "Produktart").Value = cboProduktartNeu.Text
         Try
             ' Uses the main form's shared connection. It is opened only if closed and closed again
             ' after success or failure.
             If Form1.Mainform.conn.State = ConnectionState.Closed Then Form1.Mainform.conn.Open()
-            daten.ExecuteNonQuery()
+            cmd.ExecuteNonQuery()
 
             If Form1.Mainform.conn.State = ConnectionState.Open Then Form1.Mainform.conn.Close()
 
@@ -153,20 +153,20 @@ Public Class frmNeuesLebensmittel
     Sub änderung_lebensmittel_speichern()
         ' The row is chosen by ID_Auswahl, which must be set before the dialog is shown with
         ' Update_Lebensmittel = True.
-        Dim Insert_Nährwert As String = "UPDATE Diabetes_Nährwerttabelle SET Hersteller=?, Produkt=?, Fett=?, Eiweiß=?, Kohlenhydrate=?, kcal=?, kj=?, Produktart=? where " & "ID = " & ID_Auswahl
-        Dim daten As New OleDb.OleDbCommand(Insert_Nährwert, Form1.Mainform.conn)
+        Dim Update_Nährwert As String = "UPDATE Diabetes_Nährwerttabelle SET Hersteller=?, Produkt=?, Fett=?, Eiweiß=?, Kohlenhydrate=?, kcal=?, kj=?, Produktart=? where " & "ID = " & ID_Auswahl
+        Dim cmd As New OleDb.OleDbCommand(Update_Nährwert, Form1.Mainform.conn)
 
-        daten.Parameters.Add("@p0", OleDb.OleDbType.VarChar, 255, "Hersteller").Value = txtHerstellernameNeu.Text
-        daten.Parameters.Add("@p1", OleDb.OleDbType.VarChar, 255, "Produkt").Value = txtProduktnameNeu.Text
-        daten.Parameters.Add("@p2", OleDb.OleDbType.Double, 18, "Fett").Value = Format(CDec(txtFettNeu.Text), "####0.0")
-        daten.Parameters.Add("@p3", OleDb.OleDbType.Double, 18, "Eiweiß").Value = Format(CDec(txtEiweißNeu.Text), "####0.0")
-        daten.Parameters.Add("@p4", OleDb.OleDbType.Double, 18, "Kohlenhydrate").Value = Format(CDec(txtKohlenhydrateNeu.Text), "####0.0")
-        daten.Parameters.Add("@p5", OleDb.OleDbType.Double, 18, "kcal").Value = Format(CDec(txtkcalNeu.Text), "####0.0")
-        daten.Parameters.Add("@p6", OleDb.OleDbType.Double, 18, "kj").Value = Format(CDec(txtkjNeu.Text), "####0.0")
-        daten.Parameters.Add("@p7", OleDb.OleDbType.VarChar, 255, "Produktart").Value = cboProduktartNeu.Text
+        cmd.Parameters.Add("@p0", OleDb.OleDbType.VarChar, 255, "Hersteller").Value = txtHerstellernameNeu.Text
+        cmd.Parameters.Add("@p1", OleDb.OleDbType.VarChar, 255, "Produkt").Value = txtProduktnameNeu.Text
+        cmd.Parameters.Add("@p2", OleDb.OleDbType.Double, 18, "Fett").Value = Format(CDec(txtFettNeu.Text), "####0.0")
+        cmd.Parameters.Add("@p3", OleDb.OleDbType.Double, 18, "Eiweiß").Value = Format(CDec(txtEiweißNeu.Text), "####0.0")
+        cmd.Parameters.Add("@p4", OleDb.OleDbType.Double, 18, "Kohlenhydrate").Value = Format(CDec(txtKohlenhydrateNeu.Text), "####0.0")
+        cmd.Parameters.Add("@p5", OleDb.OleDbType.Double, 18, "kcal").Value = Format(CDec(txtkcalNeu.Text), "####0.0")
+        cmd.Parameters.Add("@p6", OleDb.OleDbType.Double, 18, "kj").Value = Format(CDec(txtkjNeu.Text), "####0.0")
+        cmd.Parameters.Add("@p7", OleDb.OleDbType.VarChar, 255, "Produktart").Value = cboProduktartNeu.Text
         Try
             If Form1.Mainform.conn.State = ConnectionState.Closed Then Form1.Mainform.conn.Open()
-            daten.ExecuteNonQuery()
+            cmd.ExecuteNonQuery()
             If Form1.Mainform.conn.State = ConnectionState.Open Then Form1.Mainform.conn.Close()
             MessageBox.Show("Änderung erfolgreich gespeichert", "Änderung Lebensmittel", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Me.Close()

@@ -118,7 +118,7 @@ Public Class DatenseitenTests
                                                      Eingabe.Daten_speichern()
                                                  End If
                                              End Sub)
-        Dim Liste As New frmDatensatz_löschen With {.strDatum_löschen = Tag}
+        Dim Liste As New frmDatensatz_löschen With {.Datum_löschen = Tag}
         Liste.Show()
         Auslösen(Liste.Panel1.Controls(0))
         Assert.Equal(1, Liste.Panel1.Controls.Count)
@@ -126,7 +126,7 @@ Public Class DatenseitenTests
         Assert.Equal("12:00", Rest.Rows.Cast(Of DataRow).Single()("Uhrzeit"))
         Liste.Close()
 
-        Dim Ändern As New frmDatensatz_löschen With {.strDatum_löschen = Tag, .Ändern = True}
+        Dim Ändern As New frmDatensatz_löschen With {.Datum_löschen = Tag, .Ändern = True}
         Ändern.Show()
         Auslösen(Ändern.Panel1.Controls(0))
         Takt.Dispose()
